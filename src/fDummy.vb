@@ -1,0 +1,6 @@
+''' <summary>
+''' Empty form; its designer part sets only size and caption.
+''' </summary>
+Friend Class fDummy
+
+End Class

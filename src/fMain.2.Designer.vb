@@ -1,0 +1,50 @@
+Partial Class fMain
+    Inherits DevComponents.DotNetBar.Office2007RibbonForm
+
+    Friend WithEvents ButtonItem5 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents bHistoryForward As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItem6 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents rbStartDate As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents ItemContainer3 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents ItemContainer7 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents bNow As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents bBirthday As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ItemContainer4 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents ItemContainer5 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents bPrevL3 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents bPrevL2 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents bPrevL1 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ItemContainer6 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents bNextL1 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents bNextL2 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents bNextL3 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItem9 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItem10 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItem11 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItem12 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItem13 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ButtonItem14 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents rbDuration As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents rbTI As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents rbZoom As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents ItemContainer10 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents bZoomIn As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents bZoomOut As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents rbVP As DevComponents.DotNetBar.RibbonBar
+    Friend WithEvents icVP1 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents bValueOnly As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents bImageOnly As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents bBoth As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents icVP2 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents bSize As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents bSize16 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents bSize24 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents bSize32 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents bSize48 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents LabelItem1 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents bPrint As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents bNewWindow As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents bWSNew As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents bWSOpen2 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents bWSSave2 As DevComponents.DotNetBar.ButtonItem
+End Class
