@@ -375,7 +375,7 @@ Friend Class ActivitySelector
                 e.Node.Remove()
             Else
                 Functions.DB.OleExecuteNoQuery(Main.v_dbCon, "INSERT INTO ActivitiesFolders (Name) Values('" & e.Label.Replace("'", "''") & "')")
-                e.Node.Tag = CType(Functions.DB.OleReturnQuery(Main.v_dbCon, "SELECT TOP 1 [id] FROM Folders").Rows(0)(0), Integer)
+                e.Node.Tag = CType(Functions.DB.OleReturnQuery(Main.v_dbCon, "SELECT TOP 1 [ID] FROM ActivitiesFolders ORDER BY [ID] DESC").Rows(0)(0), Integer)
             End If
             e.Node.Text &= " (0)"
             ' Clears the creation flag so later edits are treated as renames.

@@ -8,6 +8,15 @@ Friend Class CustomDuration
             Return _CustomDurationChangeType
         End Get
     End Property
+    Private Sub Process()
+        If cb1.Checked Then
+            _CustomDurationChangeType = CustomDurationChangeType.Duration
+            _Duration = New TimeSpan(CInt(nDays.Value), CInt(nHours.Value), CInt(nMinutes.Value), CInt(nSeconds.Value))
+        Else
+            _CustomDurationChangeType = CustomDurationChangeType.EndDate
+            _EndDate = UDEEndDate.Value
+        End If
+    End Sub
     Private Sub DoClose()
         SharedGUI.CloseTranslucentForm(Me)
     End Sub

@@ -9,6 +9,7 @@ Friend Class DDDurationSelector
     ''' </summary>
     Private _sv As Boolean = True
     Private _value As TimeSpan
+    Private _sliderunit As TimeSpan
 #End Region
 
 #Region "Constructors"
@@ -210,15 +211,18 @@ Friend Class DDDurationSelector
                 Slider.Maximum = _value.TotalDays / 7
             End If
             Slider.Value = _value.TotalDays / 7
+            _sliderunit = TimeSpan.FromDays(7)
             STIP.SetSuperTooltip(Slider, New SuperTooltipInfo("Weeks Slider", "", "Move this slider to change time interval's length.", Nothing, Nothing, eTooltipColor.Default))
         End If
         If _value.TotalDays < 101 And _value.TotalHours > 100 Then
             Slider.Value = _value.TotalDays
+            _sliderunit = TimeSpan.FromDays(1)
             STIP.SetSuperTooltip(Slider, New SuperTooltipInfo("Days Slider", "", "Move this slider to change time interval's length.", Nothing, Nothing, eTooltipColor.Default))
 
         End If
         If _value.TotalHours < 101 Then
             Slider.Value = _value.TotalHours
+            _sliderunit = TimeSpan.FromHours(1)
             STIP.SetSuperTooltip(Slider, New SuperTooltipInfo("Hours Slider", "", "Move this slider to change time interval's length.", Nothing, Nothing, eTooltipColor.Default))
 
         End If
@@ -230,6 +234,16 @@ Friend Class DDDurationSelector
         UpdateSliderUI()
     End Sub
 #End Region
+
+    ''' <summary>
+    ''' The slider counts in the unit UpdateSliderUI chose for the value it last showed.
+    ''' </summary>
+    Private Sub Slider_ValueChanged(ByVal sender As Object, ByVal e As EventArgs)
+        If _sv Then Exit Sub
+        _value = TimeSpan.FromTicks(_sliderunit.Ticks * Slider.Value)
+        UpdateMenuUI()
+        RaiseEvent ValueChanged(_value)
+    End Sub
 
     Private Sub popup_PopupClose(ByVal sender As Object, ByVal e As System.EventArgs) Handles popup.PopupClose
         Main.IsAnyNavUIDroppedDown = False

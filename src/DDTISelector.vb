@@ -14,6 +14,7 @@ Friend Class DDTISelector
     ''' set in InitializeComponent is ignored.
     ''' </summary>
     Private _sv As Boolean = True
+    Private _sliderunit As TimeSpan
 
     ''' <summary>
     ''' Initializes a new instance of the <see cref="DDTISelector"/> class.
@@ -257,15 +258,18 @@ Friend Class DDTISelector
         Slider.Value = 1 : Slider.Maximum = 100
         If _value.TotalHours > 100 Then
             Slider.Value = CInt(_value.TotalDays)
+            _sliderunit = TimeSpan.FromDays(1)
             STIP.SetSuperTooltip(Slider, New SuperTooltipInfo("Days Slider", "", "Move this slider to change time interval's length.", Nothing, Nothing, eTooltipColor.Default))
         End If
         If _value.TotalHours < 101 And _value.TotalMinutes > 100 Then
             ' CInt rounds to nearest even, so 90 minutes (1.5 h) gives 2.
             Slider.Value = CInt(_value.TotalHours)
+            _sliderunit = TimeSpan.FromHours(1)
             STIP.SetSuperTooltip(Slider, New SuperTooltipInfo("Hours Slider", "", "Move this slider to change time interval's length.", Nothing, Nothing, eTooltipColor.Default))
         End If
         If _value.TotalMinutes < 101 Then
             Slider.Value = CInt(_value.TotalMinutes)
+            _sliderunit = TimeSpan.FromMinutes(1)
             STIP.SetSuperTooltip(Slider, New SuperTooltipInfo("Minutes Slider", "", "Move this slider to change time interval's length.", Nothing, Nothing, eTooltipColor.Default))
         End If
         _sv = False
@@ -291,6 +295,17 @@ Friend Class DDTISelector
         UpdateMenuUI()
         UpdateSliderUI()
         UpdateNumUI()
+    End Sub
+
+    ''' <summary>
+    ''' The slider counts in the unit UpdateSliderUI chose for the value it last showed.
+    ''' </summary>
+    Private Sub Slider_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Slider.ValueChanged
+        If _sv Then Exit Sub
+        _value = TimeSpan.FromTicks(_sliderunit.Ticks * Slider.Value)
+        UpdateMenuUI()
+        UpdateNumUI()
+        RaiseEvent ValueChanged(_value)
     End Sub
 
     Private Sub popup_PopupClose(ByVal sender As Object, ByVal e As System.EventArgs) Handles popup.PopupClose

@@ -151,7 +151,7 @@ Friend Class EditProfile
         ' left as it is.
         If _img Is Nothing = False Then
             Try
-                _img.Save(Application.StartupPath & "\Graphics\Profiles\" & aKey & ".png", Imaging.ImageFormat.Png)
+                _img.Save((Application.StartupPath & "\Graphics\Profiles\" & aKey & ".png").Replace("\", "/"), Imaging.ImageFormat.Png)
             Catch
             End Try
         End If

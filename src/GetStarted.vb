@@ -20,7 +20,7 @@ Friend Class GetStarted
       Try
         ' A key of 7 writes "Graphics\Profiles\7.png" under the startup folder; a failed save is
         ' ignored and the profile is kept without a picture.
-        _img.Save(Application.StartupPath & "\Graphics\Profiles\" & aKey & ".png", System.Drawing.Imaging.ImageFormat.Png)
+        _img.Save((Application.StartupPath & "\Graphics\Profiles\" & aKey & ".png").Replace("\", "/"), System.Drawing.Imaging.ImageFormat.Png)
       Catch ex As Exception
         ' Nothing
       End Try

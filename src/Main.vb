@@ -330,6 +330,7 @@ Friend Module Main
     ''' BitBlt raster operation that copies the source rectangle directly to the destination.
     ''' </summary>
     Friend Const SRCCOPY As Int32 = &HCC0020
+    Friend Const c_sfXMLLocalization As String = "XML Document (*.xml)|*.xml"
 
     Private Function GDBPW() As String
         Dim b(14) As Int32

@@ -707,9 +707,9 @@ Module MiscFunctions
     ''' With no matching row, the result is a new default entry. Any error while reading stops the
     ''' filling, and the fields set before it keep their values.
     ''' </summary>
-    Friend Function GetJournalEntry(ByVal aID As Integer) As Bio.JournalEntry
+    Friend Function GetJournalEntry(ByVal aID As Integer) As JournalEntry
         Dim uDT As DataTable = Functions.DB.OleReturnQuery(v_dbCon, "SELECT * FROM Journal WHERE [ID]=" & aID)
-        Dim uJournalEntry As New Bio.JournalEntry
+        Dim uJournalEntry As New JournalEntry
         If uDT.Rows.Count > 0 Then
             With uDT
                 Try

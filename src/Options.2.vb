@@ -204,9 +204,9 @@ Partial Friend Class Options
         '
         'une_gen_notifymins
         '
-        Me.une_gen_notifymins.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Global.Valmelor.My.MySettings.Default, "TrayStatusNotifications", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.une_gen_notifymins.DataBindings.Add(New System.Windows.Forms.Binding("Enabled", Global.Valmelor.Settings.Default, "TrayStatusNotifications", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.une_gen_notifymins.DisplayStyle = Infragistics.Win.EmbeddableElementDisplayStyle.Office2007
-        Me.une_gen_notifymins.Enabled = Global.Valmelor.My.MySettings.Default.TrayStatusNotifications
+        Me.une_gen_notifymins.Enabled = Global.Valmelor.Settings.Default.TrayStatusNotifications
         Me.une_gen_notifymins.Location = New System.Drawing.Point(303, 45)
         Me.une_gen_notifymins.MaskInput = "nnn \m\i\n\."
         Me.une_gen_notifymins.MaxValue = 600
@@ -219,9 +219,9 @@ Partial Friend Class Options
         '
         'cb_gen_Notifications
         '
-        Me.cb_gen_Notifications.Checked = Global.Valmelor.My.MySettings.Default.TrayStatusNotifications
+        Me.cb_gen_Notifications.Checked = Global.Valmelor.Settings.Default.TrayStatusNotifications
         Me.cb_gen_Notifications.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.cb_gen_Notifications.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.My.MySettings.Default, "TrayStatusNotifications", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.cb_gen_Notifications.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.Settings.Default, "TrayStatusNotifications", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.cb_gen_Notifications.Location = New System.Drawing.Point(17, 48)
         Me.cb_gen_Notifications.Name = "cb_gen_Notifications"
         Me.cb_gen_Notifications.Size = New System.Drawing.Size(400, 16)
@@ -248,9 +248,9 @@ Partial Friend Class Options
         '
         'cb_gen_sound
         '
-        Me.cb_gen_sound.Checked = Global.Valmelor.My.MySettings.Default.SoundEnabled
+        Me.cb_gen_sound.Checked = Global.Valmelor.Settings.Default.SoundEnabled
         Me.cb_gen_sound.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.cb_gen_sound.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.My.MySettings.Default, "SoundEnabled", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.cb_gen_sound.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.Settings.Default, "SoundEnabled", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.cb_gen_sound.Location = New System.Drawing.Point(17, 70)
         Me.cb_gen_sound.Name = "cb_gen_sound"
         Me.cb_gen_sound.Size = New System.Drawing.Size(166, 16)
@@ -298,9 +298,9 @@ Partial Friend Class Options
         '
         'cb_start_welcome
         '
-        Me.cb_start_welcome.Checked = Global.Valmelor.My.MySettings.Default.StartupShow
+        Me.cb_start_welcome.Checked = Global.Valmelor.Settings.Default.StartupShow
         Me.cb_start_welcome.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.cb_start_welcome.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.My.MySettings.Default, "StartupShow", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.cb_start_welcome.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.Settings.Default, "StartupShow", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.cb_start_welcome.Location = New System.Drawing.Point(17, 21)
         Me.cb_start_welcome.Name = "cb_start_welcome"
         Me.cb_start_welcome.Size = New System.Drawing.Size(198, 16)
@@ -361,9 +361,9 @@ Partial Friend Class Options
         '
         'cb_ui_confirmations
         '
-        Me.cb_ui_confirmations.Checked = Global.Valmelor.My.MySettings.Default.UIShowConfirmations
+        Me.cb_ui_confirmations.Checked = Global.Valmelor.Settings.Default.UIShowConfirmations
         Me.cb_ui_confirmations.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.cb_ui_confirmations.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.My.MySettings.Default, "UIShowConfirmations", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.cb_ui_confirmations.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.Settings.Default, "UIShowConfirmations", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.cb_ui_confirmations.Location = New System.Drawing.Point(17, 109)
         Me.cb_ui_confirmations.Name = "cb_ui_confirmations"
         Me.cb_ui_confirmations.Size = New System.Drawing.Size(227, 16)
@@ -372,9 +372,9 @@ Partial Friend Class Options
         '
         'cb_ui_livepreviews
         '
-        Me.cb_ui_livepreviews.Checked = Global.Valmelor.My.MySettings.Default.UILivePreviewEnabled
+        Me.cb_ui_livepreviews.Checked = Global.Valmelor.Settings.Default.UILivePreviewEnabled
         Me.cb_ui_livepreviews.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.cb_ui_livepreviews.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.My.MySettings.Default, "UILivePreviewEnabled", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.cb_ui_livepreviews.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.Settings.Default, "UILivePreviewEnabled", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.cb_ui_livepreviews.Location = New System.Drawing.Point(17, 87)
         Me.cb_ui_livepreviews.Name = "cb_ui_livepreviews"
         Me.cb_ui_livepreviews.Size = New System.Drawing.Size(350, 16)
@@ -383,9 +383,9 @@ Partial Friend Class Options
         '
         'cb_ui_viewtoolbar
         '
-        Me.cb_ui_viewtoolbar.Checked = Global.Valmelor.My.MySettings.Default.UISwitchToViewTasksOnViewChange
+        Me.cb_ui_viewtoolbar.Checked = Global.Valmelor.Settings.Default.UISwitchToViewTasksOnViewChange
         Me.cb_ui_viewtoolbar.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.cb_ui_viewtoolbar.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.My.MySettings.Default, "UISwitchToViewTasksOnViewChange", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.cb_ui_viewtoolbar.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.Settings.Default, "UISwitchToViewTasksOnViewChange", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.cb_ui_viewtoolbar.Location = New System.Drawing.Point(17, 65)
         Me.cb_ui_viewtoolbar.Name = "cb_ui_viewtoolbar"
         Me.cb_ui_viewtoolbar.Size = New System.Drawing.Size(350, 16)
@@ -394,9 +394,9 @@ Partial Friend Class Options
         '
         'cb_ui_opacity
         '
-        Me.cb_ui_opacity.Checked = Global.Valmelor.My.MySettings.Default.UIDicreaseOpacityOnWindowLeave
+        Me.cb_ui_opacity.Checked = Global.Valmelor.Settings.Default.UIDicreaseOpacityOnWindowLeave
         Me.cb_ui_opacity.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.cb_ui_opacity.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.My.MySettings.Default, "UIDicreaseOpacityOnWindowLeave", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.cb_ui_opacity.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.Settings.Default, "UIDicreaseOpacityOnWindowLeave", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.cb_ui_opacity.Location = New System.Drawing.Point(17, 43)
         Me.cb_ui_opacity.Name = "cb_ui_opacity"
         Me.cb_ui_opacity.Size = New System.Drawing.Size(300, 16)
@@ -405,9 +405,9 @@ Partial Friend Class Options
         '
         'cb_ui_mintotray
         '
-        Me.cb_ui_mintotray.Checked = Global.Valmelor.My.MySettings.Default.UIRich
+        Me.cb_ui_mintotray.Checked = Global.Valmelor.Settings.Default.UIRich
         Me.cb_ui_mintotray.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.cb_ui_mintotray.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.My.MySettings.Default, "UIRich", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.cb_ui_mintotray.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.Settings.Default, "UIRich", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.cb_ui_mintotray.Location = New System.Drawing.Point(17, 21)
         Me.cb_ui_mintotray.Name = "cb_ui_mintotray"
         Me.cb_ui_mintotray.Size = New System.Drawing.Size(227, 16)
@@ -465,63 +465,63 @@ Partial Friend Class Options
         '
         'ute_loc_ldt
         '
-        Me.ute_loc_ldt.DataBindings.Add(New System.Windows.Forms.Binding("Text", Global.Valmelor.My.MySettings.Default, "LocFormatDateTimeLong", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.ute_loc_ldt.DataBindings.Add(New System.Windows.Forms.Binding("Text", Global.Valmelor.Settings.Default, "LocFormatDateTimeLong", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.ute_loc_ldt.DisplayStyle = Infragistics.Win.EmbeddableElementDisplayStyle.Office2007
         Me.ute_loc_ldt.Location = New System.Drawing.Point(161, 153)
         Me.ute_loc_ldt.Name = "ute_loc_ldt"
         Me.ute_loc_ldt.Size = New System.Drawing.Size(170, 21)
         Me.ute_loc_ldt.TabIndex = 11
-        Me.ute_loc_ldt.Text = Global.Valmelor.My.MySettings.Default.LocFormatDateTimeLong
+        Me.ute_loc_ldt.Text = Global.Valmelor.Settings.Default.LocFormatDateTimeLong
         '
         'ute_loc_sdt
         '
-        Me.ute_loc_sdt.DataBindings.Add(New System.Windows.Forms.Binding("Text", Global.Valmelor.My.MySettings.Default, "LocFormatDateTimeShort", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.ute_loc_sdt.DataBindings.Add(New System.Windows.Forms.Binding("Text", Global.Valmelor.Settings.Default, "LocFormatDateTimeShort", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.ute_loc_sdt.DisplayStyle = Infragistics.Win.EmbeddableElementDisplayStyle.Office2007
         Me.ute_loc_sdt.Location = New System.Drawing.Point(161, 126)
         Me.ute_loc_sdt.Name = "ute_loc_sdt"
         Me.ute_loc_sdt.Size = New System.Drawing.Size(170, 21)
         Me.ute_loc_sdt.TabIndex = 10
-        Me.ute_loc_sdt.Text = Global.Valmelor.My.MySettings.Default.LocFormatDateTimeShort
+        Me.ute_loc_sdt.Text = Global.Valmelor.Settings.Default.LocFormatDateTimeShort
         '
         'ute_loc_ld
         '
-        Me.ute_loc_ld.DataBindings.Add(New System.Windows.Forms.Binding("Text", Global.Valmelor.My.MySettings.Default, "LocFormatDateLong", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.ute_loc_ld.DataBindings.Add(New System.Windows.Forms.Binding("Text", Global.Valmelor.Settings.Default, "LocFormatDateLong", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.ute_loc_ld.DisplayStyle = Infragistics.Win.EmbeddableElementDisplayStyle.Office2007
         Me.ute_loc_ld.Location = New System.Drawing.Point(161, 99)
         Me.ute_loc_ld.Name = "ute_loc_ld"
         Me.ute_loc_ld.Size = New System.Drawing.Size(170, 21)
         Me.ute_loc_ld.TabIndex = 9
-        Me.ute_loc_ld.Text = Global.Valmelor.My.MySettings.Default.LocFormatDateLong
+        Me.ute_loc_ld.Text = Global.Valmelor.Settings.Default.LocFormatDateLong
         '
         'ute_loc_sd
         '
-        Me.ute_loc_sd.DataBindings.Add(New System.Windows.Forms.Binding("Text", Global.Valmelor.My.MySettings.Default, "LocFormatDateShort", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.ute_loc_sd.DataBindings.Add(New System.Windows.Forms.Binding("Text", Global.Valmelor.Settings.Default, "LocFormatDateShort", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.ute_loc_sd.DisplayStyle = Infragistics.Win.EmbeddableElementDisplayStyle.Office2007
         Me.ute_loc_sd.Location = New System.Drawing.Point(161, 72)
         Me.ute_loc_sd.Name = "ute_loc_sd"
         Me.ute_loc_sd.Size = New System.Drawing.Size(170, 21)
         Me.ute_loc_sd.TabIndex = 8
-        Me.ute_loc_sd.Text = Global.Valmelor.My.MySettings.Default.LocFormatDateShort
+        Me.ute_loc_sd.Text = Global.Valmelor.Settings.Default.LocFormatDateShort
         '
         'ute_loc_lt
         '
-        Me.ute_loc_lt.DataBindings.Add(New System.Windows.Forms.Binding("Text", Global.Valmelor.My.MySettings.Default, "LocFormatTimeLong", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.ute_loc_lt.DataBindings.Add(New System.Windows.Forms.Binding("Text", Global.Valmelor.Settings.Default, "LocFormatTimeLong", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.ute_loc_lt.DisplayStyle = Infragistics.Win.EmbeddableElementDisplayStyle.Office2007
         Me.ute_loc_lt.Location = New System.Drawing.Point(161, 45)
         Me.ute_loc_lt.Name = "ute_loc_lt"
         Me.ute_loc_lt.Size = New System.Drawing.Size(170, 21)
         Me.ute_loc_lt.TabIndex = 7
-        Me.ute_loc_lt.Text = Global.Valmelor.My.MySettings.Default.LocFormatTimeLong
+        Me.ute_loc_lt.Text = Global.Valmelor.Settings.Default.LocFormatTimeLong
         '
         'ute_loc_st
         '
-        Me.ute_loc_st.DataBindings.Add(New System.Windows.Forms.Binding("Text", Global.Valmelor.My.MySettings.Default, "LocFormatTimeShort", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.ute_loc_st.DataBindings.Add(New System.Windows.Forms.Binding("Text", Global.Valmelor.Settings.Default, "LocFormatTimeShort", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.ute_loc_st.DisplayStyle = Infragistics.Win.EmbeddableElementDisplayStyle.Office2007
         Me.ute_loc_st.Location = New System.Drawing.Point(161, 18)
         Me.ute_loc_st.Name = "ute_loc_st"
         Me.ute_loc_st.Size = New System.Drawing.Size(170, 21)
         Me.ute_loc_st.TabIndex = 6
-        Me.ute_loc_st.Text = Global.Valmelor.My.MySettings.Default.LocFormatTimeShort
+        Me.ute_loc_st.Text = Global.Valmelor.Settings.Default.LocFormatTimeShort
         '
         'Label7
         '
@@ -717,8 +717,8 @@ Partial Friend Class Options
         '
         'UltraCheckEditor8
         '
-        Me.UltraCheckEditor8.Checked = Global.Valmelor.My.MySettings.Default.NavigationMouseWheelInvert
-        Me.UltraCheckEditor8.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.My.MySettings.Default, "NavigationMouseWheelInvert", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.UltraCheckEditor8.Checked = Global.Valmelor.Settings.Default.NavigationMouseWheelInvert
+        Me.UltraCheckEditor8.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.Settings.Default, "NavigationMouseWheelInvert", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.UltraCheckEditor8.Location = New System.Drawing.Point(14, 25)
         Me.UltraCheckEditor8.Name = "UltraCheckEditor8"
         Me.UltraCheckEditor8.Size = New System.Drawing.Size(150, 16)
@@ -727,9 +727,9 @@ Partial Friend Class Options
         '
         'UltraCheckEditor7
         '
-        Me.UltraCheckEditor7.Checked = Global.Valmelor.My.MySettings.Default.NavigationMouseWheelZoomWithCtrl
+        Me.UltraCheckEditor7.Checked = Global.Valmelor.Settings.Default.NavigationMouseWheelZoomWithCtrl
         Me.UltraCheckEditor7.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.UltraCheckEditor7.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.My.MySettings.Default, "NavigationMouseWheelZoomWithCtrl", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.UltraCheckEditor7.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.Settings.Default, "NavigationMouseWheelZoomWithCtrl", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.UltraCheckEditor7.Location = New System.Drawing.Point(14, 3)
         Me.UltraCheckEditor7.Name = "UltraCheckEditor7"
         Me.UltraCheckEditor7.Size = New System.Drawing.Size(150, 16)
@@ -774,9 +774,9 @@ Partial Friend Class Options
         '
         'UltraCheckEditor6
         '
-        Me.UltraCheckEditor6.Checked = Global.Valmelor.My.MySettings.Default.NavigationHistoryIncludeView
+        Me.UltraCheckEditor6.Checked = Global.Valmelor.Settings.Default.NavigationHistoryIncludeView
         Me.UltraCheckEditor6.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.UltraCheckEditor6.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.My.MySettings.Default, "NavigationHistoryIncludeView", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.UltraCheckEditor6.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.Settings.Default, "NavigationHistoryIncludeView", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.UltraCheckEditor6.Location = New System.Drawing.Point(14, 113)
         Me.UltraCheckEditor6.Name = "UltraCheckEditor6"
         Me.UltraCheckEditor6.Size = New System.Drawing.Size(227, 16)
@@ -785,9 +785,9 @@ Partial Friend Class Options
         '
         'UltraCheckEditor5
         '
-        Me.UltraCheckEditor5.Checked = Global.Valmelor.My.MySettings.Default.NavigationHistoryIncludeAutoNav
+        Me.UltraCheckEditor5.Checked = Global.Valmelor.Settings.Default.NavigationHistoryIncludeAutoNav
         Me.UltraCheckEditor5.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.UltraCheckEditor5.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.My.MySettings.Default, "NavigationHistoryIncludeAutoNav", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.UltraCheckEditor5.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.Settings.Default, "NavigationHistoryIncludeAutoNav", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.UltraCheckEditor5.Location = New System.Drawing.Point(14, 91)
         Me.UltraCheckEditor5.Name = "UltraCheckEditor5"
         Me.UltraCheckEditor5.Size = New System.Drawing.Size(227, 16)
@@ -796,9 +796,9 @@ Partial Friend Class Options
         '
         'UltraCheckEditor4
         '
-        Me.UltraCheckEditor4.Checked = Global.Valmelor.My.MySettings.Default.NavigationHistoryIncludeZoom
+        Me.UltraCheckEditor4.Checked = Global.Valmelor.Settings.Default.NavigationHistoryIncludeZoom
         Me.UltraCheckEditor4.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.UltraCheckEditor4.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.My.MySettings.Default, "NavigationHistoryIncludeZoom", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.UltraCheckEditor4.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.Settings.Default, "NavigationHistoryIncludeZoom", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.UltraCheckEditor4.Location = New System.Drawing.Point(14, 69)
         Me.UltraCheckEditor4.Name = "UltraCheckEditor4"
         Me.UltraCheckEditor4.Size = New System.Drawing.Size(227, 16)
@@ -807,9 +807,9 @@ Partial Friend Class Options
         '
         'UltraCheckEditor3
         '
-        Me.UltraCheckEditor3.Checked = Global.Valmelor.My.MySettings.Default.NavigationHistoryIncludeDuration
+        Me.UltraCheckEditor3.Checked = Global.Valmelor.Settings.Default.NavigationHistoryIncludeDuration
         Me.UltraCheckEditor3.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.UltraCheckEditor3.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.My.MySettings.Default, "NavigationHistoryIncludeDuration", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.UltraCheckEditor3.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.Settings.Default, "NavigationHistoryIncludeDuration", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.UltraCheckEditor3.Location = New System.Drawing.Point(14, 47)
         Me.UltraCheckEditor3.Name = "UltraCheckEditor3"
         Me.UltraCheckEditor3.Size = New System.Drawing.Size(227, 16)
@@ -818,9 +818,9 @@ Partial Friend Class Options
         '
         'UltraCheckEditor2
         '
-        Me.UltraCheckEditor2.Checked = Global.Valmelor.My.MySettings.Default.NavigationHistoryIncludeTI
+        Me.UltraCheckEditor2.Checked = Global.Valmelor.Settings.Default.NavigationHistoryIncludeTI
         Me.UltraCheckEditor2.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.UltraCheckEditor2.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.My.MySettings.Default, "NavigationHistoryIncludeTI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.UltraCheckEditor2.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.Settings.Default, "NavigationHistoryIncludeTI", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.UltraCheckEditor2.Location = New System.Drawing.Point(14, 25)
         Me.UltraCheckEditor2.Name = "UltraCheckEditor2"
         Me.UltraCheckEditor2.Size = New System.Drawing.Size(227, 16)
@@ -829,9 +829,9 @@ Partial Friend Class Options
         '
         'UltraCheckEditor1
         '
-        Me.UltraCheckEditor1.Checked = Global.Valmelor.My.MySettings.Default.NavigationHistoryIncludeStartDate
+        Me.UltraCheckEditor1.Checked = Global.Valmelor.Settings.Default.NavigationHistoryIncludeStartDate
         Me.UltraCheckEditor1.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.UltraCheckEditor1.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.My.MySettings.Default, "NavigationHistoryIncludeStartDate", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.UltraCheckEditor1.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.Settings.Default, "NavigationHistoryIncludeStartDate", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.UltraCheckEditor1.Location = New System.Drawing.Point(14, 3)
         Me.UltraCheckEditor1.Name = "UltraCheckEditor1"
         Me.UltraCheckEditor1.Size = New System.Drawing.Size(227, 16)
@@ -955,9 +955,9 @@ Partial Friend Class Options
         '
         'UltraCheckEditor11
         '
-        Me.UltraCheckEditor11.Checked = Global.Valmelor.My.MySettings.Default.ViewsChartSeriesSpace
+        Me.UltraCheckEditor11.Checked = Global.Valmelor.Settings.Default.ViewsChartSeriesSpace
         Me.UltraCheckEditor11.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.UltraCheckEditor11.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.My.MySettings.Default, "ViewsChartSeriesSpace", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.UltraCheckEditor11.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.Settings.Default, "ViewsChartSeriesSpace", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.UltraCheckEditor11.Location = New System.Drawing.Point(20, 111)
         Me.UltraCheckEditor11.Name = "UltraCheckEditor11"
         Me.UltraCheckEditor11.Size = New System.Drawing.Size(350, 16)
@@ -966,9 +966,9 @@ Partial Friend Class Options
         '
         'UltraCheckEditor10
         '
-        Me.UltraCheckEditor10.Checked = Global.Valmelor.My.MySettings.Default.ViewsGraphHighlightLines
+        Me.UltraCheckEditor10.Checked = Global.Valmelor.Settings.Default.ViewsGraphHighlightLines
         Me.UltraCheckEditor10.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.UltraCheckEditor10.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.My.MySettings.Default, "ViewsGraphHighlightLines", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.UltraCheckEditor10.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.Settings.Default, "ViewsGraphHighlightLines", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.UltraCheckEditor10.Location = New System.Drawing.Point(20, 89)
         Me.UltraCheckEditor10.Name = "UltraCheckEditor10"
         Me.UltraCheckEditor10.Size = New System.Drawing.Size(227, 16)
@@ -977,8 +977,8 @@ Partial Friend Class Options
         '
         'UltraCheckEditor9
         '
-        Me.UltraCheckEditor9.Checked = Global.Valmelor.My.MySettings.Default.ViewsPrintCollapsedRows
-        Me.UltraCheckEditor9.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.My.MySettings.Default, "ViewsPrintCollapsedRows", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.UltraCheckEditor9.Checked = Global.Valmelor.Settings.Default.ViewsPrintCollapsedRows
+        Me.UltraCheckEditor9.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.Settings.Default, "ViewsPrintCollapsedRows", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.UltraCheckEditor9.Location = New System.Drawing.Point(20, 43)
         Me.UltraCheckEditor9.Name = "UltraCheckEditor9"
         Me.UltraCheckEditor9.Size = New System.Drawing.Size(400, 16)
@@ -1052,9 +1052,9 @@ Partial Friend Class Options
         '
         'UltraCheckEditor13
         '
-        Me.UltraCheckEditor13.Checked = Global.Valmelor.My.MySettings.Default.HelpTutorTips
+        Me.UltraCheckEditor13.Checked = Global.Valmelor.Settings.Default.HelpTutorTips
         Me.UltraCheckEditor13.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.UltraCheckEditor13.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.My.MySettings.Default, "HelpTutorTips", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.UltraCheckEditor13.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.Settings.Default, "HelpTutorTips", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.UltraCheckEditor13.Location = New System.Drawing.Point(17, 43)
         Me.UltraCheckEditor13.Name = "UltraCheckEditor13"
         Me.UltraCheckEditor13.Size = New System.Drawing.Size(350, 16)
@@ -1063,9 +1063,9 @@ Partial Friend Class Options
         '
         'UltraCheckEditor12
         '
-        Me.UltraCheckEditor12.Checked = Global.Valmelor.My.MySettings.Default.TipsDataTips
+        Me.UltraCheckEditor12.Checked = Global.Valmelor.Settings.Default.TipsDataTips
         Me.UltraCheckEditor12.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.UltraCheckEditor12.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.My.MySettings.Default, "TipsDataTips", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.UltraCheckEditor12.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.Settings.Default, "TipsDataTips", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.UltraCheckEditor12.Location = New System.Drawing.Point(17, 21)
         Me.UltraCheckEditor12.Name = "UltraCheckEditor12"
         Me.UltraCheckEditor12.Size = New System.Drawing.Size(350, 16)
@@ -1221,9 +1221,9 @@ Partial Friend Class Options
         '
         'UltraCheckEditor14
         '
-        Me.UltraCheckEditor14.Checked = Global.Valmelor.My.MySettings.Default.NumerologyUseMasterNumbers
+        Me.UltraCheckEditor14.Checked = Global.Valmelor.Settings.Default.NumerologyUseMasterNumbers
         Me.UltraCheckEditor14.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.UltraCheckEditor14.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.My.MySettings.Default, "NumerologyUseMasterNumbers", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.UltraCheckEditor14.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Global.Valmelor.Settings.Default, "NumerologyUseMasterNumbers", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.UltraCheckEditor14.Location = New System.Drawing.Point(20, 45)
         Me.UltraCheckEditor14.Name = "UltraCheckEditor14"
         Me.UltraCheckEditor14.Size = New System.Drawing.Size(350, 16)
@@ -1232,13 +1232,13 @@ Partial Friend Class Options
         '
         'UltraTextEditor1
         '
-        Me.UltraTextEditor1.DataBindings.Add(New System.Windows.Forms.Binding("Text", Global.Valmelor.My.MySettings.Default, "NumerologyMasterNumbers", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.UltraTextEditor1.DataBindings.Add(New System.Windows.Forms.Binding("Text", Global.Valmelor.Settings.Default, "NumerologyMasterNumbers", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.UltraTextEditor1.DisplayStyle = Infragistics.Win.EmbeddableElementDisplayStyle.Office2007
         Me.UltraTextEditor1.Location = New System.Drawing.Point(161, 18)
         Me.UltraTextEditor1.Name = "UltraTextEditor1"
         Me.UltraTextEditor1.Size = New System.Drawing.Size(170, 21)
         Me.UltraTextEditor1.TabIndex = 8
-        Me.UltraTextEditor1.Text = Global.Valmelor.My.MySettings.Default.NumerologyMasterNumbers
+        Me.UltraTextEditor1.Text = Global.Valmelor.Settings.Default.NumerologyMasterNumbers
         '
         'Label16
         '

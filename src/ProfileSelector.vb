@@ -160,7 +160,7 @@ Friend Class ProfileSelector
     ''' set last because it reuses the button image.
     ''' </summary>
     Private Sub SetProfileImage(ByVal aButton As DevComponents.DotNetBar.ButtonItem, ByVal aProfile As Bio.Profile, ByVal aImage As Image)
-        aImage.Save(Application.StartupPath + "\Graphics\Profiles\" + aProfile.ID.ToString + ".png", Imaging.ImageFormat.Png)
+        aImage.Save((Application.StartupPath + "\Graphics\Profiles\" + aProfile.ID.ToString + ".png").Replace("\", "/"), Imaging.ImageFormat.Png)
         If cached_profileimages.ContainsKey(aProfile.ID) Then
             cached_profileimages(aProfile.ID) = aImage
         Else
@@ -427,9 +427,9 @@ Friend Class ProfileSelector
                         ' The folder name lookup is retried once. If no ProfilesFolders row has
                         ' this ID, Rows(0) fails again and the exception leaves this method.
                         Try
-                            .Title = Functionality.DB.OleReturnQuery(v_dbCon, "SELECT [Name] FROM ProfilesFolders WHERE [ID]=" & p.Folder).Rows(0).Item(0)
+                            .Title = Functions.DB.OleReturnQuery(v_dbCon, "SELECT [Name] FROM ProfilesFolders WHERE [ID]=" & p.Folder).Rows(0).Item(0)
                         Catch
-                            .Title = Functionality.DB.OleReturnQuery(v_dbCon, "SELECT [Name] FROM ProfilesFolders WHERE [ID]=" & p.Folder).Rows(0).Item(0)
+                            .Title = Functions.DB.OleReturnQuery(v_dbCon, "SELECT [Name] FROM ProfilesFolders WHERE [ID]=" & p.Folder).Rows(0).Item(0)
                         End Try
                     End With
                     l.Add(item)
@@ -1018,7 +1018,7 @@ Friend Class ProfileSelector
                 bPMove.SubItems.RemoveAt(0)
             Next
         End If
-        Dim tbl As DataTable = Functionality.DB.OleReturnQuery(v_dbCon, "SELECT * FROM ProfilesFolders ORDER BY [Name] ASC")
+        Dim tbl As DataTable = Functions.DB.OleReturnQuery(v_dbCon, "SELECT * FROM ProfilesFolders ORDER BY [Name] ASC")
         Dim b As ButtonItem
         For Each dr As DataRow In tbl.Rows
             b = New ButtonItem

@@ -239,7 +239,7 @@ Partial Class fMain
     End Sub
 
     Private Sub mDI_PopupOpen(ByVal sender As Object, ByVal e As PopupOpenEventArgs) Handles mDI.PopupOpen
-        If _ActiveDocumentItem.Type = Documents.Item.DocumentItemType.Cycle Then
+        If _ActiveDocumentItem.Type = Valmelor.Documents.Item.DocumentItemType.Cycle Then
             ' Clear all first so that at most one rating is checked, and none is checked when no
             ' journal entry exists.
             br0.Checked = False
@@ -294,7 +294,7 @@ Partial Class fMain
         RemoveHandler DirectCast(ActiveDocument, DocumentTOs).ItemRightClick, AddressOf DocumentItemRightClickHandler
     End Sub
 
-    Private Sub fMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub fMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' The window location and state are saved only when this setting is on. They are read back
         ' at load.
@@ -305,7 +305,7 @@ Partial Class fMain
 
     End Sub
 
-    Private Sub fMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub fMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         fSplash.FinalizeLoad()
 
         _TitleStyle = rbDuration.TitleStyle

@@ -34,7 +34,7 @@ Partial Friend Class fMain
 
 #Region " Special Dates && Birthdays "
 
-    Friend WithEvents bSpecialDates, bBirthday As ButtonItem
+    Friend WithEvents bSpecialDates As ButtonItem
 
 #Region " Special Dates: Jump to a holiday "
 #Region "Code TEST"

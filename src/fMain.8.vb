@@ -333,7 +333,7 @@ Partial Class fMain
             Case Bio.DocType.Chart
                 tDisplayName = "Chart"
                 bvChart.Checked = True
-            Case Bio.DocType.Table
+            Case Bio.DocType.Grid
                 tDisplayName = "Table"
                 bvTable.Checked = True
             Case Bio.DocType.Calendar
@@ -351,7 +351,7 @@ Partial Class fMain
             Case Bio.DocType.Journal
                 tDisplayName = "Journal"
                 bvJournal.Checked = True
-            Case Bio.DocType.ThreatsAndOpportunities
+            Case Bio.DocType.ThreatsOpportunities
                 tDisplayName = "Threats & Opportunities"
                 bvTOs.Checked = True
         End Select
@@ -375,15 +375,15 @@ Partial Class fMain
         DoExit()
     End Sub
 
-    Private Sub fMain_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub fMain_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         HideTip()
     End Sub
 
-    Private Sub fMain_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub fMain_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
         HideTip()
     End Sub
 
-    Private Sub fMain_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub fMain_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         If WindowState = FormWindowState.Maximized Then
             ' The resize grip on the status bar is hidden when maximized, since the window can't
             ' be resized by dragging then.
@@ -404,7 +404,7 @@ Partial Class fMain
         End If
     End Sub
 
-    Private Sub fMain_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub fMain_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' Shown can fire more than once, and _shown limits this work to the first time. The update
         ' check runs only when the startup screen is skipped.
         If Not _shown Then

@@ -28,8 +28,7 @@ Partial Friend Class fSplash
         FormHeight = Me.Height
 
         Dim bmp As Bitmap
-        Dim hdcDesktop, x, y As Integer
-        Dim hdc As IntPtr
+        Dim x, y As Integer
         Dim area As Rectangle = Screen.PrimaryScreen.WorkingArea
 
         x = CInt((area.Width - Me.Width) / 2)
@@ -39,12 +38,7 @@ Partial Friend Class fSplash
         gDesktop = Graphics.FromImage(bmp)
         BufferBitmap = New Bitmap(FormWidth, FormHeight)
 
-        ' The desktop DC is released right after the copy.
-        hdcDesktop = Main.GetDC(New IntPtr(0))
-        hdc = gDesktop.GetHdc()
-        Main.BitBlt(New IntPtr(hdc.ToInt32()), 0, 0, FormWidth, FormHeight, New IntPtr(hdcDesktop), x, y, 13369376)
-        Main.ReleaseDC(IntPtr.Zero, hdcDesktop)
-        gDesktop.ReleaseHdc(hdc)
+        gDesktop.CopyFromScreen(x, y, 0, 0, New Size(FormWidth, FormHeight))
 
         Me.Size = New Size(FormWidth, FormHeight)
         Me.Location = New Point(x, y)

@@ -705,7 +705,7 @@ Partial Class fStartUp
         '
         Me.cbShow.BackColor = System.Drawing.Color.Transparent
         Me.cbShow.Checked = My.Settings.StartupShow
-        Me.cbShow.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "StartupShow", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.cbShow.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Settings.Default, "StartupShow", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.cbShow.Location = New System.Drawing.Point(6, 534)
         Me.cbShow.Name = "cbShow"
         Me.cbShow.Size = New System.Drawing.Size(231, 19)

@@ -24,7 +24,7 @@ Partial Friend Class fStartUp
     Private Sub fStartUp_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         lEncyclopedia.Visible = True
 
-        bOK.Image = Image.FromFile(Application.StartupPath & "\Graphics\Startup\icons\ok_off.png")
+        bOK.Image = Image.FromFile((Application.StartupPath & "\Graphics\Startup\icons\ok_off.png").Replace("\", "/"))
         picTip.Image = New Icon(Application.StartupPath & "\Graphics\Startup\icons\tip.ico", 128, 128).ToBitmap
 
         ' The cycle keys are resolved once here. The series order, the chart columns and the
@@ -202,7 +202,7 @@ Partial Friend Class fStartUp
         Dim aFootnote As String = ""
         Dim aImage As Image = vImageSets(My.Settings.UIDefaultImageSet).Image(CInt(CyclesData.Rows(e.DataRow)(e.DataColumn)), New System.Drawing.Size(48, 48))
 
-        ShowTip(aTitle, aText, aFootnote, aImage, , Me.Chart.PointToScreen(_p))
+        ShowTip(aTitle, aText, aFootnote, aImage, Nothing, Me.Chart.PointToScreen(_p))
     End Sub
 
     Private Sub CreateBGForm()
@@ -239,11 +239,11 @@ Partial Friend Class fStartUp
 
     Private Sub bOK_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bOK.MouseEnter
         ' The image is reloaded from disk on every hover.
-        bOK.Image = Image.FromFile(Application.StartupPath & "\Graphics\Startup\icons\ok_on.png")
+        bOK.Image = Image.FromFile((Application.StartupPath & "\Graphics\Startup\icons\ok_on.png").Replace("\", "/"))
     End Sub
 
     Private Sub bOK_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bOK.MouseLeave
-        bOK.Image = Image.FromFile(Application.StartupPath & "\Graphics\Startup\icons\ok_off.png")
+        bOK.Image = Image.FromFile((Application.StartupPath & "\Graphics\Startup\icons\ok_off.png").Replace("\", "/"))
     End Sub
 #End Region
 

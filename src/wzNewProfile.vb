@@ -13,7 +13,7 @@ Friend Class wzNewProfile
 
 
         Pages.Visible = False
-        Panel.BackgroundImage = Image.FromFile(Application.StartupPath & "\Graphics\UI\wzNewProfile_w.bmp")
+        Panel.BackgroundImage = Image.FromFile((Application.StartupPath & "\Graphics\UI\wzNewProfile_w.bmp").Replace("\", "/"))
         Tabs.SelectedTab = Tabs.Tabs(0)
         bBack.Visible = False
 
@@ -159,7 +159,7 @@ Friend Class wzNewProfile
         ' display completion page
         Pages.Visible = False
 
-        Panel.BackgroundImage = Image.FromFile(Application.StartupPath & "\Graphics\UI\wzNewProfile_f.bmp")
+        Panel.BackgroundImage = Image.FromFile((Application.StartupPath & "\Graphics\UI\wzNewProfile_f.bmp").Replace("\", "/"))
         Label1.Text = "Congratulations! You have successfully completed New Profile Wizard! The profiles you have just created are now ready to be used in the program!"
         bBack.Visible = False
     End Sub
@@ -221,7 +221,7 @@ Friend Class wzNewProfile
 
             Pages.Visible = False
 
-            Panel.BackgroundImage = Image.FromFile(Application.StartupPath & "\Graphics\UI\wzNewProfile_w.bmp")
+            Panel.BackgroundImage = Image.FromFile((Application.StartupPath & "\Graphics\UI\wzNewProfile_w.bmp").Replace("\", "/"))
 
             bBack.Visible = False
 

@@ -40,6 +40,21 @@ Module Core
         Return (JulianDay(aDate) - 2449128.59) Mod SynodicMonth(aDate)
     End Function
 
+    ''' <summary>
+    ''' The moon at aDate: its age within the synodic month, the phase of the eight equal parts that age
+    ''' falls in (MoonPhases ID 1 = New Moon ... 8), and the day of age as the image index (0 to 29).
+    ''' </summary>
+    Friend Function GetMoonInfo(ByVal aDate As Date) As MoonInfo
+        Dim vInfo As MoonInfo
+        Dim vAge As Double = MoonAge(aDate)
+        If vAge < 0 Then vAge += SynodicMonth(aDate)
+        vInfo.Age = TimeSpan.FromDays(vAge)
+        vInfo.CalculationDate = aDate
+        vInfo.ImageIndex = CInt(Math.Floor(vAge))
+        vInfo.Phase = vMoonPhases.GetByDBID(CInt(Math.Floor(vAge / SynodicMonth(aDate) * 8)) + 1)
+        Return vInfo
+    End Function
+
     Friend Function BuildData(ByVal BirthDate As Date, ByVal StartDate As Date, ByVal EndDate As Date, ByVal Cycles() As String, ByVal Periods() As Integer) As DataTable
         Dim i, j, k As Integer
         Dim Data As New DataTable("Data") 'an empty DataTable

@@ -24,6 +24,9 @@ Friend Class Cycle
     Private _dbbound As Boolean = False
 
     'constructors
+    Friend Sub New()
+    End Sub
+
     Friend Sub New(ByVal vPeriod As TimeSpan, ByVal vName As String, ByVal vType As CycleType, ByVal vid As Integer)
         _dbbound = False
         _period = vPeriod

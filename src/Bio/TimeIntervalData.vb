@@ -119,7 +119,7 @@ Class TimeIntervalData
     ''' CycleType. Example: 0.5 and -0.1 give 0.2. Dividing a Double by zero does not throw, so with
     ''' no matching cycle the result is NaN.
     ''' </summary>
-    Friend ReadOnly Property Average(ByVal CycleType As String) As Double
+    Default Friend ReadOnly Property Average(ByVal CycleType As String) As Double
         Get
             Dim vReturn As Double, vCount As Integer
             Dim i As Integer

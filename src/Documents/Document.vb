@@ -29,6 +29,8 @@ Friend MustInherit Class Document
     Friend Event ActiveItemChanged As ActiveItemChangedEventHandler
 
     Friend MustOverride Sub Save()
+    Public Overridable Sub Reset3DView()
+    End Sub
     Friend MustOverride Sub Copy()
     Friend MustOverride Function CanSave() As Boolean
     Friend MustOverride Function CanPrint() As Boolean

@@ -249,7 +249,7 @@ Friend Class DocumentCalendar
         For pi = 1 To Me.SharedInfo.Series.ProfilesCount
             ' The owner key "p" plus the profile key must match the ProfileIndex value written for
             ' each row. Rows whose key matches no owner would fall to the hidden unassigned owner.
-            UCI.Owners.Add("p" & CStr(Me.SharedInfo.Series.ProfilesKeys.Item(pi - 1)), vProfiles(Me.SharedInfo.Series.ProfilesKeys.Item(pi - 1)).FullName)
+            UCI.Owners.Add("p" & CStr(Me.SharedInfo.Series.ProfilesKeys(pi - 1)), vProfiles(Me.SharedInfo.Series.ProfilesKeys(pi - 1)).FullName)
         Next
     End Sub
     Friend Sub BindData()
@@ -311,7 +311,7 @@ Friend Class DocumentCalendar
                         Case Main.CalendarViewType.MonthView
                             ' Month cells are narrow, so only the first three characters of the
                             ' cycle name are used. Left returns the whole name if it is shorter.
-                            drow.Item(0) = CStr(Left(Me.SharedInfo.Series(c - 1).Cycle.Name, 3) & ": ") & _
+                            drow.Item(0) = CStr(Strings.Left(Me.SharedInfo.Series(c - 1).Cycle.Name, 3) & ": ") & _
                                 Math.Round(row.Item(j), offset)
                     End Select
 

@@ -63,7 +63,7 @@ Friend Class DocumentChart
     ''' Writes through the shared presentation so the change events apply the rotation, rather than
     ''' setting Transform3D directly.
     ''' </summary>
-    Public Sub Reset3DView()
+    Public Overrides Sub Reset3DView()
         SharedInfo.Presentation.ChartTransformY = vo_ViewGraphChartDefault3DYTransform
         SharedInfo.Presentation.ChartTransformZ = vo_ViewGraphChartDefault3DZTransform
     End Sub
@@ -541,7 +541,7 @@ Friend Class DocumentChart
 
     Private Sub Chart_DataItemOut(ByVal sender As Object, ByVal e As ChartDataEventArgs) Handles Chart.DataItemOut
         ' While a navigation dropdown is open the hover state is kept and playback stays paused.
-        If Not IsAnyNavUIDroppedDown() Then
+        If Not IsAnyNavUIDroppedDown Then
             _itementered = False
             _itemdata = Nothing
 
@@ -561,7 +561,7 @@ Friend Class DocumentChart
     Dim _p As Point
 
     Private Sub Chart_DataItemOver(ByVal sender As Object, ByVal e As ChartDataEventArgs) Handles Chart.DataItemOver
-        If Not IsAnyNavUIDroppedDown() Then
+        If Not IsAnyNavUIDroppedDown Then
             Dim nd As Double
 
             fMain.PausePlay()

@@ -117,7 +117,7 @@ Namespace Documents
         Me.Chart.Transform3D.ZRotation = Me.SharedInfo.Presentation.ChartTransformZ
     End Sub
 
-    Public Sub Reset3DView()
+    Public Overrides Sub Reset3DView()
         ' Reset goes through the shared presentation, so the change handlers rotate the chart.
         Me.SharedInfo.Presentation.ChartTransformY = vo_ViewGraphChartDefault3DYTransform
         Me.SharedInfo.Presentation.ChartTransformZ = vo_ViewGraphChartDefault3DZTransform
@@ -517,7 +517,7 @@ Namespace Documents
                 ' In the composite view, e.DataColumn is the date row in CyclesData, and e.DataRow
                 ' is the cycle within the hovered layer. The data column is LayerID * CyclesCount
                 ' + DataRow + 1, where the extra 1 skips the date column.
-                SetActiveItem(Me.SharedInfo.Data.CyclesData.Rows(e.DataColumn).Item(0), vProfiles.Item(Me.SharedInfo.Series.ProfilesKeys.Item(CInt(e.LayerID))).ID)
+                SetActiveItem(Me.SharedInfo.Data.CyclesData.Rows(e.DataColumn).Item(0), vProfiles.Item(Me.SharedInfo.Series.ProfilesKeys(CInt(e.LayerID))).ID)
                 If _tips Then
                     Dim VP_Y As Double
                     ' The last date has no following row to read. Its next-day value becomes -200,

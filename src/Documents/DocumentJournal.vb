@@ -29,7 +29,7 @@ Friend Class DocumentJournal
 
 #Region "Initialize and dispose"
 
-    Friend Sub New(ByVal aSharedInfo As Valmelor.SharedInfo)
+    Friend Sub New(ByVal aSharedInfo As Valmelor.Documents.SharedInfo)
         MyBase.New(aSharedInfo, False, False, False)
 
         'This call is required by the Windows Form Designer.
@@ -285,7 +285,7 @@ Friend Class DocumentJournal
         On Error Resume Next 'If dbCon is Nothing then default values will be ""
 
         For n As Integer = 0 To 0
-            iProfileIndex = SharedInfo.Series.ProfilesKeys.Item(n)
+            iProfileIndex = SharedInfo.Series.ProfilesKeys(n)
 
             ' Days counts whole days, so d runs from 0 to Days - 1. With EndDate 7 days after
             ' StartDate, rows are made for StartDate and the next six days, and EndDate gets none.
@@ -293,7 +293,7 @@ Friend Class DocumentJournal
                 dDate = StartDate.AddDays(d).Date
 
                 For c As Integer = 0 To SharedInfo.Series.CyclesCount - 1
-                    iCycleIndex = SharedInfo.Series.CyclesKeys.Item(c)
+                    iCycleIndex = SharedInfo.Series.CyclesKeys(c)
 
                     ' ValueReal (item 3) stays DBNull here. A real value appears only if a
                     ' matching Journal record is found below.

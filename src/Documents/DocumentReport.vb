@@ -174,7 +174,7 @@ Friend Class DocumentReport
             ' one profile; an empty series throws and ends up in the silent catch below.
             aZodiac = vProfiles(SharedInfo.Series.ProfilesKeys(0)).SunZodiacSign
             aImg = GetSunZodiacSignImage(aZodiac, 48)
-            aImg.Save(Application.StartupPath & "\Graphics\Web\zodiac\" & aZodiac.Name & ".gif", Drawing.Imaging.ImageFormat.Png)
+            aImg.Save((Application.StartupPath & "\Graphics\Web\zodiac\" & aZodiac.Name & ".gif").Replace("\", "/"), Drawing.Imaging.ImageFormat.Png)
 
             'Create data
             BuildXML()
@@ -230,7 +230,7 @@ Friend Class DocumentReport
 
             .WriteStartElement("Age")
             ' Age is written as a count of days.
-            .WriteString(CStr(SharedInfo.Series(0).Profile(DateInterval.Day)))
+            .WriteString(CStr(SharedInfo.Series(0).Profile.Age(DateInterval.Day)))
             .WriteEndElement()
 
 

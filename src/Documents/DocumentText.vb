@@ -221,7 +221,7 @@ Friend Class DocumentText
             .WriteStartElement("FirstName") : .WriteString(SharedInfo.Series(0).Profile.FirstName) : .WriteEndElement()
             .WriteStartElement("LastName") : .WriteString(SharedInfo.Series(0).Profile.LastName) : .WriteEndElement()
             .WriteStartElement("BirthDate") : .WriteString(Format(SharedInfo.Series(0).Profile.BirthDate, locFormatDate)) : .WriteEndElement()
-            .WriteStartElement("Age") : .WriteString(SharedInfo.Series(0).Profile(DateInterval.Day)) : .WriteEndElement()
+            .WriteStartElement("Age") : .WriteString(SharedInfo.Series(0).Profile.Age(DateInterval.Day)) : .WriteEndElement()
             .WriteStartElement("Gender") : .WriteString(SharedInfo.Series(0).Profile.Gender.ToString) : .WriteEndElement()
             .WriteStartElement("ZodiacSign") : .WriteString(SharedInfo.Series(0).Profile.SunZodiacSign.Name) : .WriteEndElement()
             .WriteEndElement()

@@ -434,6 +434,28 @@ Friend Module Days
 
     End Function
 
+    ''' <summary>
+    ''' Every date from aStart to aEnd, both included, on which a holiday chosen by aIndexes (positions in
+    ''' vHolidays) falls, in date order; the fields match as in GenerateCustomDaysDates.
+    ''' </summary>
+    Friend Function GenerateHolidaysDates(ByVal aStart As Date, ByVal aEnd As Date, ByVal aIndexes() As Integer) As HolidayInfo()
+        Dim vList As New List(Of HolidayInfo)
+        If aIndexes Is Nothing Then Return vList.ToArray
+        Dim vDate As Date = aStart
+        Do While vDate <= aEnd
+            For Each i As Integer In aIndexes
+                Dim h As Holiday = vHolidays(i)
+                If (h.Day = -1 OrElse h.Day = vDate.Day) AndAlso (h.Weekday = -1 OrElse h.Weekday = ConvertDayOfWeek(vDate.DayOfWeek)) _
+                    AndAlso (h.Week = -1 OrElse If(h.Week = 0, IsLastWeekDayInMonth(h.Weekday, vDate), h.Week = GetWeekDayNumberInMonth(vDate))) _
+                    AndAlso (h.Month = -1 OrElse h.Month = vDate.Month) AndAlso (h.Year = -1 OrElse h.Year = vDate.Year) Then
+                    vList.Add(New HolidayInfo(h, vDate))
+                End If
+            Next
+            vDate = vDate.AddDays(1)
+        Loop
+        Return vList.ToArray
+    End Function
+
     Friend Function GenerateAllDates(ByVal aStart As Date, ByVal aEnd As Date) As Date()
 
     End Function

@@ -1,0 +1,59 @@
+''' <summary>
+''' The window that hosts a dialog: the form sits inside at the given offset under a caption
+''' with its title, and the window closes when the form closes.
+''' </summary>
+Friend Class ContainerWindow
+    Inherits System.Windows.Forms.Form
+
+    Private _Form As Form
+
+    Friend Sub New()
+        Me.FormBorderStyle = FormBorderStyle.None
+        Me.StartPosition = FormStartPosition.CenterParent
+        Me.ShowInTaskbar = False
+        Me.BackColor = Color.FromArgb(64, 64, 64)
+        Me.ForeColor = Color.White
+    End Sub
+
+    ''' <summary>
+    ''' Puts aForm inside at aOffset; with StartPosition Manual, aOffset is also the window's location.
+    ''' </summary>
+    Friend Sub Prepare(ByVal aOffset As Point, ByVal aForm As Form)
+        _Form = aForm
+        Me.Text = aForm.Text
+        Me.Location = aOffset
+        aForm.TopLevel = False
+        aForm.FormBorderStyle = FormBorderStyle.None
+        aForm.Location = aOffset
+        Me.ClientSize = New Size(aForm.Width + 2 * aOffset.X, aForm.Height + aOffset.Y + aOffset.X)
+        Me.Controls.Add(aForm)
+        AddHandler aForm.FormClosed, AddressOf Form_FormClosed
+        aForm.Show()
+    End Sub
+
+    Private Sub Form_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs)
+        If Me.DialogResult = DialogResult.None Then Me.DialogResult = _Form.DialogResult
+        Me.Close()
+    End Sub
+
+    Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+        MyBase.OnPaint(e)
+        TextRenderer.DrawText(e.Graphics, Me.Text, Me.Font, New Point(6, 3), Me.ForeColor)
+    End Sub
+End Class
+
+''' <summary>
+''' The window that hosts a MessageBoxEx; the box writes its result and the "don't show again" state here.
+''' </summary>
+Friend Class MBContainerWindow
+    Inherits ContainerWindow
+
+    Friend DSA As Boolean
+
+    Friend Sub PrepareMessage(ByVal aCaption As String, ByVal aText As String, ByVal aButtons As MessageBoxButtons, ByVal aIcon As Main.MessageBoxExIcon, ByVal aDontShowAgainOption As Boolean)
+        Dim m As New MessageBoxEx
+        m.Prepare(aCaption, aText, CType(aButtons, Main.MessageBoxExButtons), aIcon, aDontShowAgainOption, Me)
+        Me.TopMost = True
+        Prepare(New Point(10, 20), m)
+    End Sub
+End Class
