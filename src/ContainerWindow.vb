@@ -25,15 +25,35 @@ Friend Class ContainerWindow
         aForm.TopLevel = False
         aForm.FormBorderStyle = FormBorderStyle.None
         aForm.Location = aOffset
-        Me.ClientSize = New Size(aForm.Width + 2 * aOffset.X, aForm.Height + aOffset.Y + aOffset.X)
         Me.Controls.Add(aForm)
         AddHandler aForm.FormClosed, AddressOf Form_FormClosed
-        aForm.Show()
+        AddHandler aForm.SizeChanged, AddressOf Form_SizeChanged
+        Form_SizeChanged(aForm, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' The hosted form is shown once this window exists, so that its Load runs before its Shown.
+    ''' </summary>
+    Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+        MyBase.OnLoad(e)
+        _Form.Show()
+    End Sub
+
+    Private Sub Form_SizeChanged(ByVal sender As Object, ByVal e As EventArgs)
+        Me.ClientSize = New Size(_Form.Right + _Form.Left, _Form.Bottom + _Form.Left)
     End Sub
 
     Private Sub Form_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs)
         If Me.DialogResult = DialogResult.None Then Me.DialogResult = _Form.DialogResult
         Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' A modal window disables the other open forms, the hosted one among them: it is enabled again.
+    ''' </summary>
+    Protected Overrides Sub OnShown(ByVal e As EventArgs)
+        _Form.Enabled = True
+        MyBase.OnShown(e)
     End Sub
 
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)

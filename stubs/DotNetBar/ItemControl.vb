@@ -15,7 +15,7 @@ Namespace DevComponents.DotNetBar
 
         Public Sub New()
             Items = New SubItemsCollection(Nothing, Me)
-            SetStyle(ControlStyles.OptimizedDoubleBuffer Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.UserPaint Or ControlStyles.ResizeRedraw, True)
+            SetStyle(ControlStyles.OptimizedDoubleBuffer Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.UserPaint Or ControlStyles.ResizeRedraw Or ControlStyles.SupportsTransparentBackColor, True)
         End Sub
 
         Public ReadOnly Property Items As SubItemsCollection
