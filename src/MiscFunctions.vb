@@ -742,7 +742,7 @@ Module MiscFunctions
             If uKVP.Value.BirthDate.Day = aDate.Day And uKVP.Value.BirthDate.Month = aDate.Month Then
                 uCounter += 1
                 ReDim Preserve uArray(uCounter)
-                uArray(uCounter) = uIteration
+                uArray(uCounter) = uKVP.Key
             End If
         Next
         Return uArray

@@ -43,6 +43,14 @@ Public Class CoreTests
     End Sub
 
     <Fact>
+    Public Sub HolidaysFallOnTheirDatesInARange()
+        Dim h() As Days.HolidayInfo = Days.GenerateHolidaysDates(New Date(2026, 11, 1), New Date(2026, 12, 31), Days.GetCultureHolidaysIndexes(Settings.Default.LocCulture))
+        Assert.Equal({"Thanksgiving", "Christmas Day"}, h.Select(Function(x) x.Holiday.Name))
+        Assert.Equal({New Date(2026, 11, 26), New Date(2026, 12, 25)}, h.Select(Function(x) x.StartDate))
+        Assert.Empty(Days.GenerateHolidaysDates(New Date(2026, 8, 1), New Date(2026, 8, 31), Days.GetCultureHolidaysIndexes(Settings.Default.LocCulture)))
+    End Sub
+
+    <Fact>
     Public Sub MoonAgeAndPhaseAtADate()
         ' The day of the reference new moon of MoonAge, 21 May 1993, and half a month later.
         Dim mNew As MoonInfo = Core.GetMoonInfo(New Date(1993, 5, 21))

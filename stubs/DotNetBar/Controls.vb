@@ -11,7 +11,7 @@ Namespace DevComponents.DotNetBar
     ''' <summary>A button; with sub-items it drops them down (on its arrow part when SplitButton).</summary>
     Public Class ButtonX
         Inherits Button
-        Private _checked As Boolean, _position As eImagePosition
+        Private _checked As Boolean, _position As eImagePosition, _menu As ContextMenuStrip
 
         Public Sub New()
             SubItems = New SubItemsCollection(Nothing, Nothing)
@@ -41,7 +41,7 @@ Namespace DevComponents.DotNetBar
 
         Protected Overrides Sub OnClick(ByVal e As EventArgs)
             If SubItems.Count > 0 AndAlso (Not SplitButton OrElse PointToClient(Cursor.Position).X >= Width - 14) Then
-                Menus.ShowList(SubItems, PointToScreen(New Point(0, Height)))
+                _menu = Menus.ShowList(_menu, SubItems, PointToScreen(New Point(0, Height)))
                 Return
             End If
             MyBase.OnClick(e)
@@ -81,8 +81,8 @@ Namespace DevComponents.DotNetBar
             End Set
         End Property
 
-        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
-            MyBase.OnPaint(e)
+        Protected Overrides Sub OnPaintBackground(ByVal e As PaintEventArgs)
+            MyBase.OnPaintBackground(e)
             Style.Paint(e.Graphics, ClientRectangle, Text, Font, ForeColor)
         End Sub
 
@@ -117,8 +117,8 @@ Namespace DevComponents.DotNetBar
             End Get
         End Property
 
-        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
-            MyBase.OnPaint(e)
+        Protected Overrides Sub OnPaintBackground(ByVal e As PaintEventArgs)
+            MyBase.OnPaintBackground(e)
             Dim t As New Rectangle(0, 0, Width, TitleH)
             Draw.Fill(e.Graphics, t, Draw.Face, Draw.Face2, 90)
             TitleStyle.Paint(e.Graphics, t, _title, Font, Draw.TextColor)
@@ -319,8 +319,8 @@ Namespace DevComponents.DotNetBar
             SetStyle(ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw, True)
         End Sub
 
-        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
-            MyBase.OnPaint(e)
+        Protected Overrides Sub OnPaintBackground(ByVal e As PaintEventArgs)
+            MyBase.OnPaintBackground(e)
             Style.Paint(e.Graphics, ClientRectangle, "", Font, ForeColor)
         End Sub
     End Class
@@ -366,20 +366,41 @@ Namespace DevComponents.DotNetBar.Controls
         End Sub
     End Class
 
-    ''' <summary>A panel with a caption (Text) on top of its ElementStyle background and borders.</summary>
+    ''' <summary>
+    ''' A panel with a caption (Text) over its ElementStyle background and borders. The controls
+    ''' added to it go to an inner panel below the caption, so their locations count from there.
+    ''' </summary>
     Public Class GroupPanel
         Inherits Panel
+        Private ReadOnly _body As New Panel With {.BackColor = Color.Transparent}
         Public ReadOnly Property Style As New ElementStyle
         Public Property CanvasColor As Color
         Public Property ColorSchemeStyle As eDotNetBarStyle
 
         Public Sub New()
             SetStyle(ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw Or ControlStyles.SupportsTransparentBackColor, True)
+            Controls.Add(_body)
         End Sub
+
+        Protected Overrides Function CreateControlsInstance() As Control.ControlCollection
+            Return New BodyControls(Me)
+        End Function
+
+        Private Class BodyControls
+            Inherits Control.ControlCollection
+            Private ReadOnly _g As GroupPanel
+            Friend Sub New(ByVal g As GroupPanel)
+                MyBase.New(g)
+                _g = g
+            End Sub
+            Public Overrides Sub Add(ByVal value As Control)
+                If _g._body Is Nothing OrElse value Is _g._body Then MyBase.Add(value) Else _g._body.Controls.Add(value)
+            End Sub
+        End Class
 
         Private ReadOnly Property TitleH As Integer
             Get
-                Return If(String.IsNullOrEmpty(Text), 0, Font.Height + 6)
+                Return If(String.IsNullOrEmpty(Text), 0, Font.Height + 4)
             End Get
         End Property
 
@@ -392,15 +413,13 @@ Namespace DevComponents.DotNetBar.Controls
             End Set
         End Property
 
-        Public Overrides ReadOnly Property DisplayRectangle As Rectangle
-            Get
-                Dim r As Rectangle = MyBase.DisplayRectangle
-                Return New Rectangle(r.X + 2, r.Y + TitleH, r.Width - 4, Math.Max(0, r.Height - TitleH - 2))
-            End Get
-        End Property
+        Protected Overrides Sub OnLayout(ByVal e As LayoutEventArgs)
+            MyBase.OnLayout(e)
+            If _body IsNot Nothing Then _body.SetBounds(2, TitleH + 1, Width - 4, Math.Max(0, Height - TitleH - 3))
+        End Sub
 
-        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
-            MyBase.OnPaint(e)
+        Protected Overrides Sub OnPaintBackground(ByVal e As PaintEventArgs)
+            MyBase.OnPaintBackground(e)
             Style.Paint(e.Graphics, ClientRectangle)
             If TitleH > 0 Then
                 TextRenderer.DrawText(e.Graphics, Draw.Plain(Text), Font, New Rectangle(4, 0, Width - 8, TitleH), If(Style.TextColor.IsEmpty, Draw.TextColor, Style.TextColor), _

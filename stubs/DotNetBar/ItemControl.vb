@@ -80,6 +80,9 @@ Namespace DevComponents.DotNetBar
             If _busy Then Return
             _busy = True
             Try
+                For Each c As Control In Controls
+                    If TypeOf c.Tag Is ComboBoxItem Then c.Visible = False
+                Next
                 ArrangeItems()
             Finally
                 _busy = False
@@ -271,17 +274,23 @@ Namespace DevComponents.DotNetBar
             b.Menu.Show(p)
         End Sub
 
-        Friend Shared Sub ShowList(ByVal items As IList(Of BaseItem), ByVal p As Point)
-            Dim m As New ContextMenuStrip
-            Fill(m.Items, items)
+        ''' <summary>Shows the items in the given menu (made when Nothing); returns the menu for reuse.</summary>
+        Friend Shared Function ShowList(ByVal m As ContextMenuStrip, ByVal items As IList(Of BaseItem), ByVal p As Point) As ContextMenuStrip
+            If m Is Nothing Then m = New ContextMenuStrip
+            Refill(m.Items, items)
             m.Show(p)
-        End Sub
+            Return m
+        End Function
 
-        Private Shared Sub Refill(ByVal col As ToolStripItemCollection, ByVal subs As IList(Of BaseItem))
+        Friend Shared Sub Clear(ByVal col As ToolStripItemCollection)
             Dim old As New List(Of ToolStripItem)
             For Each t As ToolStripItem In col : old.Add(t) : Next
             col.Clear()
             For Each t As ToolStripItem In old : t.Dispose() : Next
+        End Sub
+
+        Private Shared Sub Refill(ByVal col As ToolStripItemCollection, ByVal subs As IList(Of BaseItem))
+            Clear(col)
             Fill(col, subs)
         End Sub
 
@@ -556,6 +565,12 @@ Namespace DevComponents.DotNetBar
 
         Public Sub New()
             BackColor = Color.White
+            SetStyle(ControlStyles.Selectable, True)
+        End Sub
+
+        Protected Overrides Sub OnMouseWheel(ByVal e As MouseEventArgs)
+            MyBase.OnMouseWheel(e)
+            If AutoScroll Then AutoScrollPosition = New Point(0, Math.Max(0, -AutoScrollPosition.Y - e.Delta \ 4))
         End Sub
 
         ''' <summary>Scrolls the item into view.</summary>

@@ -118,7 +118,7 @@ Namespace DevComponents.DotNetBar
         End Sub
 
         Friend Overridable Sub Paint(ByVal g As Graphics, ByVal h As ItemControl)
-            TextRenderer.DrawText(g, Draw.Plain(Text), h.Font, Bounds, If(Enabled, h.ForeColor, SystemColors.GrayText), TextFormatFlags.VerticalCenter)
+            TextRenderer.DrawText(g, Draw.Plain(Text), h.Font, Bounds, If(Enabled, SystemColors.ControlText, SystemColors.GrayText), TextFormatFlags.VerticalCenter)
         End Sub
 
         Friend Overridable Function HitTest(ByVal p As Point) As BaseItem
@@ -335,7 +335,7 @@ Namespace DevComponents.DotNetBar
 
         Friend Overrides Sub Paint(ByVal g As Graphics, ByVal h As ItemControl)
             Dim r As Rectangle = Bounds, im As Image = CurrentImage(h), t As String = Caption(im)
-            Dim c As Color = If(Enabled, h.ForeColor, SystemColors.GrayText), ar As Rectangle = ExpandRect()
+            Dim c As Color = If(Enabled, SystemColors.ControlText, SystemColors.GrayText), ar As Rectangle = ExpandRect()
             Draw.ButtonFace(g, r, h.Hot Is Me AndAlso Enabled, h.Pressed Is Me, Checked OrElse AppButton)
             If HasArrow AndAlso Not AutoExpandOnClick AndAlso h.Hot Is Me Then
                 Using p As New Pen(Draw.HotEdge) : g.DrawRectangle(p, ar.X, ar.Y, ar.Width - 1, ar.Height - 1) : End Using
@@ -406,7 +406,7 @@ Namespace DevComponents.DotNetBar
                 Draw.Img(g, Image, r.X, r.Y + (r.Height - Image.Height) \ 2, Enabled)
                 r.X += Image.Width + 4 : r.Width -= Image.Width + 4
             End If
-            TextRenderer.DrawText(g, Draw.Plain(Text), If(Font, h.Font), r, If(ForeColor.IsEmpty, h.ForeColor, ForeColor), TextFormatFlags.VerticalCenter Or Draw.HAlign(TextAlignment))
+            TextRenderer.DrawText(g, Draw.Plain(Text), If(Font, h.Font), r, If(ForeColor.IsEmpty, SystemColors.ControlText, ForeColor), TextFormatFlags.VerticalCenter Or Draw.HAlign(TextAlignment))
         End Sub
     End Class
 
@@ -457,7 +457,7 @@ Namespace DevComponents.DotNetBar
     Public Class GalleryContainer
         Inherits ItemContainer
         Private ReadOnly _groups As New Dictionary(Of BaseItem, GalleryGroup)
-        Private _first As BaseItem
+        Private _first As BaseItem, _menu As ContextMenuStrip
 
         Public Event GalleryPopupClose As EventHandler
 
@@ -508,7 +508,7 @@ Namespace DevComponents.DotNetBar
             Using p As New Pen(Draw.Edge) : g.DrawRectangle(p, Bounds.X, Bounds.Y, Bounds.Width - 1, Bounds.Height - 1) : End Using
             Dim s As New Rectangle(Bounds.Right - 16, Bounds.Y, 16, Bounds.Height)
             Draw.ButtonFace(g, s, h.Hot Is Me, False, False)
-            Draw.Arrow(g, s.X + 8, s.Y + s.Height \ 2, h.ForeColor)
+            Draw.Arrow(g, s.X + 8, s.Y + s.Height \ 2, SystemColors.ControlText)
             For Each i As BaseItem In SubItems
                 If i.Visible AndAlso Not i.Bounds.IsEmpty Then i.Paint(g, h)
             Next
@@ -522,7 +522,15 @@ Namespace DevComponents.DotNetBar
         ''' <summary>Clicking the strip shows every item grouped, then the popup items.</summary>
         Friend Overrides Sub DoClick()
             If Not Enabled Then Return
-            Dim m As New ContextMenuStrip, orig As ItemControl = RootHost()
+            If _menu Is Nothing Then
+                _menu = New ContextMenuStrip
+                AddHandler _menu.Closed, Sub()
+                                             RaiseEvent GalleryPopupClose(Me, EventArgs.Empty)
+                                             Changed()
+                                         End Sub
+            End If
+            Dim m As ContextMenuStrip = _menu
+            Menus.Clear(m.Items)
             Dim order As New List(Of GalleryGroup)(GalleryGroups)
             order.Sort(Function(a, b) a.DisplayOrder.CompareTo(b.DisplayOrder))
             order.Insert(0, Nothing)
@@ -539,10 +547,6 @@ Namespace DevComponents.DotNetBar
             Next
             If PopupGalleryItems.Count > 0 Then m.Items.Add(New ToolStripSeparator)
             Menus.Fill(m.Items, PopupGalleryItems)
-            AddHandler m.Closed, Sub()
-                                     RaiseEvent GalleryPopupClose(Me, EventArgs.Empty)
-                                     If orig IsNot Nothing Then orig.Relayout()
-                                 End Sub
             m.Show(Host.PointToScreen(New Point(DisplayRectangle.Left, DisplayRectangle.Bottom)))
         End Sub
     End Class
@@ -551,6 +555,10 @@ Namespace DevComponents.DotNetBar
     Public Class ComboBoxItem
         Inherits BaseItem
         Friend ReadOnly Combo As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .Visible = False}
+
+        Public Sub New()
+            Combo.Tag = Me
+        End Sub
 
         Public Property ComboWidth As Integer = 64
         Public Property ItemHeight As Integer

@@ -83,11 +83,16 @@ Namespace DevComponents.DotNetBar
                 AddHandler p.DisplayTooltip, Sub() ShowFor(p, p.ComponentRectangle)
                 AddHandler p.HideTooltip, Sub() HideNow()
             ElseIf TypeOf component Is Control Then
-                Dim c As Control = DirectCast(component, Control)
-                AddHandler c.MouseHover, Sub() ShowFor(c, c.RectangleToScreen(c.ClientRectangle))
-                AddHandler c.MouseLeave, Sub() Leave(c)
-                AddHandler c.MouseDown, Sub() HideNow()
+                Hook(DirectCast(component, Control), DirectCast(component, Control))
             End If
+        End Sub
+
+        ''' <summary>The mouse resting on the control or on any control inside it shows the control's tooltip.</summary>
+        Private Sub Hook(ByVal target As Control, ByVal c As Control)
+            AddHandler c.MouseHover, Sub() ShowFor(target, target.RectangleToScreen(target.ClientRectangle))
+            AddHandler c.MouseLeave, Sub() Leave(target)
+            AddHandler c.MouseDown, Sub() HideNow()
+            For Each ch As Control In c.Controls : Hook(target, ch) : Next
         End Sub
 
         ''' <summary>Called by item hosts: the mouse entered the item; the tooltip follows after a short rest.</summary>
