@@ -25,6 +25,9 @@ Friend Class ContainerWindow
         aForm.TopLevel = False
         aForm.FormBorderStyle = FormBorderStyle.None
         aForm.Location = aOffset
+        ' The form keeps its own colours rather than taking this window's.
+        aForm.BackColor = aForm.BackColor
+        aForm.ForeColor = aForm.ForeColor
         Me.Controls.Add(aForm)
         AddHandler aForm.FormClosed, AddressOf Form_FormClosed
         AddHandler aForm.SizeChanged, AddressOf Form_SizeChanged
