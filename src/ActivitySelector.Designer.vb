@@ -83,7 +83,7 @@ Partial Class ActivitySelector
         Appearance2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(26, Byte), Integer), CType(CType(137, Byte), Integer))
         Me.SearchList.ButtonAppearance = Appearance2
         Me.SearchList.ButtonStyle = CType(4, Infragistics.Win.UIElementButtonStyle)
-        Me.SearchList.Location = New System.Drawing.Point(0, 0)
+        Me.SearchList.Location = New System.Drawing.Point(114, 3)
         Me.SearchList.Name = "SearchList"
         Me.SearchList.Size = New System.Drawing.Size(516, 20)
         Me.STip.SetSuperTooltip(Me.SearchList, New DevComponents.DotNetBar.SuperTooltipInfo("Search", "", "Type in a name or part of a name of the person you want to find, and hit Enter" & _
@@ -92,7 +92,6 @@ Partial Class ActivitySelector
         Me.SearchList.Text = "search..."
         Me.SearchList.UseFlatMode = Infragistics.Win.DefaultableBoolean.[True]
         Me.SearchList.UseOsThemes = Infragistics.Win.DefaultableBoolean.[False]
-        Me.SearchList.Visible = False
         '
         'bNewFolder
         '
@@ -100,7 +99,6 @@ Partial Class ActivitySelector
         Me.bNewFolder.Name = "bNewFolder"
         Me.STip.SetSuperTooltip(Me.bNewFolder, New DevComponents.DotNetBar.SuperTooltipInfo("New Folder", "", "Create a new folder to hold related activities.", CType(resources.GetObject("bNewFolder.SuperTooltip"), System.Drawing.Image), Nothing, CType(17, DevComponents.DotNetBar.eTooltipColor), True, False, New System.Drawing.Size(0, 0)))
         Me.bNewFolder.Text = "New Folder"
-        Me.bNewFolder.Visible = False
         '
         'bNewActivity
         '

@@ -360,9 +360,12 @@ Friend Class ActivitySelector
                     ' Single quotes are doubled for the SQL literal, e.g. O'Brien becomes
                     ' O''Brien.
                     Functions.DB.OleExecuteNoQuery(Main.v_dbCon, "UPDATE ActivitiesFolders SET [Name]='" & e.Label.Replace("'", "''") & "' WHERE [id]=" & e.Node.Tag)
+                    e.Node.Text = e.Label
                 End If
-                ' The count suffix removed in BeforeLabelEdit is added back from the database.
+                ' The count suffix removed in BeforeLabelEdit is added back from the database;
+                ' the edit is then cancelled so the bare label does not overwrite the text.
                 e.Node.Text &= " (" & Functions.DB.OleReturnQuery(Main.v_dbCon, "SELECT count(ID) FROM Activities WHERE Folder=" & e.Node.Tag).Rows(0)(0) & ")"
+                e.CancelEdit = True
             Else
                 If e.Label <> "" Then
                     Main.vActivities.GetByDBID(CType(e.Node.Tag, Long)).Name = e.Label
@@ -376,8 +379,10 @@ Friend Class ActivitySelector
             Else
                 Functions.DB.OleExecuteNoQuery(Main.v_dbCon, "INSERT INTO ActivitiesFolders (Name) Values('" & e.Label.Replace("'", "''") & "')")
                 e.Node.Tag = CType(Functions.DB.OleReturnQuery(Main.v_dbCon, "SELECT TOP 1 [ID] FROM ActivitiesFolders ORDER BY [ID] DESC").Rows(0)(0), Integer)
+                e.Node.Text = e.Label
             End If
             e.Node.Text &= " (0)"
+            e.CancelEdit = True
             ' Clears the creation flag so later edits are treated as renames.
             _CreatingFolder = False
         End If
@@ -505,7 +510,7 @@ Friend Class ActivitySelector
         Next
     End Sub
     ''' <summary>
-    ''' The node is removed before RemoveByDBID because RemoveActivityNode maps each node's database
+    ''' The node is removed before RemoveDB because RemoveActivityNode maps each node's database
     ''' ID back to a key through vActivities, so the activity must still be there.
     ''' </summary>
     Private Sub DeleteActivity(ByVal aKey As Integer)
@@ -514,11 +519,10 @@ Friend Class ActivitySelector
         'remove activities from open documents
         RemoveActivityFromDocuments(aKey, True)
         'remove activity from vArray
-        Main.vActivities.RemoveByDBID(aKey)
+        Main.vActivities.RemoveDB(aKey)
     End Sub
     Private Sub RemoveActivityFromDocuments(ByVal aKey As Integer, Optional ByVal aAlsoCommit As Boolean = True)
         Dim fMain As fMain = My.Forms.fMain
-        Dim profkey As Integer = CInt(Main.vProfiles(aKey).ID)
         'delete activities from open documents
         For Each item As DevComponents.DotNetBar.BaseItem In fMain.DockMan.Bars(0).Items
             If TypeOf item Is DevComponents.DotNetBar.DockContainerItem Then
@@ -526,9 +530,9 @@ Friend Class ActivitySelector
                 ' control is a Document.
                 With CType(CType(CType(item, DevComponents.DotNetBar.DockContainerItem).Control, System.Windows.Forms.Panel).Controls.Item(0), Documents.Document)
                     Dim thiskey As Integer = -1
-                    Dim ints() As Integer
+                    Dim ints(-1) As Integer
                     ' Rebuilds the document's key list without aKey. If aKey was its only key,
-                    ' ActivitiesKeys ends up Nothing.
+                    ' ActivitiesKeys ends up empty.
                     For s As Integer = 0 To UBound(.SharedInfo.ActivitiesKeys)
                         If .SharedInfo.ActivitiesKeys(s) <> aKey Then
                             thiskey += 1
@@ -567,24 +571,25 @@ Friend Class ActivitySelector
 
         'Get the target node from the mouse position where the drop occured
         Dim targetnode As TreeNode = treeview.SelectedNode
+        Dim dragged As Bio.Activity = Main.vActivities.GetByDBID(CType(draggednode.Tag, Long))
 
-        ' KeyState 8 is the Ctrl flag. The test is for exactly that value, so Ctrl held together
-        ' with any other key or mouse-button flag counts as a move.
-        If e.KeyState = 8 Then                                  'ctrl was pressed
-            Main.vActivities.AddDB(New Bio.Activity(Me.ActiveActivity.Name, Me.ActiveActivity.Description, Me.ActiveActivity.CycleRanges, True, 0, CType(targetnode.Tag, Long), False))
-
+        ' Ctrl alone copies; Ctrl held together with any other modifier key counts as a move.
+        ' The keyboard is read directly, as Mono's drag events carry no key state.
+        If Control.ModifierKeys = Keys.Control Then             'ctrl was pressed
+            Main.vActivities.AddDB(New Bio.Activity(dragged.Name, dragged.Description, dragged.CycleRanges, True, 0, CType(targetnode.Tag, Long), False))
+            dragged = Main.vActivities.Item(Main.vActivities.LastKey)
         Else                                                    'move
             'carry out the move in database (moving)
-            Main.vActivities.GetByDBID(CType(draggednode.Tag, Long)).Folder = CType(targetnode.Tag, Long)
+            dragged.Folder = CType(targetnode.Tag, Long)
             'remove the node from original position
             draggednode.Remove()
         End If
 
         'Reconstruct the notes under the new parent node
         Dim newnode As New TreeNode()
-        ' The replacement node keeps the dragged node's ID, text and images. For a copy, the
-        ' dragged node is also left where it was.
-        newnode.Tag = draggednode.Tag
+        ' The replacement node keeps the dragged node's text and images, and the ID of the moved
+        ' activity or of the new copy. For a copy, the dragged node is also left where it was.
+        newnode.Tag = dragged.ID
         newnode.Text = draggednode.Text 'get the new name
         newnode.ImageIndex = draggednode.ImageIndex
         newnode.SelectedImageIndex = draggednode.SelectedImageIndex

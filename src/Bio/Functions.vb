@@ -205,7 +205,7 @@ Namespace Bio
 			Me.Item(_counter).ID = ID
 			For a As Integer = 0 To vActivity.CycleRanges.Count - 1
 				Functions.DB.OleExecuteNoQuery(v_dbCon, "INSERT INTO ActivitiesRanges([Activity],[Cycle],[Min],[Max]) Values(" & ID & "," & vActivity.CycleRanges(a).Cycle.ID & "," & vActivity.CycleRanges(a).Range.LowerBound & "," & vActivity.CycleRanges(a).Range.UpperBound & ")")
-				Me.Item(Me.Count - 1).CycleRanges(a).ID = Functions.DB.OleReturnQuery(v_dbCon, "SELECT TOP 1 [ID] FROM ActivitiesRanges ORDER BY [ID] DESC").Rows(0).Item(0)
+				Me.Item(_counter).CycleRanges(a).ID = Functions.DB.OleReturnQuery(v_dbCon, "SELECT TOP 1 [ID] FROM ActivitiesRanges ORDER BY [ID] DESC").Rows(0).Item(0)
 			Next
 			' Only AddDB raises ActivitiesChanged. Bulk removals clear _notify and restore it
 			' afterwards.
