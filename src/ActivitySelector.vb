@@ -573,9 +573,10 @@ Friend Class ActivitySelector
         Dim targetnode As TreeNode = treeview.SelectedNode
         Dim dragged As Bio.Activity = Main.vActivities.GetByDBID(CType(draggednode.Tag, Long))
 
-        ' Ctrl alone copies; Ctrl held together with any other modifier key counts as a move.
-        ' The keyboard is read directly, as Mono's drag events carry no key state.
-        If Control.ModifierKeys = Keys.Control Then             'ctrl was pressed
+        ' KeyState 8 is the Ctrl flag. The test is for exactly that value, so Ctrl held together
+        ' with any other key or mouse-button flag counts as a move. Mono's drag events carry no
+        ' key state, so the keyboard is read as well.
+        If e.KeyState = 8 OrElse Control.ModifierKeys = Keys.Control Then 'ctrl was pressed
             Main.vActivities.AddDB(New Bio.Activity(dragged.Name, dragged.Description, dragged.CycleRanges, True, 0, CType(targetnode.Tag, Long), False))
             dragged = Main.vActivities.Item(Main.vActivities.LastKey)
         Else                                                    'move

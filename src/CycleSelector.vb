@@ -253,7 +253,8 @@ Friend Class CycleSelector
     End Property
 
     Private Sub list_AfterLabelEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LabelEditEventArgs) Handles list.AfterLabelEdit
-        Main.vCycles(list.Items(e.Item).Tag).Name = e.Label
+        ' A cancelled or emptied edit keeps the stored name.
+        If e.Label <> "" Then Main.vCycles(list.Items(e.Item).Tag).Name = e.Label
         RaiseEvent SelectedCyclesChanged(SelectedCycles)
     End Sub
 
