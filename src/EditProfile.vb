@@ -34,7 +34,7 @@ Friend Class EditProfile
                 BD.DateTime = .BirthDate
                 SelectFolderByID(.Folder)
 
-                LoadPicture(ProfileKey)
+                LoadPicture(.ID)
 
                 Text = "Edit Profile #" & .ID
             End With
@@ -84,9 +84,9 @@ Friend Class EditProfile
             Dim p As New Profile(BD.DateTime, cGender.SelectedIndex + 1, tFirstName.Text & " " & tLastName.Text, tDescription.Text, 0, folder, If(vo_AlerterEnabled = True AndAlso cbAlerts.Checked = True, True, False))
             vProfiles.AddDB(p)
 
-            ' Must follow AddDB, since LastKey gives the new profile's key, which names its
+            ' Must follow AddDB, which gives the new profile the database ID that names its
             ' picture file.
-            SavePicture(vProfiles.LastKey)
+            SavePicture(p.ID)
         Else
             With vProfiles(_PI)
                 .FirstName = tFirstName.Text
@@ -100,10 +100,11 @@ Friend Class EditProfile
                 .Folder = folder
             End With
 
-            SavePicture(_PI)
+            SavePicture(vProfiles(_PI).ID)
         End If
 
         With fMain.cProfileSelector
+            .CacheProfileImages()
             .OrganizeProfiles()
             .CheckProfiles(fMain.ActiveDocument.SharedInfo.Series.ProfilesKeys)
         End With
@@ -129,8 +130,8 @@ Friend Class EditProfile
     Private _cofd As New Vista.OpenFileDialog
     Private _img As Image
     Private Sub LoadPicture(ByVal aKey As Integer)
-        ' The picture file is named by profile key, the same path SavePicture writes to. An
-        ' unreadable file keeps the default image.
+        ' The picture file is named by the profile's database ID, the same path SavePicture and
+        ' the Profiles panel use. An unreadable file keeps the default image.
         Dim ff As String = Application.StartupPath & "\Graphics\Profiles\" & aKey & ".png"
 
         If My.Computer.FileSystem.FileExists(ff) Then
@@ -147,13 +148,14 @@ Friend Class EditProfile
     End Sub
 
     Private Sub SavePicture(ByVal aKey As Integer)
-        ' Only a picture chosen in this dialog is written; with _img empty any existing file is
-        ' left as it is.
+        ' Only a picture chosen in this dialog is written; a picture removed in it is deleted.
         If _img Is Nothing = False Then
             Try
                 _img.Save((Application.StartupPath & "\Graphics\Profiles\" & aKey & ".png").Replace("\", "/"), Imaging.ImageFormat.Png)
             Catch
             End Try
+        ElseIf _delpic AndAlso My.Computer.FileSystem.FileExists(Application.StartupPath & "\Graphics\Profiles\" & aKey & ".png") Then
+            My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\Graphics\Profiles\" & aKey & ".png")
         End If
     End Sub
 
@@ -166,7 +168,9 @@ Friend Class EditProfile
         End If
     End Sub
 
+    Private _delpic As Boolean
     Private Sub DeletePicture()
+        _delpic = True
         _img = Nothing
         bPicture.Image = My.Resources.CommonIcons.nophoto3
     End Sub

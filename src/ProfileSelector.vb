@@ -42,7 +42,7 @@ Friend Class ProfileSelector
     ''' key. CInt throws on a file name that is not a number. The cache is cleared first, so files
     ''' removed from disk drop out.
     ''' </summary>
-    Private Sub CacheProfileImages()
+    Friend Sub CacheProfileImages()
         With cached_profileimages
             .Clear()
             Dim myFiles As ReadOnlyCollection(Of String)
@@ -85,11 +85,7 @@ Friend Class ProfileSelector
             ' An empty selection is never returned as an empty array. The caller gets a
             ' one-element array holding 0.
             If _selectedprofileskeys.Count > 0 Then
-                ReDim SelectedProfilesKeys(_selectedprofileskeys.Count - 1)
-                For i As Integer = 0 To _selectedprofileskeys.Count - 1
-                    SelectedProfilesKeys(i) = _selectedprofileskeys(i)
-                Next i
-                Return SelectedProfilesKeys
+                Return _selectedprofileskeys.ToArray()
             Else
                 Dim d(0) As Integer
                 d(0) = 0
@@ -854,8 +850,7 @@ Friend Class ProfileSelector
                             End If
                         Next j
                         If ns.Count = 0 Then 'This was the only profile in the serie...
-                            Dim key As Integer = vProfiles.GetDefaultKeyOtherThan(aKey)
-                            ns.Add(vProfiles.Item(key).ID)
+                            ns.Add(vProfiles.GetDefaultKeyOtherThan(aKey))
                         End If
                         ' The cycles and date ranges are captured in step, so ncy(k) and ndr(k)
                         ' stay paired.
@@ -1067,6 +1062,7 @@ Friend Class ProfileSelector
         ' Only folder grouping shows the folder, so the panel is rebuilt only in that mode.
         If bGroupFolder.Checked = True Then
             OrganizeProfiles()
+            SetSelectedProfiles()
             IP.EnsureVisible(_activeprofilebutton)
             IP.Refresh()
         End If

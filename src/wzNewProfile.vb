@@ -149,9 +149,9 @@ Friend Class wzNewProfile
     Private Function GetFinalName(ByVal aName As String) As String
         ' calculate final name to create profile later on
         If InStr(aName, " ") < 1 Then
-            Return Replace(aName & " Johnson", "'", "''")
+            Return aName & " Johnson"
         Else
-            Return Replace(aName, "'", "''")
+            Return aName
         End If
     End Function
 
