@@ -89,8 +89,9 @@ Namespace DevComponents.DotNetBar
             End Get
         End Property
 
+        ''' <summary>Shows the item as the current one of its control (drawn hot); the keyboard focus stays where it is.</summary>
         Public Sub Focus()
-            If Host IsNot Nothing Then Host.Focus()
+            If Host IsNot Nothing Then Host.Hot = Me : Host.Invalidate()
         End Sub
 
         ''' <summary>The control that lays out this item's tree (the owner of the top item).</summary>
