@@ -425,7 +425,7 @@ Partial Friend Class fMain
     Private Sub DoPrintPrview()
         With CObj(ActiveDocument)
             Select Case CType(.DocType, DocType)
-                Case DocType.Chart, DocType.Graph
+                Case DocType.Chart
                     .PrintPreview()
                 Case Else
                     PrintPreview.Document = .PrintDocument
@@ -441,7 +441,7 @@ Partial Friend Class fMain
     Private Sub DoPrint()
         With CObj(ActiveDocument)
             Select Case CType(.DocType, DocType)
-                Case DocType.Chart, DocType.Graph
+                Case DocType.Chart
                     .Print()
                 Case Else
                     Dim aPD As New System.Drawing.Printing.PrintDocument

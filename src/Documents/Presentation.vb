@@ -114,7 +114,7 @@ Friend Class Presentation
             RaiseEvent ValuePresentationChanged()
         End Set
     End Property
-    Private _valuepresentation As ValuePresentationType
+    Private _valuepresentation As ValuePresentationType = ValuePresentationType.TextAndImage
     Friend Property ImageIndex() As Integer
         Get
             Return _imageindex
@@ -140,7 +140,7 @@ Friend Class Presentation
             RaiseEvent ValuePresentationChanged()
         End Set
     End Property
-    Private _imagesize As New Size
+    Private _imagesize As New Size(32, 32)
     Friend Property MoonData() As Boolean
         Get
             Return _moondata

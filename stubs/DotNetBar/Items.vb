@@ -491,6 +491,7 @@ Namespace DevComponents.DotNetBar
             For Each i As BaseItem In SubItems
                 If Not i.Visible Then Continue For
                 Dim s As Size = i.Measure(h, area.Size)
+                s.Height = Math.Min(s.Height, area.Height)
                 If x + s.Width > area.Right AndAlso x > area.X Then x = area.X : y += line : line = 0
                 vis.Add(i) : pos.Add(New Rectangle(x, y, s.Width, s.Height))
                 x += s.Width : line = Math.Max(line, s.Height)

@@ -162,6 +162,8 @@ Namespace DevComponents.DotNetBar
             Dim s As Size = Render(Nothing)
             s = New Size(Math.Max(s.Width, MinimumSize.Width), Math.Max(s.Height, MinimumSize.Height))
             Dim wa As Rectangle = Screen.FromPoint(New Point(x, y)).WorkingArea
+            ' Never under the pointer: the tip would take the mouse from the control it describes.
+            If New Rectangle(x, y, s.Width, s.Height).Contains(Cursor.Position) Then y = Cursor.Position.Y + 20
             If keepOnScreen Then
                 x = Math.Max(wa.Left, Math.Min(x, wa.Right - s.Width))
                 If y + s.Height > wa.Bottom Then y = Math.Max(wa.Top, y - s.Height - 24)

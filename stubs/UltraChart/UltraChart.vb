@@ -455,7 +455,7 @@ Namespace Infragistics.Win.UltraWinChart
                 g.DrawPolygon(pn, {Scr(-1, -1, 1), Scr(1, -1, 1), Scr(1, 1, 1), Scr(-1, 1, 1)})
                 g.DrawPolygon(pn, {Scr(-1, -1, -1), Scr(-1, -1, 1), Scr(-1, 1, 1), Scr(-1, 1, -1)})
             End Using
-            Dim st = If(az.TickmarkInterval > 0, az.TickmarkInterval, NiceStep(hi - lo, 8))
+            Dim st = If(az.TickmarkInterval > 0, az.TickmarkInterval, NiceStep(hi - lo, r.Height / 60))
             For i = CInt(Math.Ceiling(lo / st - 0.000001)) To CInt(Math.Floor(hi / st + 0.000001))
                 Dim v = VC(i * st), c = Scr(-1, v, -1)
                 If az.MajorGridLines.Visible Then GridLine(g, az.MajorGridLines, Scr(-1, v, 1), Scr(1, v, 1)) : GridLine(g, az.MajorGridLines, c, Scr(-1, v, 1))
