@@ -328,7 +328,7 @@ Module MiscFunctions
         If _tip Is Nothing = False Then
             With _tip
                 .Visible = False
-                .Hide()
+                .Dispose()
             End With
             ' Clearing the field makes later calls no-ops until a new tip is shown.
             _tip = Nothing
