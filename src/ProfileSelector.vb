@@ -85,11 +85,7 @@ Friend Class ProfileSelector
             ' An empty selection is never returned as an empty array. The caller gets a
             ' one-element array holding 0.
             If _selectedprofileskeys.Count > 0 Then
-                ReDim SelectedProfilesKeys(_selectedprofileskeys.Count - 1)
-                For i As Integer = 0 To _selectedprofileskeys.Count - 1
-                    SelectedProfilesKeys(i) = _selectedprofileskeys(i)
-                Next i
-                Return SelectedProfilesKeys
+                Return _selectedprofileskeys.ToArray()
             Else
                 Dim d(0) As Integer
                 d(0) = 0

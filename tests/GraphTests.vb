@@ -88,45 +88,41 @@ Public Class GraphTests
     End Function
 
     <Fact>
-    Public Sub CurvesDrawOneLinePerProfileAndCycleInTheirColours()
-        Dim other As New Profile(New Date(1990, 3, 4), Gender.Female, "Graph Test", 990001, 1)
-        vProfiles.Add(other)
+    Public Sub SeveralProfilesDrawOneLinePerProfileAndCycleInTheirColours()
+        Dim d = Graph(), si = d.SharedInfo, keys = si.Series.ProfilesKeys, legend = si.Presentation.Legend
+        vProfiles.Add(New Profile(New Date(1990, 3, 4), Gender.Female, "Graph Test", 990001, 1))
         Try
-            Dim s As New Series, r As New DateRange(New Date(2020, 1, 1), New Date(2020, 1, 31))
-            For Each p In {vProfiles.GetByDBID(Settings.Default.MainProfileID), other}
-                For Each c In {0, 5}
-                    s.Add(New Serie(p, vCycles(c), r))
-                Next
-            Next
-            Dim si As New SharedInfo("t", s, TimeSpan.FromDays(1), DocType.Graph)
+            Main.cProfileSelector.CheckProfiles({keys(0), vProfiles.LastKey})
+            [Call](Main, "SelectedProfilesChangedHandler", Main.cProfileSelector.SelectedProfilesKeys)
             si.Presentation.Legend = True
-            Using d As New DocumentGraph(si)
-                Dim cd = si.Data.CyclesData, ds = CType(Field(d, "_ds"), DataTable), cc = d.Chart.CompositeChart
-                Assert.Equal(ChartType.CompositeChart, d.Chart.ChartType)
-                Assert.Equal(Format(cd.Rows(3)(0), vo_DateFormatGraph) & "  ", ds.Rows(3)(0))
-                Assert.Equal(cd.Rows(3)(4), ds.Rows(3)(4))
-                Assert.Equal(2, cc.ChartLayers.Count)
-                For i = 0 To 1
-                    Assert.Equal({cd.Columns(i * 2 + 1).ColumnName, cd.Columns(i * 2 + 2).ColumnName}, cc.ChartLayers(i).Series.Select(Function(x) x.Label))
-                    Assert.Same(cc.ChartAreas(0).Axes(0), cc.ChartLayers(i).AxisX)
-                    Assert.Same(cc.ChartAreas(0).Axes(1), cc.ChartLayers(i).AxisY)
-                Next
-                Assert.Equal(cc.ChartLayers, cc.Legends(0).ChartLayers)
-                ' Each cycle's colour is drawn.
-                d.Chart.Size = New Size(600, 300)
-                Using m As New IO.MemoryStream
-                    d.Chart.SaveTo(m, ImageFormat.Png)
-                    Dim b As New Bitmap(m), seen As New HashSet(Of Integer)
-                    For x = 0 To b.Width - 1 Step 2
-                        For y = 0 To b.Height - 1
-                            seen.Add(b.GetPixel(x, y).ToArgb())
-                        Next
+            Dim cd = si.Data.CyclesData, n = si.Series.CyclesCount, ds = CType(Field(d, "_ds"), DataTable), cc = d.Chart.CompositeChart
+            Assert.Equal(ChartType.CompositeChart, d.Chart.ChartType)
+            Assert.Equal(Format(cd.Rows(3)(0), vo_DateFormatGraph) & "  ", ds.Rows(3)(0))
+            Assert.Equal(cd.Rows(3)(2 * n), ds.Rows(3)(2 * n))
+            Assert.Equal(2, cc.ChartLayers.Count)
+            For i = 0 To 1
+                Assert.Equal(Enumerable.Range(i * n + 1, n).Select(Function(c) cd.Columns(c).ColumnName), cc.ChartLayers(i).Series.Select(Function(x) x.Label))
+                Assert.Same(cc.ChartAreas(0).Axes(0), cc.ChartLayers(i).AxisX)
+                Assert.Same(cc.ChartAreas(0).Axes(1), cc.ChartLayers(i).AxisY)
+            Next
+            Assert.Equal(cc.ChartLayers, cc.Legends(0).ChartLayers)
+            ' Each cycle's colour is drawn.
+            Using m As New IO.MemoryStream
+                d.Chart.SaveTo(m, ImageFormat.Png)
+                Dim b As New Bitmap(m), seen As New HashSet(Of Integer)
+                For x = 0 To b.Width - 1 Step 2
+                    For y = 0 To b.Height - 1
+                        seen.Add(b.GetPixel(x, y).ToArgb())
                     Next
-                    Assert.True(seen.Contains(vCycles(0).Color.ToArgb()) AndAlso seen.Contains(vCycles(5).Color.ToArgb()))
-                End Using
-                d.RemoveHandlers()
+                Next
+                For j = 0 To n - 1
+                    Assert.Contains(si.Series.Item(j).Cycle.Color.ToArgb(), seen)
+                Next
             End Using
         Finally
+            si.Presentation.Legend = legend
+            Main.cProfileSelector.CheckProfiles(keys)
+            [Call](Main, "SelectedProfilesChangedHandler", keys)
             vProfiles.Remove(vProfiles.GetKeyByDBID(990001))
         End Try
     End Sub
