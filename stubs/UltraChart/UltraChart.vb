@@ -64,6 +64,8 @@ Namespace Infragistics.Win.UltraWinChart
         Private _hits As New List(Of Hit)
         Private _hover As ChartDataEventArgs
         Private _hl As Boolean
+        ' Where the mouse last left: a window opened under a still pointer (a popup menu) brings no new hover.
+        Private _out As New Point(-1, -1)
         ' Mapping of the last 2D plot, used by the annotations.
         Private _pr As Rectangle, _lo, _hi As Double, _nm, _x0, _xu As Single
         Private _anchors As New Dictionary(Of String, PointF)
@@ -117,6 +119,8 @@ Namespace Infragistics.Win.UltraWinChart
 
         Protected Overrides Sub OnMouseMove(e As MouseEventArgs)
             MyBase.OnMouseMove(e)
+            If e.Location = _out Then Return
+            _out = New Point(-1, -1)
             Dim best As Hit = Nothing, bd = Single.MaxValue
             For Each h In _hits
                 If Not h.Bounds.Contains(e.Location) Then Continue For
@@ -128,6 +132,7 @@ Namespace Infragistics.Win.UltraWinChart
 
         Protected Overrides Sub OnMouseLeave(e As EventArgs)
             MyBase.OnMouseLeave(e)
+            _out = PointToClient(Cursor.Position)
             SetHover(Nothing)
         End Sub
 
