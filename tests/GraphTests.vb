@@ -20,19 +20,19 @@ Public Class GraphTests
     End Property
 
     Private Shared Function [Call](o As Object, name As String, ParamArray args As Object()) As Object
-        Dim t As Type = If(TypeOf o Is Type, CType(o, Type), o.GetType())
+        Dim t As Type = o.GetType()
         While t.GetMethod(name, Flags) Is Nothing
             t = t.BaseType
         End While
-        Return t.GetMethod(name, Flags).Invoke(If(TypeOf o Is Type, Nothing, o), args)
+        Return t.GetMethod(name, Flags).Invoke(o, args)
     End Function
 
     Private Shared Function Field(o As Object, name As String) As Object
-        Dim t As Type = If(TypeOf o Is Type, CType(o, Type), o.GetType())
+        Dim t As Type = o.GetType()
         While t.GetField(name, Flags) Is Nothing
             t = t.BaseType
         End While
-        Return t.GetField(name, Flags).GetValue(If(TypeOf o Is Type, Nothing, o))
+        Return t.GetField(name, Flags).GetValue(o)
     End Function
 
     ''' <summary>Clicks a main-window button through its own handler.</summary>
@@ -46,7 +46,7 @@ Public Class GraphTests
         Return CType(Main.ActiveDocument, DocumentGraph)
     End Function
 
-    ''' <summary>Runs a modal step while a timer hands each new window to close, then closes what is left.</summary>
+    ''' <summary>Runs a modal step while a timer hands each new window to close; disposes them after.</summary>
     Private Shared Sub WithDialogs(close As Action(Of Form), run As Action)
         Dim before As New List(Of Form)(Application.OpenForms.Cast(Of Form)), handed As New List(Of Form)
         Using t As New Timer With {.Interval = 300}
@@ -259,12 +259,15 @@ Public Class GraphTests
     <Fact>
     Public Sub PrintAndPreviewReachTheGraphsPrintDocument()
         Dim d = Graph(), shown As New List(Of String)
-        WithDialogs(Sub(f)
-                        shown.Add(f.Text)
-                        f.Close()
-                    End Sub, Sub() [Call](Main, "DoPrintPrview"))
+        Dim close As Action(Of Form) = Sub(f)
+                                           shown.Add(f.Text)
+                                           f.Close()
+                                       End Sub
+        WithDialogs(close, Sub() [Call](Main, "DoPrintPrview"))
         Assert.Same(d.Chart.PrintDocument, Main.PrintPreview.Document)
         Assert.Contains("Biorhythms Graph for " & d.SharedInfo.Series.Item(0).Profile.FullName, shown)
+        WithDialogs(close, Sub() [Call](Main, "DoPrint"))
+        Assert.Contains("Print", shown)
         ' The page is drawn onto a bitmap, as a printer would get it.
         Using b As New Bitmap(1100, 850), g = Graphics.FromImage(b)
             g.Clear(Color.White)
