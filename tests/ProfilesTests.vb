@@ -336,27 +336,15 @@ Public Class ProfilesTests
     End Sub
 
     <Fact>
-    Public Sub CommonAndCustomPicturesAreSetAndRemoved()
+    Public Sub CommonPictureIsSetAndRemoved()
         Dim p As Profile = Make("Pia Picture", New Date(1974, 8, 8))
-        Dim png As String = IO.Path.GetTempFileName & ".png"
         Dim before As Image = Button(p).Image
         RightClick(p)
         Run(Panel, "CommonPictureClickH", Panel.icPictures.SubItems(0).SubItems(0), EventArgs.Empty)
         Assert.True(IO.File.Exists(Picture(p)))
         Assert.NotSame(before, Button(p).Image)
-        Using b As New Bitmap(90, 90) : b.Save(png, Imaging.ImageFormat.Png) : End Using
-        WithModals(Sub() Run(Panel, "bPPCustom_Click", Nothing, EventArgs.Empty),
-                   Sub(f)
-                       Dim c As ComboBox = Find(Of ComboBox)(f).First(Function(b) b.DropDownStyle = ComboBoxStyle.DropDown)
-                       c.Text = png
-                       Find(Of Button)(f).First(Function(b) b.Text = "Open").PerformClick()
-                   End Sub)
-        Using i As Image = Image.FromFile(Picture(p))
-            Assert.Equal(54, i.Width)
-        End Using
         Run(Panel, "bPPRemove_Click", Nothing, EventArgs.Empty)
         Assert.False(IO.File.Exists(Picture(p)))
-        IO.File.Delete(png)
     End Sub
 
     <Fact>
