@@ -372,7 +372,7 @@
         'DDTISelector
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Inherit
         Me.BackColor = System.Drawing.Color.Transparent
         Me.Controls.Add(Me.Num)
         Me.Controls.Add(Me.Slider)

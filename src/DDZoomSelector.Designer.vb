@@ -248,7 +248,7 @@ Partial Class DDZoomSelector
         'DDZoomSelector
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Inherit
         Me.BackColor = System.Drawing.Color.Transparent
         Me.Controls.Add(Me.ute)
         Me.Controls.Add(Me.RibbonBar1)

@@ -32,9 +32,9 @@ Friend Class EndDateSmallerThanStartDate
     ''' Call after setting StartDate and EndDate, before showing.
     ''' </summary>
     Friend Sub Prepare()
-        ' Positive when the end precedes the start: an end three days before the start gives
-        ' 3.00:00:00, and StartDate minus that equals EndDate.
-        Dim td As TimeSpan = _StartDate - EndDate
+        ' The start moves back so that the range keeps its length and ends at EndDate: an end three
+        ' days before the start of a 30-day range gives 33.00:00:00.
+        Dim td As TimeSpan = _StartDate - EndDate + fMain.ActiveDocument.SharedInfo.DateRange.Length
         oO1.Text = "Move Start Date back by " & td.ToString & ", and set it to " & Format(_StartDate - td, My.Settings.LocFormatDateTimeShort)
     End Sub
 

@@ -225,6 +225,7 @@ Partial Friend Class fMain
         ' Commit runs once, after both ends have moved, so the view never sees a half-shifted
         ' range.
         ActiveDocument.Commit()
+        StartDateChangedH()
       End With
     End If
   End Sub

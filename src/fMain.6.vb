@@ -149,9 +149,8 @@ Partial Friend Class fMain
     End Sub
 
     Private Sub CommitDuration(ByVal aDoc As Documents.Document, ByVal aStartDate As Date, ByVal aEndDate As Date, Optional ByVal aIncludeInHistory As Boolean = True)
-        ' Recording is controlled by NavigationHistoryIncludeStartDate. Passing aIncludeInHistory
-        ' as False skips the history entry but still commits the range.
-        If aIncludeInHistory AndAlso My.Settings.NavigationHistoryIncludeStartDate Then
+        ' Passing aIncludeInHistory as False skips the history entry but still commits the range.
+        If aIncludeInHistory AndAlso My.Settings.NavigationHistoryIncludeDuration Then
             ' Silent is True only while adding to a document that is not the active one. It is
             ' then reset to False, not to its earlier value.
             aDoc.SharedInfo.Navigation.Silent = (aDoc.Name <> ActiveDocument.Name)
@@ -315,8 +314,7 @@ Partial Friend Class fMain
     End Sub
 
     Private Sub CommitTimeInterval(ByVal aDoc As Documents.Document, ByVal aTimeInterval As TimeSpan, Optional ByVal aIncludeInHistory As Boolean = True)
-        ' Time-step changes use the same start-date setting as the trigger for recording history.
-        If aIncludeInHistory AndAlso My.Settings.NavigationHistoryIncludeStartDate Then
+        If aIncludeInHistory AndAlso My.Settings.NavigationHistoryIncludeTI Then
             aDoc.SharedInfo.Navigation.Silent = (aDoc.Name <> ActiveDocument.Name)
             aDoc.SharedInfo.Navigation.AddToHistory(New DateRange(aDoc.SharedInfo.DateRange.StartDate, aDoc.SharedInfo.DateRange.EndDate), aTimeInterval, CType(CObj(aDoc).DocType, DocType), NavigationAction.ChangeTimeInterval)
             aDoc.SharedInfo.Navigation.Silent = False

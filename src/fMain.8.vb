@@ -234,6 +234,7 @@ Partial Class fMain
     Private Sub UpdateNavigationUI(ByVal aDoc As Documents.Document)
         UpdateStartDateUI(aDoc.SharedInfo.DateRange.StartDate)
         UpdateDurationUI(aDoc.SharedInfo.DateRange.Length)
+        UpdateEndDateUI(aDoc.SharedInfo.DateRange.EndDate)
         UpdateTimeIntervalUI(aDoc.SharedInfo.TimeInterval)
     End Sub
 

@@ -710,7 +710,10 @@ Namespace DevComponents.DotNetBar
             _busy = True
             Dim x As Integer = Padding.Left
             For Each b As RibbonBar In Controls.OfType(Of RibbonBar)().Where(Function(q) q.Shown).OrderBy(Function(q) q.Left).ToList()
-                b.SetBounds(x, Padding.Top, b.Width, ClientSize.Height - Padding.Vertical)
+                ' A bar is at least as wide as the controls placed on it.
+                Dim w As Integer = b.Width
+                For Each c As Control In b.Controls : w = Math.Max(w, c.Right + 3) : Next
+                b.SetBounds(x, Padding.Top, w, ClientSize.Height - Padding.Vertical)
                 x += b.Width + 2
             Next
             _busy = False

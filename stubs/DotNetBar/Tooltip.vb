@@ -138,6 +138,8 @@ Namespace DevComponents.DotNetBar
         Public Sub New()
             FormBorderStyle = FormBorderStyle.None
             ShowInTaskbar = False : TopMost = True : StartPosition = FormStartPosition.Manual
+            ' Disabled, so that showing it cannot move the keyboard focus here.
+            Enabled = False
             Font = New Font("Tahoma", 8.0!)
             SetStyle(ControlStyles.OptimizedDoubleBuffer Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.ResizeRedraw, True)
         End Sub

@@ -435,13 +435,14 @@ Friend Module Days
     End Function
 
     ''' <summary>
-    ''' Every date from aStart to aEnd, both included, on which a holiday chosen by aIndexes (positions in
-    ''' vHolidays) falls, in date order; the fields match as in GenerateCustomDaysDates.
+    ''' Every date, at midnight, from the day of aStart to aEnd, both included, on which a holiday
+    ''' chosen by aIndexes (positions in vHolidays) falls, in date order; the fields match as in
+    ''' GenerateCustomDaysDates.
     ''' </summary>
     Friend Function GenerateHolidaysDates(ByVal aStart As Date, ByVal aEnd As Date, ByVal aIndexes() As Integer) As HolidayInfo()
         Dim vList As New List(Of HolidayInfo)
         If aIndexes Is Nothing Then Return vList.ToArray
-        Dim vDate As Date = aStart
+        Dim vDate As Date = aStart.Date
         Do While vDate <= aEnd
             For Each i As Integer In aIndexes
                 Dim h As Holiday = vHolidays(i)
