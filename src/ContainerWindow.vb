@@ -12,7 +12,6 @@ Friend Class ContainerWindow
         Me.StartPosition = FormStartPosition.CenterParent
         Me.ShowInTaskbar = False
         Me.BackColor = Color.FromArgb(64, 64, 64)
-        Me.ForeColor = Color.White
     End Sub
 
     ''' <summary>
@@ -58,7 +57,8 @@ Friend Class ContainerWindow
 
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
         MyBase.OnPaint(e)
-        TextRenderer.DrawText(e.Graphics, Me.Text, Me.Font, New Point(6, 3), Me.ForeColor)
+        ' Only the caption is white: the hosted form keeps its own text colour.
+        TextRenderer.DrawText(e.Graphics, Me.Text, Me.Font, New Point(6, 3), Color.White)
     End Sub
 End Class
 

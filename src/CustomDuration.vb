@@ -35,6 +35,7 @@ Friend Class CustomDuration
     Private Sub bOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bOK.Click
         ' Runs before DoClose so the editor values are applied while the form is still open.
         Process()
+        DialogResult = DialogResult.OK
         DoClose()
     End Sub
 

@@ -250,14 +250,17 @@ Partial Friend Class fMain
         f.Prepare()
 
         SharedGUI.ShowTranslucentForm(f)
+        ' Cancel leaves the range as it is.
+        If f.DialogResult <> DialogResult.OK Then Exit Sub
 
         If f.CustomDurationChangeType = CustomDurationChangeType.Duration Then
             ' The dialog bypasses the selector, so the selector is synced afterwards.
             UpdateDuration(f.Duration)
             UpdateDurationUI(f.Duration)
         Else
-            UpdateEndDate(f.EndDate)
+            ' The editor shows the new end first, so that a refused end date can put the old one back.
             UpdateEndDateUI(f.EndDate)
+            UpdateEndDate(f.EndDate)
         End If
     End Sub
 

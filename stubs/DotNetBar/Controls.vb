@@ -189,6 +189,7 @@ Namespace DevComponents.DotNetBar
     ''' <summary>Tabs across the top; the selected tab's attached panel fills the rest.</summary>
     Public Class TabControl
         Inherits Control
+        Implements ISupportInitialize
         Private Const StripH As Integer = 22
         Private _sel As TabItem, _pending As Integer = -1
 
@@ -212,6 +213,11 @@ Namespace DevComponents.DotNetBar
                 _sel = value : Sync()
             End Set
         End Property
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
 
         Public Property SelectedTabIndex As Integer
             Get

@@ -305,14 +305,15 @@ Namespace Infragistics.Win.UltraWinEditors
     Friend Class MaskedSpin
         Inherits NumericUpDown
 
-        Friend Suffix As String = ""
+        Friend Suffix As String = "", Prefix As String = ""
 
         Protected Overrides Sub UpdateEditText()
             ChangingText = True
-            Text = Value.ToString(If(ThousandsSeparator, "N", "F") & DecimalPlaces, CultureInfo.CurrentCulture) & Suffix
+            Text = Prefix & Value.ToString(If(ThousandsSeparator, "N", "F") & DecimalPlaces, CultureInfo.CurrentCulture) & Suffix
         End Sub
 
         Protected Overrides Sub ValidateEditText()
+            If Prefix <> "" AndAlso Text.StartsWith(Prefix) Then Text = Text.Substring(Prefix.Length)
             If Suffix <> "" AndAlso Text.EndsWith(Suffix) Then Text = Text.Substring(0, Text.Length - Suffix.Length)
             MyBase.ValidateEditText()
         End Sub
@@ -379,7 +380,7 @@ Namespace Infragistics.Win.UltraWinEditors
             End Set
         End Property
 
-        ''' <summary>Digits "n", "," for thousands, "." for decimals; the escaped rest is shown after the number.</summary>
+        ''' <summary>Digits "n", "," for thousands, "." for decimals; the escaped text around them is shown before and after the number.</summary>
         Public Property MaskInput As String
             Get
                 Return _mask
@@ -387,11 +388,16 @@ Namespace Infragistics.Win.UltraWinEditors
             Set(value As String)
                 _mask = If(value, "")
                 Dim m As String = _mask.Replace("{LOC}", "")
-                Dim i As Integer = 0
+                Dim p As Integer = 0
+                While p < m.Length AndAlso "n,.-".IndexOf(m(p)) < 0
+                    p += 1
+                End While
+                Dim i As Integer = p
                 While i < m.Length AndAlso "n,.-".IndexOf(m(i)) >= 0
                     i += 1
                 End While
-                Dim num As String = m.Substring(0, i)
+                Dim num As String = m.Substring(p, i - p)
+                _spin.Prefix = m.Substring(0, p).Replace("\", "")
                 Dim dot As Integer = num.IndexOf("."c)
                 _spin.DecimalPlaces = If(dot < 0, 0, num.Length - dot - 1)
                 _spin.ThousandsSeparator = num.Contains(",")
