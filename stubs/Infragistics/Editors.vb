@@ -318,8 +318,9 @@ Namespace Infragistics.Win.UltraWinEditors
             MyBase.ValidateEditText()
         End Sub
 
+        ''' <summary>Takes over typed text only; a value set by the spin buttons or in code stands.</summary>
         Friend Sub Commit()
-            ValidateEditText()
+            If UserEdit Then ValidateEditText()
         End Sub
     End Class
 
