@@ -236,21 +236,9 @@ Partial Friend Class fMain
             ' year, the next birthday is a year later. Example: start 2023-10-01 (day 274), birth
             ' 1990-07-04 08:30 (day 185); 274 >= 185, so the next birthday is 2024-07-04 08:30.
             If dBD.DayOfYear >= p.BirthDate.DayOfYear Then
-                dBTN = New Date( _
-            dBD.Year + 1, _
-            p.BirthDate.Month, _
-            p.BirthDate.Day, _
-            p.BirthDate.Hour, _
-            p.BirthDate.Minute, _
-            p.BirthDate.Second)
+                dBTN = p.BirthDate.AddYears(dBD.Year + 1 - p.BirthDate.Year)
             ElseIf dBD.DayOfYear < p.BirthDate.DayOfYear Then
-                dBTN = New Date( _
-            dBD.Year, _
-            p.BirthDate.Month, _
-            p.BirthDate.Day, _
-            p.BirthDate.Hour, _
-            p.BirthDate.Minute, _
-            p.BirthDate.Second)
+                dBTN = p.BirthDate.AddYears(dBD.Year - p.BirthDate.Year)
             End If
             With bBN
                 .CanCustomize = False
@@ -265,14 +253,9 @@ Partial Friend Class fMain
             'Find out year of the birthday
             bBC = New ButtonItem
             ' This is the birthday in the start date's year, whether or not it has already passed.
-            ' It can equal either the next or the last birthday.
-            dBTC = New Date( _
-            dBD.Year, _
-            p.BirthDate.Month, _
-            p.BirthDate.Day, _
-            p.BirthDate.Hour, _
-            p.BirthDate.Minute, _
-            p.BirthDate.Second)
+            ' It can equal either the next or the last birthday. AddYears puts a birthday on 29
+            ' February on the 28th in other years.
+            dBTC = p.BirthDate.AddYears(dBD.Year - p.BirthDate.Year)
 
             With bBC
                 .CanCustomize = False
@@ -287,21 +270,9 @@ Partial Friend Class fMain
             ' Ties go to the previous year, mirroring the next-birthday rule. For the same
             ' example, 274 > 185, so the last birthday is 2023-07-04 08:30.
             If dBD.DayOfYear <= p.BirthDate.DayOfYear Then
-                dBTP = New Date( _
-            dBD.Year - 1, _
-            p.BirthDate.Month, _
-            p.BirthDate.Day, _
-            p.BirthDate.Hour, _
-            p.BirthDate.Minute, _
-            p.BirthDate.Second)
+                dBTP = p.BirthDate.AddYears(dBD.Year - 1 - p.BirthDate.Year)
             ElseIf dBD.DayOfYear > p.BirthDate.DayOfYear Then
-                dBTP = New Date( _
-    dBD.Year, _
-    p.BirthDate.Month, _
-    p.BirthDate.Day, _
-    p.BirthDate.Hour, _
-    p.BirthDate.Minute, _
-    p.BirthDate.Second)
+                dBTP = p.BirthDate.AddYears(dBD.Year - p.BirthDate.Year)
 
             End If
             With bBP

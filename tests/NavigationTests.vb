@@ -9,7 +9,6 @@ Imports Valmelor.Documents
 <Collection("Program")>
 Public Class NavigationTests
     Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
-    Private Shared ReadOnly Day As TimeSpan = TimeSpan.FromDays(1)
     Private Shared ReadOnly Opt As Valmelor.Settings = Valmelor.Settings.Default
 
     Private Shared Function D(ByVal n As Double) As TimeSpan
@@ -42,9 +41,9 @@ Public Class NavigationTests
     End Sub
 
     ''' <summary>Puts the document on a known range and interval, with the pickers showing them.</summary>
-    Private Sub Reset(ByVal aStart As Date, ByVal aLength As TimeSpan, Optional ByVal aTI As TimeSpan = Nothing)
+    Private Sub Reset(ByVal aStart As Date, ByVal aLength As TimeSpan)
         Info.DateRange = New DateRange(aStart, aStart + aLength)
-        Info.TimeInterval = If(aTI = TimeSpan.Zero, Day, aTI)
+        Info.TimeInterval = D(1)
         Main.ActiveDocument.Commit()
         [Call](Main, "UpdateNavigationUI", Main.ActiveDocument)
     End Sub
@@ -133,6 +132,17 @@ Public Class NavigationTests
         Click("BirthDayClickH", Main.bBirthday.SubItems.Cast(Of BaseItem)().First(Function(b) b.Name = "b_bd_n_1"))
         Assert.InRange(Info.DateRange.StartDate, New Date(2021, 6, 1, 12, 0, 0), New Date(2022, 6, 1, 12, 0, 0))
         Assert.Equal(p.BirthDate.ToString("MMdd HHmmss"), Info.DateRange.StartDate.ToString("MMdd HHmmss"))
+        ' A birthday on 29 February falls on the 28th in other years.
+        Dim born As FieldInfo = GetType(Profile).GetField("_birthdate", Flags), keep As Date = p.BirthDate
+        Try
+            born.SetValue(p, New Date(1984, 2, 29, 8, 30, 0))
+            Reset(New Date(2021, 6, 1, 12, 0, 0), D(30))
+            Popup("bBirthday_PopupOpen", Main.bBirthday)
+            Click("BirthDayClickH", Main.bBirthday.SubItems.Cast(Of BaseItem)().First(Function(b) b.Name = "b_bd_c_1"))
+            Assert.Equal(New Date(2021, 2, 28, 8, 30, 0), Info.DateRange.StartDate)
+        Finally
+            born.SetValue(p, keep)
+        End Try
         ' Holidays of the default culture, half a year each side of the start.
         Reset(New Date(2021, 6, 1, 12, 0, 0), D(30))
         Popup("bSpecialDates_PopupOpen", Main.bSpecialDates)
