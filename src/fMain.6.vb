@@ -258,7 +258,8 @@ Partial Friend Class fMain
             UpdateDuration(f.Duration)
             UpdateDurationUI(f.Duration)
         Else
-            ' The editor shows the new end first, so that a refused end date can put the old one back.
+            ' The editor shows the new end first, so that a refused end date can put the old one
+            ' back.
             UpdateEndDateUI(f.EndDate)
             UpdateEndDate(f.EndDate)
         End If

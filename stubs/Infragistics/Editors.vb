@@ -381,7 +381,7 @@ Namespace Infragistics.Win.UltraWinEditors
             End Set
         End Property
 
-        ''' <summary>Digits "n", "," for thousands, "." for decimals; the escaped text around them is shown before and after the number.</summary>
+        ''' <summary>Digits "n", "," for thousands, "." for decimals; the escaped text before and after them is shown around the number.</summary>
         Public Property MaskInput As String
             Get
                 Return _mask
