@@ -37,6 +37,16 @@
         End Get
     End Property
 
+    ''' <summary>
+    ''' Mono writes a setting still at its default as an empty value, which a text setting reads back
+    ''' as empty: the default is written instead.
+    ''' </summary>
+    Private Sub Settings_SettingsSaving(ByVal sender As Object, ByVal e As Global.System.ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
+        For Each v As Global.System.Configuration.SettingsPropertyValue In Me.PropertyValues
+            If v.UsingDefaultValue Then v.SerializedValue = v.Property.DefaultValue
+        Next
+    End Sub
+
     <Global.System.Configuration.DefaultSettingValueAttribute("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=|DataDirectory|\db.mdb"), _
      Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString), _
      Global.System.Configuration.ApplicationScopedSettingAttribute(), _
