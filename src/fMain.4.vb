@@ -419,7 +419,7 @@ Partial Class fMain
         SetupNI()
 
         vShouldHideSplash = True
-        _tNI.Enabled = True
+        _tNI.Enabled = My.Settings.TrayStatusNotifications
 
         ' When the welcome window hides the main window, the saved location and state are not
         ' applied.
