@@ -55,6 +55,7 @@ Public Class OptionsTests
         Dim main0 As Integer = s.MainProfileID, tick0 As TimeSpan = s.NavigationAutoNavTick, zodiac0 As Integer = s.AstrologyUIZodiacSet, tray0 As Boolean = s.TrayStatusNotifications
         Dim p As New Profile(New Date(1990, 3, 3), Gender.Female, "Options Tester", 0, 1)
         vProfiles.AddDB(p)
+        s.PropertyValues("LocFormatDateLong").SerializedValue = Nothing ' a text setting at its default, as on a first start
         Try
             WithDialogs(Sub(w, f)
                             Dim o As Options = CType(f, Options)
