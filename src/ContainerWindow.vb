@@ -15,7 +15,7 @@ Friend Class ContainerWindow
     End Sub
 
     ''' <summary>
-    ''' Puts aForm inside at aOffset; with StartPosition Manual, aOffset is also the window's location.
+    ''' Puts aForm inside under the caption; with StartPosition Manual, aOffset is the window's location.
     ''' </summary>
     Friend Sub Prepare(ByVal aOffset As Point, ByVal aForm As Form)
         _Form = aForm
@@ -23,7 +23,7 @@ Friend Class ContainerWindow
         Me.Location = aOffset
         aForm.TopLevel = False
         aForm.FormBorderStyle = FormBorderStyle.None
-        aForm.Location = aOffset
+        aForm.Location = New Point(10, 20)
         ' The form keeps its own colours rather than taking this window's.
         aForm.BackColor = aForm.BackColor
         aForm.ForeColor = aForm.ForeColor
