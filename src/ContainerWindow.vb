@@ -12,11 +12,10 @@ Friend Class ContainerWindow
         Me.StartPosition = FormStartPosition.CenterParent
         Me.ShowInTaskbar = False
         Me.BackColor = Color.FromArgb(64, 64, 64)
-        Me.ForeColor = Color.White
     End Sub
 
     ''' <summary>
-    ''' Puts aForm inside at aOffset; with StartPosition Manual, aOffset is also the window's location.
+    ''' Puts aForm inside under the caption; with StartPosition Manual, aOffset is the window's location.
     ''' </summary>
     Friend Sub Prepare(ByVal aOffset As Point, ByVal aForm As Form)
         _Form = aForm
@@ -24,7 +23,7 @@ Friend Class ContainerWindow
         Me.Location = aOffset
         aForm.TopLevel = False
         aForm.FormBorderStyle = FormBorderStyle.None
-        aForm.Location = aOffset
+        aForm.Location = New Point(10, 20)
         Me.Controls.Add(aForm)
         AddHandler aForm.FormClosed, AddressOf Form_FormClosed
         AddHandler aForm.SizeChanged, AddressOf Form_SizeChanged
@@ -58,7 +57,7 @@ Friend Class ContainerWindow
 
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
         MyBase.OnPaint(e)
-        TextRenderer.DrawText(e.Graphics, Me.Text, Me.Font, New Point(6, 3), Me.ForeColor)
+        TextRenderer.DrawText(e.Graphics, Me.Text, Me.Font, New Point(6, 3), Color.White)
     End Sub
 End Class
 

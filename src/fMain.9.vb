@@ -288,7 +288,6 @@ Partial Friend Class fMain
                 bBoth.Enabled = True
                 ISGallery.Enabled = True
                 bSize.Enabled = True
-                bCopy.Enabled = False
             Case DocType.Timeline
                 bValueOnly.Enabled = True
                 bImageOnly.Enabled = True
@@ -425,7 +424,7 @@ Partial Friend Class fMain
     Private Sub DoPrintPrview()
         With CObj(ActiveDocument)
             Select Case CType(.DocType, DocType)
-                Case DocType.Chart, DocType.Graph
+                Case DocType.Chart, DocType.Graph, DocType.Report, DocType.Text
                     .PrintPreview()
                 Case Else
                     PrintPreview.Document = .PrintDocument
@@ -441,7 +440,7 @@ Partial Friend Class fMain
     Private Sub DoPrint()
         With CObj(ActiveDocument)
             Select Case CType(.DocType, DocType)
-                Case DocType.Chart, DocType.Graph
+                Case DocType.Chart, DocType.Graph, DocType.Report, DocType.Text
                     .Print()
                 Case Else
                     Dim aPD As New System.Drawing.Printing.PrintDocument

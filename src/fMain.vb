@@ -144,7 +144,7 @@ Partial Friend Class fMain
     ''' absent. Image is IDisposable, and removing or replacing an entry does not dispose the old
     ''' image.
     ''' </summary>
-    Private _tooltipimages As Dictionary(Of String, Image)
+    Private _tooltipimages As New Dictionary(Of String, Image)
 
     ' LastMouseOveredOverView
     Private _LastADID As String

@@ -514,6 +514,8 @@ Module Core
             Next
             TIData.CyclesData = CycleData
             Dim ActivityData As New List(Of ActivityData)
+            ' With activities off the document passes no ActivitiesData, and the list stays empty.
+            If ActivitiesData IsNot Nothing Then
             For j = 1 To ActivitiesData.Columns.Count - 1
                 Dim actData As New ActivityData
                 With actData
@@ -524,6 +526,7 @@ Module Core
                 End With
                 ActivityData.Add(actData)
             Next
+            End If
             TIData.ActivitiesData = ActivityData
             TIData.Text = GetDUText(CycleData) 'assigning the text
             TIData.MoonPhase = GetMoonInfo(TIData.StartDate).Phase 'assigning the moon phase

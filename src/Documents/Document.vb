@@ -66,6 +66,17 @@ Friend MustInherit Class Document
         Me.BorderStyle = BorderStyle.None
     End Sub
 
+    ''' <summary>
+    ''' Mono's Control.DrawToBitmap paints the control alone, so the view's controls, which fill
+    ''' it, are drawn over it from the back one to the front one.
+    ''' </summary>
+    Friend Shadows Sub DrawToBitmap(ByVal aBitmap As Drawing.Bitmap, ByVal aTargetBounds As Drawing.Rectangle)
+        MyBase.DrawToBitmap(aBitmap, aTargetBounds)
+        For i As Integer = Controls.Count - 1 To 0 Step -1
+            If Controls(i).Visible Then Controls(i).DrawToBitmap(aBitmap, aTargetBounds)
+        Next
+    End Sub
+
     Friend ReadOnly Property HasCyclesData() As Boolean
         Get
             Return DocType <> Bio.DocType.ThreatsOpportunities

@@ -70,9 +70,9 @@ Namespace Documents
             Select Case IO.Path.GetExtension(_sfd.FileName).ToLower
                 Case ".xml"
                     With New System.Data.DataSet("BiorhythmsTable")
-                        ' A DataTable can belong to only one DataSet, and Add throws if CyclesData
-                        ' already has one.
-                        .Tables.Add(Me.SharedInfo.Data.CyclesData)
+                        ' A DataTable can belong to only one DataSet, so a copy is added and the
+                        ' table can be saved again.
+                        .Tables.Add(Me.SharedInfo.Data.CyclesData.Copy())
                         ' Writes data only, with no inline schema.
                         .WriteXml(_sfd.FileName, XmlWriteMode.IgnoreSchema)
                     End With

@@ -579,6 +579,9 @@ Namespace Janus.Windows.GridEX
                 Case Keys.End : MoveTo(_shown.Count - 1, _col)
                 Case Keys.Left : If ci > 0 Then MoveTo(_row, cols(ci - 1).Index)
                 Case Keys.Right : If ci < cols.Count - 1 Then MoveTo(_row, cols(ci + 1).Index)
+                Case Keys.C
+                    Dim rw As GridEXRow = GetRow()
+                    If e.Control AndAlso rw IsNot Nothing AndAlso rw.RowType = RowType.Record Then Clipboard.SetText(String.Join(vbTab, cols.Select(Function(c) rw.Cells(c.Index).Text)))
                 Case Keys.Enter, Keys.F2, Keys.Space
                     Dim rw As GridEXRow = GetRow()
                     If rw IsNot Nothing AndAlso rw.RowType = RowType.GroupRow Then Toggle(rw) Else BeginEdit()

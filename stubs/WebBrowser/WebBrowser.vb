@@ -52,7 +52,7 @@ Namespace Global.System.Windows.Forms
             _DocumentText = markup
             Dim s As String = Regex.Replace(markup, "<(head|style|script)[^>]*>.*?</\1>", "", RegexOptions.Singleline Or RegexOptions.IgnoreCase)
             s = Regex.Replace(s, "<(br|/p|/h\d|/tr|/li|/div|/title)[^>]*>", vbCrLf, RegexOptions.IgnoreCase)
-            s = Regex.Replace(Regex.Replace(s, "<[^>]+>", ""), "[ \t]*\r?\n(\s*\r?\n)+", vbCrLf & vbCrLf)
+            s = Regex.Replace(Regex.Replace(Regex.Replace(s, "<[^>]+>", ""), "(?m)^[ \t]+", ""), "[ \t]*\r?\n(\s*\r?\n)+", vbCrLf & vbCrLf)
             Text = System.Net.WebUtility.HtmlDecode(s).Trim
         End Sub
 
@@ -64,14 +64,14 @@ Namespace Global.System.Windows.Forms
         End Function
 
         Private Sub PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs)
-            Dim lines() As String = Lines
+            Dim l() As String = Me.Lines
             Dim y As Single = e.MarginBounds.Top
-            Do While _line < lines.Length AndAlso y < e.MarginBounds.Bottom
-                e.Graphics.DrawString(lines(_line), Font, Brushes.Black, e.MarginBounds.Left, y)
+            Do While _line < l.Length AndAlso y < e.MarginBounds.Bottom
+                e.Graphics.DrawString(l(_line), Font, Brushes.Black, e.MarginBounds.Left, y)
                 y += Font.GetHeight(e.Graphics)
                 _line += 1
             Loop
-            e.HasMorePages = _line < lines.Length
+            e.HasMorePages = _line < l.Length
             If Not e.HasMorePages Then _line = 0
         End Sub
 
