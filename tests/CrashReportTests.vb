@@ -30,10 +30,10 @@ Public Class CrashReportTests
             Dim args As New Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs(False, crash)
             Dim answer As New Threading.Timer(Sub()
                                                   For Each w As MBContainerWindow In Application.OpenForms.OfType(Of MBContainerWindow).ToList
-                                                      w.BeginInvoke(Sub() StartTests.Invoke(w.Controls(0), "b1_Click", Nothing, EventArgs.Empty))
+                                                      w.BeginInvoke(Sub() Run(w.Controls(0), "b1_Click", Nothing, EventArgs.Empty))
                                                   Next
                                               End Sub, Nothing, 500, 500)
-            StartTests.Invoke(Valmelor.My.MyProject.Application, "MyApplication_UnhandledException", Nothing, args)
+            Run(Valmelor.My.MyProject.Application, "MyApplication_UnhandledException", Nothing, args)
             answer.Dispose()
             Dim report As String = File.ReadAllText(store)
             Assert.Contains("aType: System.IO.InvalidDataException" & vbLf, report)
@@ -48,10 +48,8 @@ Public Class CrashReportTests
 
     <Fact>
     Public Sub MachineIDIsTheSameOnEveryCall()
-        Dim app As Object = Valmelor.My.MyProject.Application
-        Dim getCID As Reflection.MethodInfo = app.GetType.GetMethod("GetCID", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        Dim first As String = CStr(getCID.Invoke(app, Nothing))
+        Dim first As String = CStr(Run(Valmelor.My.MyProject.Application, "GetCID"))
         Assert.Equal(20, first.Length)
-        Assert.Equal(first, CStr(getCID.Invoke(app, Nothing)))
+        Assert.Equal(first, CStr(Run(Valmelor.My.MyProject.Application, "GetCID")))
     End Sub
 End Class

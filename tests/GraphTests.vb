@@ -11,21 +11,11 @@ Imports Valmelor.Documents
 ''' <summary>The Graph view and the View Options tab, through DocumentGraph and the main window's own handlers.</summary>
 <Collection("Program")>
 Public Class GraphTests
-    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic
-
     Private ReadOnly Property Main As Valmelor.fMain
         Get
             Return Valmelor.My.MyProject.Forms.fMain
         End Get
     End Property
-
-    Private Shared Function [Call](o As Object, name As String, ParamArray args As Object()) As Object
-        Dim t As Type = o.GetType()
-        While t.GetMethod(name, Flags) Is Nothing
-            t = t.BaseType
-        End While
-        Return t.GetMethod(name, Flags).Invoke(o, args)
-    End Function
 
     Private Shared Function Field(o As Object, name As String) As Object
         Dim t As Type = o.GetType()
@@ -37,12 +27,12 @@ Public Class GraphTests
 
     ''' <summary>Clicks a main-window button through its own handler.</summary>
     Private Sub Click(handler As String, Optional sender As Object = Nothing)
-        [Call](Main, handler, sender, EventArgs.Empty)
+        Run(Main, handler, sender, EventArgs.Empty)
     End Sub
 
     ''' <summary>The main window's Graph document, switched to when another view is active.</summary>
     Private Function Graph() As DocumentGraph
-        If Main.ActiveDocumentType <> DocType.Graph Then [Call](Main, "ChangeActiveDocumentView", DocType.Graph, False, True)
+        If Main.ActiveDocumentType <> DocType.Graph Then Run(Main, "ChangeActiveDocumentView", DocType.Graph, False, True)
         Return CType(Main.ActiveDocument, DocumentGraph)
     End Function
 
@@ -66,12 +56,12 @@ Public Class GraphTests
     Private Shared Sub Hover(d As DocumentGraph, aLayer As Integer, aSerie As Integer, aRow As Integer)
         If d.Chart.Width < 300 Then d.Chart.Size = New Size(800, 400)
         Using b As New Bitmap(d.Chart.Width, d.Chart.Height), g = Graphics.FromImage(b)
-            [Call](d.Chart, "OnPaint", New PaintEventArgs(g, d.Chart.ClientRectangle))
+            Run(d.Chart, "OnPaint", New PaintEventArgs(g, d.Chart.ClientRectangle))
         End Using
         For Each h In CType(Field(d.Chart, "_hits"), IEnumerable)
             Dim a = CType(Field(h, "Args"), ChartDataEventArgs), r = CType(Field(h, "Bounds"), RectangleF)
             If a.LayerID = CStr(aLayer) AndAlso a.DataRow = aSerie AndAlso a.DataColumn = aRow Then
-                [Call](d.Chart, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, CInt(r.X + r.Width / 2), CInt(r.Y + r.Height / 2), 0))
+                Run(d.Chart, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, CInt(r.X + r.Width / 2), CInt(r.Y + r.Height / 2), 0))
                 Return
             End If
         Next
@@ -83,7 +73,7 @@ Public Class GraphTests
     ''' <summary>Moves the mouse off the chart; returns whether a data tip was up and went.</summary>
     Private Shared Function Unhover(d As DocumentGraph) As Boolean
         Dim tip = CType(Tips.GetValue(Nothing), Form), shown = tip IsNot Nothing AndAlso tip.Visible
-        [Call](d.Chart, "OnMouseLeave", EventArgs.Empty)
+        Run(d.Chart, "OnMouseLeave", EventArgs.Empty)
         Return shown AndAlso tip.IsDisposed AndAlso Tips.GetValue(Nothing) Is Nothing
     End Function
 
@@ -93,7 +83,7 @@ Public Class GraphTests
         vProfiles.Add(New Profile(New Date(1990, 3, 4), Gender.Female, "Graph Test", 990001, 1))
         Try
             Main.cProfileSelector.CheckProfiles({keys(0), vProfiles.LastKey})
-            [Call](Main, "SelectedProfilesChangedHandler", Main.cProfileSelector.SelectedProfilesKeys)
+            Run(Main, "SelectedProfilesChangedHandler", Main.cProfileSelector.SelectedProfilesKeys)
             si.Presentation.Legend = True
             Dim cd = si.Data.CyclesData, n = si.Series.CyclesCount, ds = CType(Field(d, "_ds"), DataTable), cc = d.Chart.CompositeChart
             Assert.Equal(ChartType.CompositeChart, d.Chart.ChartType)
@@ -122,7 +112,7 @@ Public Class GraphTests
         Finally
             si.Presentation.Legend = legend
             Main.cProfileSelector.CheckProfiles(keys)
-            [Call](Main, "SelectedProfilesChangedHandler", keys)
+            Run(Main, "SelectedProfilesChangedHandler", keys)
             vProfiles.Remove(vProfiles.GetKeyByDBID(990001))
         End Try
     End Sub
@@ -146,9 +136,9 @@ Public Class GraphTests
         Try
             Assert.Equal(ChartType.LineChart3D, d.Chart.ChartType)
             Dim z = t.ZRotation, y = t.YRotation
-            [Call](d, "Chart_MouseDown", d.Chart, New MouseEventArgs(MouseButtons.Left, 1, 100, 100, 0))
-            [Call](d, "Chart_MouseMove", d.Chart, New MouseEventArgs(MouseButtons.Left, 0, 130, 110, 0))
-            [Call](d, "Chart_MouseUp", d.Chart, New MouseEventArgs(MouseButtons.Left, 1, 130, 110, 0))
+            Run(d, "Chart_MouseDown", d.Chart, New MouseEventArgs(MouseButtons.Left, 1, 100, 100, 0))
+            Run(d, "Chart_MouseMove", d.Chart, New MouseEventArgs(MouseButtons.Left, 0, 130, 110, 0))
+            Run(d, "Chart_MouseUp", d.Chart, New MouseEventArgs(MouseButtons.Left, 1, 130, 110, 0))
             Assert.Equal({z + 30, y + 10}, {t.ZRotation, t.YRotation})
             Click("bReset3D_Click")
             Assert.Equal({vo_ViewGraphChartDefault3DZTransform, vo_ViewGraphChartDefault3DYTransform}, {t.ZRotation, t.YRotation})
@@ -172,7 +162,7 @@ Public Class GraphTests
             Click("bSize_Click", Main.bSize48)
             Assert.Equal(New Size(48, 48), p.ImageSize)
             Dim last = Main.ISGallery.SubItems(Main.ISGallery.SubItems.Count - 1)
-            [Call](Main, "ValueImageClickHandler", last, EventArgs.Empty)
+            Run(Main, "ValueImageClickHandler", last, EventArgs.Empty)
             Assert.Equal(CInt(last.Tag), p.ImageIndex)
         Finally
             p.GraphMarker = mk : p.ValuePresentation = vp : p.ImageSize = sz : p.ImageIndex = ix
@@ -185,7 +175,7 @@ Public Class GraphTests
         Hover(d, 0, n - 1, 5)
         Assert.Equal(CDate(cd.Rows(5)(0)), d.ActiveDate)
         Assert.Equal(CInt(d.SharedInfo.Series.Item(0).Profile.ID), d.ActiveProfileID)
-        Dim it = CType([Call](d, "GetItem"), Item)
+        Dim it = CType(Run(d, "GetItem"), Item)
         Assert.Equal({CDbl(cd.Rows(5)(n)), n - 1}, {CDbl(it.Value), CDbl(it.SerieIndex)})
         Assert.True(Unhover(d))
     End Sub
@@ -194,7 +184,7 @@ Public Class GraphTests
     Public Sub RightClickMenuCopiesValueAndTextAndAsksToBuyForRating()
         Dim d = Graph(), cd = d.SharedInfo.Data.CyclesData
         Hover(d, 0, 0, 2)
-        [Call](d, "Chart_MouseDown", d.Chart, New MouseEventArgs(MouseButtons.Right, 1, 10, 10, 0))
+        Run(d, "Chart_MouseDown", d.Chart, New MouseEventArgs(MouseButtons.Right, 1, 10, 10, 0))
         Dim it = CType(Field(Main, "_ActiveDocumentItem"), Item)
         Assert.Equal(CDbl(cd.Rows(2)(1)), CDbl(it.Value))
         Click("bCopyValue_Click") : Assert.Equal(CStr(it.Value), Clipboard.GetText())
@@ -216,10 +206,10 @@ Public Class GraphTests
             For Each zoomWithCtrl In {True, False}
                 Settings.Default.NavigationMouseWheelZoomWithCtrl = zoomWithCtrl
                 si.DateRange = r0 : si.TimeInterval = ti
-                [Call](d, "ChartMouseZoomNavigate", wheel, Not zoomWithCtrl)
+                Run(d, "ChartMouseZoomNavigate", wheel, Not zoomWithCtrl)
                 Assert.Equal(r0.Length, si.DateRange.Length)
                 Assert.NotEqual(r0.StartDate, si.DateRange.StartDate)
-                [Call](d, "ChartMouseZoomNavigate", wheel, zoomWithCtrl)
+                Run(d, "ChartMouseZoomNavigate", wheel, zoomWithCtrl)
                 Assert.NotEqual(r0.Length, si.DateRange.Length)
             Next
         Finally
@@ -263,15 +253,15 @@ Public Class GraphTests
                                            shown.Add(f.Text)
                                            f.Close()
                                        End Sub
-        WithDialogs(close, Sub() [Call](Main, "DoPrintPrview"))
+        WithDialogs(close, Sub() Run(Main, "DoPrintPrview"))
         Assert.Same(d.Chart.PrintDocument, Main.PrintPreview.Document)
         Assert.Contains("Biorhythms Graph for " & d.SharedInfo.Series.Item(0).Profile.FullName, shown)
-        WithDialogs(close, Sub() [Call](Main, "DoPrint"))
+        WithDialogs(close, Sub() Run(Main, "DoPrint"))
         Assert.Contains("Print", shown)
         ' The page is drawn onto a bitmap, as a printer would get it.
         Using b As New Bitmap(1100, 850), g = Graphics.FromImage(b)
             g.Clear(Color.White)
-            [Call](d.PrintDocument, "OnPrintPage", New PrintPageEventArgs(g, New Rectangle(50, 50, 1000, 750), New Rectangle(0, 0, 1100, 850), New PageSettings))
+            Run(d.PrintDocument, "OnPrintPage", New PrintPageEventArgs(g, New Rectangle(50, 50, 1000, 750), New Rectangle(0, 0, 1100, 850), New PageSettings))
             Dim cols As New HashSet(Of Integer)
             For x = 50 To 1049 Step 4
                 For y = 50 To 799

@@ -8,7 +8,6 @@ Imports Valmelor.Documents
 ''' <summary>The Navigation tab, through the main window's own handlers on its loaded document.</summary>
 <Collection("Program")>
 Public Class NavigationTests
-    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
     Private Shared ReadOnly Opt As Valmelor.Settings = Valmelor.Settings.Default
 
     Private Shared Function D(ByVal n As Double) As TimeSpan
@@ -27,17 +26,13 @@ Public Class NavigationTests
         End Get
     End Property
 
-    Private Shared Function [Call](ByVal o As Object, ByVal name As String, ParamArray args As Object()) As Object
-        Return o.GetType().GetMethod(name, Flags).Invoke(o, args)
-    End Function
-
     ''' <summary>A main-window handler as a click or a popup of sender.</summary>
     Private Sub Click(ByVal handler As String, Optional ByVal sender As Object = Nothing)
-        [Call](Main, handler, sender, EventArgs.Empty)
+        Run(Main, handler, sender, EventArgs.Empty)
     End Sub
 
     Private Sub Popup(ByVal handler As String, ByVal b As ButtonItem)
-        [Call](Main, handler, b, New PopupOpenEventArgs)
+        Run(Main, handler, b, New PopupOpenEventArgs)
     End Sub
 
     ''' <summary>Puts the document on a known range and interval, with the pickers showing them.</summary>
@@ -45,7 +40,7 @@ Public Class NavigationTests
         Info.DateRange = New DateRange(aStart, aStart + aLength)
         Info.TimeInterval = D(1)
         Main.ActiveDocument.Commit()
-        [Call](Main, "UpdateNavigationUI", Main.ActiveDocument)
+        Run(Main, "UpdateNavigationUI", Main.ActiveDocument)
     End Sub
 
     Private Sub AssertRange(ByVal aStart As Date, ByVal aEnd As Date)
@@ -96,7 +91,7 @@ Public Class NavigationTests
         f.TZ.Value = tokyo
         f.SDate.DateTime = New Date(2022, 1, 2)
         f.STime.DateTime = New Date(2000, 1, 1, 9, 0, 0)
-        [Call](f, "bOK_Click", Nothing, EventArgs.Empty)
+        Run(f, "bOK_Click", Nothing, EventArgs.Empty)
         Dim expected As Date = TimeZoneInfo.ConvertTime(New Date(2022, 1, 2, 9, 0, 0), TimeZoneInfo.FindSystemTimeZoneById("Asia/Tokyo"), TimeZoneInfo.Local)
         AssertRange(expected, expected + D(30))
         Assert.Equal(expected, Main.CustomStartDate.DateTime)
@@ -156,7 +151,7 @@ Public Class NavigationTests
     Public Sub DurationFromPresetSliderEndDateAndDialog()
         Dim s As New Date(2022, 2, 1, 8, 0, 0)
         Reset(s, D(30))
-        [Call](Main.CDDDurationSelector, "BIClickHandler", Main.CDDDurationSelector.bi7, EventArgs.Empty)
+        Run(Main.CDDDurationSelector, "BIClickHandler", Main.CDDDurationSelector.bi7, EventArgs.Empty)
         AssertRange(s, s + D(7))
         Assert.Equal(s + D(7), Main.UDEEndDate.DateTime)
         Assert.Equal(NavigationAction.ChangeDuration, Last.NavigationAction)
@@ -167,8 +162,8 @@ Public Class NavigationTests
         Assert.Equal(D(20), Main.CDDDurationSelector.Value)
         WithDialogs(Sub(f)
                         CType(f, CustomDuration).nDays.Value = 5
-                        [Call](f, "bOK_Click", Nothing, EventArgs.Empty)
-                    End Sub, Sub() [Call](Main, "rbDuration_DialogLauncherMouseDown", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+                        Run(f, "bOK_Click", Nothing, EventArgs.Empty)
+                    End Sub, Sub() Run(Main, "rbDuration_DialogLauncherMouseDown", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
         AssertRange(s, s + D(5))
         Assert.Equal(D(5), Main.CDDDurationSelector.Value)
     End Sub
@@ -176,7 +171,7 @@ Public Class NavigationTests
     <Fact>
     Public Sub IntervalFromPresetSliderAndTypedParts()
         Reset(New Date(2022, 2, 1), D(30))
-        [Call](Main.DdtiSelector1, "BIClickHandler", Main.DdtiSelector1.bit2, EventArgs.Empty)
+        Run(Main.DdtiSelector1, "BIClickHandler", Main.DdtiSelector1.bit2, EventArgs.Empty)
         Assert.Equal(TimeSpan.FromHours(6), Info.TimeInterval)
         Assert.Equal(NavigationAction.ChangeTimeInterval, Last.NavigationAction)
         Main.DdtiSelector1.Slider.Value = 3
@@ -199,7 +194,7 @@ Public Class NavigationTests
         Assert.Equal(NavigationAction.Zoom, Last.NavigationAction)
         Click("bZoomOut_Click")
         Assert.True(Info.DateRange.Length.TotalDays > 30)
-        [Call](Main.ZSelector, "BIClickHandler", Main.ZSelector.b200, EventArgs.Empty)
+        Run(Main.ZSelector, "BIClickHandler", Main.ZSelector.b200, EventArgs.Empty)
         Assert.Equal(TimeSpan.FromSeconds(Opt.NavigationZoomDefaultDuration / 2), Info.DateRange.Length)
         Assert.Equal(TimeSpan.FromSeconds(Opt.NavigationZoomDefaultTI / 2), Info.TimeInterval)
         Assert.Equal(Info.DateRange.Length, Main.CDDDurationSelector.Value)
@@ -231,7 +226,7 @@ Public Class NavigationTests
             f.AutoNavInfo = a
             f.NewAutoNavType = AutoNavType.DurationBased
             f.nudP.Value = 50
-            [Call](f, "bOK_Click", Nothing, EventArgs.Empty)
+            Run(f, "bOK_Click", Nothing, EventArgs.Empty)
             Assert.Equal(AutoNavType.DurationBased, a.Type)
             Assert.Equal(50, a.Value3)
         Finally
@@ -265,14 +260,14 @@ Public Class NavigationTests
         Assert.Equal(0, Info.Navigation.Position)
         Assert.False(Main.bHistoryBack.Enabled)
         ' The window lists the newest first; a click on a row goes back to it.
-        [Call](Main, "rbHistory_DialogLauncherMouseDown", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        Run(Main, "rbHistory_DialogLauncherMouseDown", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
         Dim c As ContainerWindow = Application.OpenForms.OfType(Of ContainerWindow)().Last()
         Dim w As NavigationHistory = CType(c.Controls(0), NavigationHistory)
         w.List.Items(2).Selected = True
-        [Call](w, "List_Click", Nothing, EventArgs.Empty)
+        Run(w, "List_Click", Nothing, EventArgs.Empty)
         Assert.Equal(top - 2, Info.Navigation.Position)
         Assert.Equal(dt(0), Info.DateRange.StartDate)
-        [Call](w, "bClose_Click", Nothing, EventArgs.Empty)
+        Run(w, "bClose_Click", Nothing, EventArgs.Empty)
         Assert.False(c.Visible)
     End Sub
 
@@ -289,13 +284,13 @@ Public Class NavigationTests
                             Dim e As EndDateSmallerThanStartDate = CType(f, EndDateSmallerThanStartDate)
                             offer = e.oO1.Text
                             e.oO2.Checked = True
-                            [Call](e, "bOK_Click", Nothing, EventArgs.Empty)
+                            Run(e, "bOK_Click", Nothing, EventArgs.Empty)
                         End Sub, Sub() Main.UDEEndDate.Value = s - D(3))
             AssertRange(s, s + D(30))
             Assert.Equal(s + D(30), Main.UDEEndDate.DateTime)
             Assert.Contains(Format(s - D(33), Opt.LocFormatDateTimeShort), offer)
             ' Taken: the start moves back so that the range keeps its length.
-            WithDialogs(Sub(f) [Call](f, "bOK_Click", Nothing, EventArgs.Empty), Sub() Main.UDEEndDate.Value = s - D(3))
+            WithDialogs(Sub(f) Run(f, "bOK_Click", Nothing, EventArgs.Empty), Sub() Main.UDEEndDate.Value = s - D(3))
             AssertRange(s - D(33), s - D(3))
             ' Refused from the exact-duration dialog: the editor goes back to the old end too.
             Reset(s, D(30))
@@ -306,13 +301,13 @@ Public Class NavigationTests
                             Else
                                 CType(f, EndDateSmallerThanStartDate).oO2.Checked = True
                             End If
-                            [Call](f, "bOK_Click", Nothing, EventArgs.Empty)
-                        End Sub, Sub() [Call](Main, "rbDuration_DialogLauncherMouseDown", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+                            Run(f, "bOK_Click", Nothing, EventArgs.Empty)
+                        End Sub, Sub() Run(Main, "rbDuration_DialogLauncherMouseDown", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
             AssertRange(s, s + D(30))
             Assert.Equal(s + D(30), Main.UDEEndDate.DateTime)
             ' Cancel in that dialog changes nothing, not even the history.
             Dim n As Integer = Info.Navigation.History.Count
-            WithDialogs(Sub(f) [Call](f, "bClose_Click", Nothing, EventArgs.Empty), Sub() [Call](Main, "rbDuration_DialogLauncherMouseDown", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+            WithDialogs(Sub(f) Run(f, "bClose_Click", Nothing, EventArgs.Empty), Sub() Run(Main, "rbDuration_DialogLauncherMouseDown", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
             Assert.Equal(n, Info.Navigation.History.Count)
             AssertRange(s, s + D(30))
         Finally
@@ -328,8 +323,8 @@ Public Class NavigationTests
             Opt.NavigationHistoryIncludeTI = False
             Reset(New Date(2022, 5, 1), D(30))
             Dim n As Integer = Info.Navigation.History.Count
-            [Call](Main.CDDDurationSelector, "BIClickHandler", Main.CDDDurationSelector.bi7, EventArgs.Empty)
-            [Call](Main.DdtiSelector1, "BIClickHandler", Main.DdtiSelector1.bit2, EventArgs.Empty)
+            Run(Main.CDDDurationSelector, "BIClickHandler", Main.CDDDurationSelector.bi7, EventArgs.Empty)
+            Run(Main.DdtiSelector1, "BIClickHandler", Main.DdtiSelector1.bit2, EventArgs.Empty)
             Assert.Equal(D(7), Info.DateRange.Length)
             Assert.Equal(TimeSpan.FromHours(6), Info.TimeInterval)
             Assert.Equal(n, Info.Navigation.History.Count)

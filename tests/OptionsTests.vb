@@ -8,20 +8,14 @@ Imports Valmelor.Bio
 ''' <summary>Options, About, tutorial tips, help and web links, the full-screen work area and the tray, through the program's own handlers.</summary>
 <Collection("Program")>
 Public Class OptionsTests
-    Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
-
     Private ReadOnly Property Main As Valmelor.fMain
         Get
             Return Valmelor.My.MyProject.Forms.fMain
         End Get
     End Property
 
-    Private Shared Function [Call](o As Object, name As String, ParamArray args As Object()) As Object
-        Return o.GetType().GetMethod(name, Flags).Invoke(o, args)
-    End Function
-
     Private Shared Sub Click(o As Object, handler As String)
-        [Call](o, handler, Nothing, EventArgs.Empty)
+        Run(o, handler, Nothing, EventArgs.Empty)
     End Sub
 
     ''' <summary>Runs a modal step while a timer hands each dialog host window it opens, with the form it hosts, to answer.</summary>
@@ -73,14 +67,14 @@ Public Class OptionsTests
             Assert.Equal("MMMM dd, yyyy", saved.LocFormatDateLong)
             Assert.NotNull(MiscFunctions.GetSunZodiacSignImage(p.SunZodiacSign))
             Assert.False(Main.tNI.Enabled)
-            [Call](Main, "SetupNI")
+            Run(Main, "SetupNI")
             Assert.Equal("Options Tester's Status", Main.NI.BalloonTipTitle)
         Finally
             s.MainProfileID = main0 : s.NavigationAutoNavTick = tick0 : s.AstrologyUIZodiacSet = zodiac0 : s.UIZodiacImageSet = zodiac0 : s.TrayStatusNotifications = tray0
             s.Save()
             Main.tNI.Enabled = tray0
             vProfiles.RemoveByDBID(p.ID)
-            [Call](Main, "SetupNI")
+            Run(Main, "SetupNI")
         End Try
         Assert.Equal(0, Functions.DB.OleReturnQuery(v_dbCon, "SELECT [ID] FROM Profiles WHERE [Name]='Options Tester'").Rows.Count)
     End Sub
@@ -213,9 +207,9 @@ Public Class OptionsTests
         Assert.Equal(0, count.GetValue(Main))
 
         Main.NI.BalloonTipTitle = ""
-        [Call](Main, "NI_MouseDown", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        Run(Main, "NI_MouseDown", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
         Assert.Equal(p.FullName & "'s Status", Main.NI.BalloonTipTitle)
-        [Call](Main, "NI_MouseDown", Nothing, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
+        Run(Main, "NI_MouseDown", Nothing, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
         Main.mmTray.ClosePopup()
     End Sub
 End Class

@@ -6,10 +6,6 @@ Imports Valmelor.Functions.DB
 ''' <summary>The task pane's Activities (F4) and Cycles (F3) panels, through their own handlers.</summary>
 <Collection("Program")>
 Public Class PanelsTests
-    Private Shared Function Run(ByVal aTarget As Object, ByVal aName As String, ParamArray aArgs() As Object) As Object
-        Return aTarget.GetType.GetMethod(aName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(aTarget, aArgs)
-    End Function
-
     Private Shared Function Query(ByVal aSql As String) As Object
         Return OleReturnQuery(v_dbCon, aSql).Rows(0)(0)
     End Function

@@ -30,10 +30,6 @@ Public Class ProfilesTests
         End Get
     End Property
 
-    Private Shared Function Run(ByVal aTarget As Object, ByVal aName As String, ParamArray aArgs() As Object) As Object
-        Return aTarget.GetType.GetMethod(aName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(aTarget, aArgs)
-    End Function
-
     Private Shared Function Field(ByVal aTarget As Object, ByVal aName As String) As Reflection.FieldInfo
         Return aTarget.GetType.GetField(aName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
     End Function

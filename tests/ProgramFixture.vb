@@ -42,3 +42,19 @@ End Class
 Public Class ProgramCollection
     Implements ICollectionFixture(Of ProgramFixture)
 End Class
+
+''' <summary>
+''' Calls a member of the program as its own events and menus reach it, whatever its access, looking
+''' through the base classes.
+''' </summary>
+Friend Module Handlers
+    Friend Const Flags As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+
+    Friend Function Run(ByVal aTarget As Object, ByVal aName As String, ParamArray aArgs() As Object) As Object
+        Dim t As Type = aTarget.GetType
+        While t.GetMethod(aName, Flags) Is Nothing
+            t = t.BaseType
+        End While
+        Return t.GetMethod(aName, Flags).Invoke(aTarget, aArgs)
+    End Function
+End Module

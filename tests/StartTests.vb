@@ -6,10 +6,6 @@ Imports Valmelor.Bio
 ''' <summary>The start as My.Application joins it: the load, the first-run dialog and the welcome window.</summary>
 <Collection("Program")>
 Public Class StartTests
-    Friend Shared Sub Invoke(ByVal aTarget As Object, ByVal aName As String, ParamArray aArgs() As Object)
-        aTarget.GetType.GetMethod(aName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(aTarget, aArgs)
-    End Sub
-
     <Fact>
     Public Sub LoadOpensTheGraphOfTheMainProfileOverThirtyDays()
         Dim d As Documents.Document = ProgramFixture.FirstDocument
@@ -30,7 +26,7 @@ Public Class StartTests
         f.tLastName.Text = "Lund"
         f.tFolder.Text = "Family"
         f.cbEULA.Checked = True
-        Invoke(f, "DoOK")
+        Run(f, "DoOK")
         Dim p As Profile = vProfiles(vProfiles.LastKey)
         Assert.Equal("Ida Lund", p.FullName)
         Assert.Equal(CInt(p.ID), Settings.Default.MainProfileID)
@@ -50,7 +46,7 @@ Public Class StartTests
         Assert.Equal(vProfiles.GetByDBID(Settings.Default.MainProfileID).FullName, f.lName.Text)
         Assert.Contains("Born Today", f.lDateInfo.Text)
         Dim first As String = f.lTip.Text
-        Invoke(f, "bNextTip_Click", Nothing, EventArgs.Empty)
+        Run(f, "bNextTip_Click", Nothing, EventArgs.Empty)
         Assert.NotEqual(first, f.lTip.Text)
         f.Dispose()
     End Sub

@@ -10,14 +10,10 @@ Imports Valmelor.Documents
 Public Class ViewsTests
     Private ReadOnly M As Valmelor.fMain = Valmelor.My.MyProject.Forms.fMain
 
-    Private Function Run(ByVal aName As String, ParamArray aArgs() As Object) As Object
-        Return GetType(Valmelor.fMain).GetMethod(aName, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(M, aArgs)
-    End Function
-
     ''' <summary>A click on a View bar button: the button checks itself, then the main window handles the click.</summary>
     Private Sub Click(ByVal aButton As DevComponents.DotNetBar.ButtonItem)
         aButton.Checked = True
-        Run("bv_Click", aButton, EventArgs.Empty)
+        Run(M, "bv_Click", aButton, EventArgs.Empty)
     End Sub
 
     ''' <summary>Hands each modal window that opens to aAct until it says it is done.</summary>
@@ -52,7 +48,7 @@ Public Class ViewsTests
                      f.Controls.OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick()
                      Return True
                  End Function)
-        Run("bSave_Click", M, EventArgs.Empty)
+        Run(M, "bSave_Click", M, EventArgs.Empty)
     End Sub
 
     ''' <summary>Print preview from the ribbon: returns the document the preview window shows. There is no printer, so
@@ -68,7 +64,7 @@ Public Class ViewsTests
                                Next
                            End Sub
         t.Start()
-        Run("bPrintPreview_Click", M, EventArgs.Empty)
+        Run(M, "bPrintPreview_Click", M, EventArgs.Empty)
         For i As Integer = 1 To 10
             Application.DoEvents()
             Threading.Thread.Sleep(50)
@@ -85,7 +81,7 @@ Public Class ViewsTests
                      f.DialogResult = DialogResult.Cancel
                      Return True
                  End Function)
-        Run("bPrint_Click", M, EventArgs.Empty)
+        Run(M, "bPrint_Click", M, EventArgs.Empty)
         Return s
     End Function
 
@@ -125,7 +121,7 @@ Public Class ViewsTests
         SaveAs(f)
         Assert.Equal(data.Rows.Count, XDocument.Load(f).Root.Elements.Count)
         Assert.True(M.bCopy.Enabled)
-        Assert.Contains("manually select", MessageOf(Sub() Run("bCopy_Click", M, EventArgs.Empty)))
+        Assert.Contains("manually select", MessageOf(Sub() Run(M, "bCopy_Click", M, EventArgs.Empty)))
 
         ' The user opens the profile's group: the printed page shows its rows, tinted with their cycles' colours.
         GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(d.Grid, {New KeyEventArgs(Keys.Enter)})
@@ -152,7 +148,7 @@ Public Class ViewsTests
         Assert.Equal(d.Browser.DocumentText, File.ReadAllText(htm))
         SaveAs(xml)
         Assert.Equal(report.Root.Element("Data").ToString, XDocument.Load(xml).Root.Element("Data").ToString)
-        Run("bCopy_Click", M, EventArgs.Empty)
+        Run(M, "bCopy_Click", M, EventArgs.Empty)
         Assert.Equal(d.Browser.DocumentText, Clipboard.GetText)
 
         Assert.True(InkOnFirstPage(PreviewedDocument()) > 1000)
@@ -188,7 +184,7 @@ Public Class ViewsTests
         Click(M.bvGraph)
         Dim h As List(Of NavigationItem) = M.ActiveDocument.SharedInfo.Navigation.History
         Dim n As Integer = h.Count
-        Run("ChangeActiveDocumentView", DocType.Grid, False, False)
+        Run(M, "ChangeActiveDocumentView", DocType.Grid, False, False)
         Valmelor.Settings.Default.NavigationHistoryIncludeView = False
         Try
             Click(M.bvGraph)
@@ -220,7 +216,7 @@ Public Class ViewsTests
         Dim plain As Image = M.STip.GetSuperTooltip(M.bvTable).BodyImage
         Try
             Valmelor.Settings.Default.UILivePreviewEnabled = True
-            Run("bv_MouseEnter", M.bvTable, EventArgs.Empty)
+            Run(M, "bv_MouseEnter", M.bvTable, EventArgs.Empty)
             Dim shown As Bitmap = DirectCast(M.STip.GetSuperTooltip(M.bvTable).BodyImage, Bitmap)
             Assert.Equal(Valmelor.Settings.Default.UILivePreviewSize, shown.Width)
             ' The table's header, group row and cells give the picture many colours, where a bare control gives one.
@@ -233,7 +229,7 @@ Public Class ViewsTests
             Assert.True(colours.Count > 20, colours.Count.ToString)
         Finally
             Valmelor.Settings.Default.UILivePreviewEnabled = False
-            Run("bv_MouseEnter", M.bvTable, EventArgs.Empty)
+            Run(M, "bv_MouseEnter", M.bvTable, EventArgs.Empty)
             Valmelor.Settings.Default.UILivePreviewEnabled = True
         End Try
         Assert.Same(plain, M.STip.GetSuperTooltip(M.bvTable).BodyImage)
@@ -242,7 +238,7 @@ Public Class ViewsTests
     <Fact>
     Public Sub ClosingTheLastDocumentIsRefused()
         Dim e As New DevComponents.DotNetBar.DockTabClosingEventArgs(M.ActiveDocumentInfo.DockContainerItem)
-        Assert.Contains("Cannot close the only document", MessageOf(Sub() Run("DockMan_DockTabClosing", M.DockMan, e)))
+        Assert.Contains("Cannot close the only document", MessageOf(Sub() Run(M, "DockMan_DockTabClosing", M.DockMan, e)))
         Assert.True(e.Cancel)
     End Sub
 
