@@ -148,14 +148,15 @@ Friend Class EditProfile
     End Sub
 
     Private Sub SavePicture(ByVal aKey As Integer)
+        Dim ff As String = Application.StartupPath & "\Graphics\Profiles\" & aKey & ".png"
         ' Only a picture chosen in this dialog is written; a picture removed in it is deleted.
         If _img Is Nothing = False Then
             Try
-                _img.Save((Application.StartupPath & "\Graphics\Profiles\" & aKey & ".png").Replace("\", "/"), Imaging.ImageFormat.Png)
+                _img.Save(ff.Replace("\", "/"), Imaging.ImageFormat.Png)
             Catch
             End Try
-        ElseIf _delpic AndAlso My.Computer.FileSystem.FileExists(Application.StartupPath & "\Graphics\Profiles\" & aKey & ".png") Then
-            My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\Graphics\Profiles\" & aKey & ".png")
+        ElseIf _delpic AndAlso My.Computer.FileSystem.FileExists(ff) Then
+            My.Computer.FileSystem.DeleteFile(ff)
         End If
     End Sub
 

@@ -311,6 +311,49 @@ Friend Module Days
     End Function
 
     ''' <summary>
+    ''' True when the day's rule (Day, Weekday, Week, Month, Year) matches vDate.
+    ''' </summary>
+    Private Function FallsOn(ByVal vCustomDay As Day, ByVal vDate As Date) As Boolean
+        Dim vDay As Boolean, vWeekDay As Boolean, vWeek As Boolean, vMonth As Boolean, vYear As Boolean
+        vDay = False
+        vMonth = False
+        vWeek = False
+        vWeekDay = False
+        vYear = False
+
+        ' Each field either equals the date's part or is -1 and matches anything. A date
+        ' counts only when all five pass.
+        If vCustomDay.Day > -1 Then
+            If vCustomDay.Day = vDate.Day Then vDay = True
+        Else : vDay = True
+        End If
+        If vCustomDay.Weekday > -1 Then
+            If vCustomDay.Weekday = ConvertDayOfWeek(vDate.DayOfWeek) Then vWeekDay = True
+        Else : vWeekDay = True
+        End If
+        If vCustomDay.Week > -1 Then
+            ' Week 0 means the last occurrence of Weekday in the month. Week n means the
+            ' nth occurrence of the date's own weekday, so it is paired with a set Weekday
+            ' to pin a specific day.
+            If vCustomDay.Week = 0 Then
+                vWeek = IsLastWeekDayInMonth(vCustomDay.Weekday, vDate)
+            ElseIf vCustomDay.Week = GetWeekDayNumberInMonth(vDate) Then
+                vWeek = True
+            End If
+        Else : vWeek = True
+        End If
+        If vCustomDay.Month > -1 Then
+            If vCustomDay.Month = vDate.Month Then vMonth = True
+        Else : vMonth = True
+        End If
+        If vCustomDay.Year > -1 Then
+            If vCustomDay.Year = vDate.Year Then vYear = True
+        Else : vYear = True
+        End If
+        Return vDay And vWeekDay And vWeek And vMonth And vYear
+    End Function
+
+    ''' <summary>
     ''' For each custom day chosen by aIndexes (positions in vCustomDays), lists the dates from
     ''' aStart on which it falls. Both ends are included: 1 to 3 March covers three dates. An empty
     ''' aIndexes gives an empty list.
@@ -323,49 +366,12 @@ Friend Module Days
         Dim vCountdates As Integer = CInt(Math.Abs(DateDiff(DateInterval.Day, aStart, aEnd)))
         Dim vDate As Date
         Dim i As Integer, i2 As Integer
-        Dim vDay As Boolean, vWeekDay As Boolean, vWeek As Boolean, vMonth As Boolean, vYear As Boolean
 
         For i = 0 To vCountdates
             vDate = DateAdd(DateInterval.Day, i, aStart)
             For i2 = 0 To UBound(aIndexes)
                 vCustomDay = vCustomDays(aIndexes(i2))
-                vDay = False
-                vMonth = False
-                vWeek = False
-                vWeekDay = False
-                vYear = False
-
-                ' Each field either equals the date's part or is -1 and matches anything. A date
-                ' counts only when all five pass.
-                If vCustomDay.Day > -1 Then
-                    If vCustomDay.Day = vDate.Day Then vDay = True
-                Else : vDay = True
-                End If
-                If vCustomDay.Weekday > -1 Then
-                    If vCustomDay.Weekday = ConvertDayOfWeek(vDate.DayOfWeek) Then vWeekDay = True
-                Else : vWeekDay = True
-                End If
-                If vCustomDay.Week > -1 Then
-                    ' Week 0 means the last occurrence of Weekday in the month. Week n means the
-                    ' nth occurrence of the date's own weekday, so it is paired with a set Weekday
-                    ' to pin a specific day.
-                    If vCustomDay.Week = 0 Then
-                        vWeek = IsLastWeekDayInMonth(vCustomDay.Weekday, vDate)
-                    ElseIf vCustomDay.Week = GetWeekDayNumberInMonth(vDate) Then
-                        vWeek = True
-                    End If
-                Else : vWeek = True
-                End If
-                If vCustomDay.Month > -1 Then
-                    If vCustomDay.Month = vDate.Month Then vMonth = True
-                Else : vMonth = True
-                End If
-                If vCustomDay.Year > -1 Then
-                    If vCustomDay.Year = vDate.Year Then vYear = True
-                Else : vYear = True
-                End If
-
-                If vDay And vWeekDay And vWeek And vMonth And vYear Then
+                If FallsOn(vCustomDay, vDate) Then
                     vCountinvCustomDays += 1
                     vCustomDayInfo = New CustomDayInfo(vCustomDay, New List(Of Date))
                     vCustomDayInfo.StartDates.Add(vDate)
@@ -436,8 +442,7 @@ Friend Module Days
 
     ''' <summary>
     ''' Every date, at midnight, from the day of aStart to aEnd, both included, on which a holiday
-    ''' chosen by aIndexes (positions in vHolidays) falls, in date order; the fields match as in
-    ''' GenerateCustomDaysDates.
+    ''' chosen by aIndexes (positions in vHolidays) falls, in date order.
     ''' </summary>
     Friend Function GenerateHolidaysDates(ByVal aStart As Date, ByVal aEnd As Date, ByVal aIndexes() As Integer) As HolidayInfo()
         Dim vList As New List(Of HolidayInfo)
@@ -446,9 +451,7 @@ Friend Module Days
         Do While vDate <= aEnd
             For Each i As Integer In aIndexes
                 Dim h As Holiday = vHolidays(i)
-                If (h.Day = -1 OrElse h.Day = vDate.Day) AndAlso (h.Weekday = -1 OrElse h.Weekday = ConvertDayOfWeek(vDate.DayOfWeek)) _
-                    AndAlso (h.Week = -1 OrElse If(h.Week = 0, IsLastWeekDayInMonth(h.Weekday, vDate), h.Week = GetWeekDayNumberInMonth(vDate))) _
-                    AndAlso (h.Month = -1 OrElse h.Month = vDate.Month) AndAlso (h.Year = -1 OrElse h.Year = vDate.Year) Then
+                If FallsOn(h, vDate) Then
                     vList.Add(New HolidayInfo(h, vDate))
                 End If
             Next
