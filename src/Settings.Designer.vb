@@ -38,11 +38,13 @@
     End Property
 
     ''' <summary>
-    ''' Mono writes a setting still at its default as an empty value, which a text setting reads back
-    ''' as empty: the default is written instead.
+    ''' Mono writes a setting still at its default, or never read nor set, as an empty value, which a
+    ''' text setting reads back as empty: the value is read first, so that one never read takes its
+    ''' default, and the default is written instead.
     ''' </summary>
     Private Sub Settings_SettingsSaving(ByVal sender As Object, ByVal e As Global.System.ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
         For Each v As Global.System.Configuration.SettingsPropertyValue In Me.PropertyValues
+            Dim value As Object = v.PropertyValue
             If v.UsingDefaultValue Then v.SerializedValue = v.Property.DefaultValue
         Next
     End Sub

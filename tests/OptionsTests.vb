@@ -80,6 +80,18 @@ Public Class OptionsTests
     End Sub
 
     <Fact>
+    Public Sub SettingsNeverReadAreSavedAsTheirDefaults()
+        Dim s As New Settings
+        s.MainProfileID = Settings.Default.MainProfileID ' the first-run save: one set, the rest never read
+        s.PropertyValues("LocCulture").SerializedValue = Nothing ' and not in the file, as on a first start
+        s.PropertyValues("LocFormatDateLong").SerializedValue = Nothing
+        s.Save()
+        Dim saved As New Settings
+        Assert.Equal("us", saved.LocCulture)
+        Assert.Equal("MMMM dd, yyyy", saved.LocFormatDateLong)
+    End Sub
+
+    <Fact>
     Public Sub OptionsCloseSavesNothingAndResetConfirmationsSavesAtOnce()
         Dim tick0 As TimeSpan = Settings.Default.NavigationAutoNavTick
         Dim o As New Options
