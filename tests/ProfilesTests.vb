@@ -255,13 +255,13 @@ Public Class ProfilesTests
         d.tLastName.Text = "After"
         d.tDescription.Text = "It's edited."
         d.cGender.SelectedIndex = 1
-        d.BD.DateTime = New Date(1975, 3, 21, 10, 30, 0)
+        d.BD.DateTime = New Date(1975, 3, 5, 10, 30, 0)
         d.cFolders.Text = "Edited " & Now.Ticks
         Field(d, "_img").SetValue(d, New Bitmap(54, 54))
         Run(d, "DoOK")
         Dim r As DataRow = Row(p)
         Assert.Equal("Edna After", r("Name"))
-        Assert.Equal(New Date(1975, 3, 21, 10, 30, 0), r("BirthDate"))
+        Assert.Equal(New Date(1975, 3, 5, 10, 30, 0), r("BirthDate"))
         Assert.Equal(CLng(Gender.Female), r("Gender"))
         Assert.Equal("It's edited.", r("Description"))
         Assert.Equal(d.cFolders.Text, OleReturnQuery(v_dbCon, "SELECT Name FROM ProfilesFolders WHERE ID=" & CLng(r("Folder"))).Rows(0)(0))

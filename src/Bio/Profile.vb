@@ -126,8 +126,7 @@ Friend Class Profile
         End Get
         Set(ByVal Value As DateTime)
             _birthdate = Value
-            ' The date is put into the SQL as text formatted by the current culture.
-            If _dbbound Then OleExecuteNoQuery(v_dbCon, "UPDATE Profiles SET [BirthDate]='" & Value & "' WHERE [id]=" & ID)
+            If _dbbound Then OleExecuteNoQuery(v_dbCon, "UPDATE Profiles SET [BirthDate]='" & Value.ToString("dd/MM/yyyy HH:mm:ss") & "' WHERE [id]=" & ID)
         End Set
     End Property
 
