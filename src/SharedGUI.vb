@@ -70,7 +70,7 @@ Module SharedGUI
     '' PURPOSE: Popup a message relating to Beta restrictions or status
     Friend Sub BetaMessage(ByVal aMessage As String)
         If ShowMessage("BETA TEST NOTIFICATION", aMessage, Main.MessageBoxExButtons.Beta, Main.MessageBoxExIcon.Exclamation, False, fMain).Result = DialogResult.Yes Then
-            System.Diagnostics.Process.Start("mailto:suggestions@vendor.example?Subject=Biorhythms 2007 Feedbcak&Body=RE: " & aMessage)
+            OpenAddress("mailto:suggestions@vendor.example?Subject=Biorhythms 2007 Feedbcak&Body=RE: " & aMessage)
         End If
     End Sub
 
@@ -274,30 +274,39 @@ Module SharedGUI
     Friend Sub ImportProfiles()
     End Sub
 
+    '' PURPOSE: Hand a web or mail address to the system's opener, on Unix through xdg-open as one argument
+    Friend Sub OpenAddress(ByVal aAddress As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            System.Diagnostics.Process.Start("xdg-open", """" & aAddress & """")
+        Else
+            System.Diagnostics.Process.Start(aAddress)
+        End If
+    End Sub
+
     Friend Sub Buy(ByVal aRef As String)
         ' aRef is appended without URL encoding, so it must be a plain token like the ones callers
         ' pass.
-        System.Diagnostics.Process.Start("http://www.vendor.example/Order/sworder.aspx?ref=" & aRef & "&t=u&id=25&ed=1")
+        OpenAddress("http://www.vendor.example/Order/sworder.aspx?ref=" & aRef & "&t=u&id=25&ed=1")
     End Sub
 
     Friend Sub VisitHomepage()
-        System.Diagnostics.Process.Start("http://www.vendor.example/Products/BiorhythmsPlus/default.aspx?ref=prog&t=u")
+        OpenAddress("http://www.vendor.example/Products/BiorhythmsPlus/default.aspx?ref=prog&t=u")
     End Sub
 
     Friend Sub ShowEULA()
-        System.Diagnostics.Process.Start("http://www.vendor.example/Legal/eula.aspx?ref=prog&t=u&id=25&ed=" & Main.A_Ed & "&sn=" & Main.A_SN)
+        OpenAddress("http://www.vendor.example/Legal/eula.aspx?ref=prog&t=u&id=25&ed=" & Main.A_Ed & "&sn=" & Main.A_SN)
     End Sub
 
     Friend Sub CheckForUpdates()
-        System.Diagnostics.Process.Start("http://www.vendor.example/Products/Updates/default.aspx?ref=prog&t=u&id=25&ed=" & Main.A_Ed & "&sn=" & Main.A_SN)
+        OpenAddress("http://www.vendor.example/Products/Updates/default.aspx?ref=prog&t=u&id=25&ed=" & Main.A_Ed & "&sn=" & Main.A_SN)
     End Sub
 
     Friend Sub LaunchHelp(Optional ByVal aTopicID As Int32 = -1)
-        System.Diagnostics.Process.Start("http://www.vendor.example/Products/BiorhythmsPlus/Help/default.aspx?ref=prog&t=u")
+        OpenAddress("http://www.vendor.example/Products/BiorhythmsPlus/Help/default.aspx?ref=prog&t=u")
     End Sub
 
     Friend Sub LaunchSupport()
-        System.Diagnostics.Process.Start("http://www.vendor.example/Support/contact.aspx?ref=prog&t=u&pid=25&sn=" & Main.A_SN & "&ed=" & Main.A_Ed)
+        OpenAddress("http://www.vendor.example/Support/contact.aspx?ref=prog&t=u&pid=25&sn=" & Main.A_SN & "&ed=" & Main.A_Ed)
     End Sub
 
     Friend Sub UpgradeEdition()
@@ -305,7 +314,7 @@ Module SharedGUI
     End Sub
 
     Friend Sub RequestFeature()
-        System.Diagnostics.Process.Start("http://www.vendor.example/Support/contact.aspx?ref=prog&t=u&pid=25&sn=" & Main.A_SN & "&ed=" & Main.A_Ed & "&enq=2")
+        OpenAddress("http://www.vendor.example/Support/contact.aspx?ref=prog&t=u&pid=25&sn=" & Main.A_SN & "&ed=" & Main.A_Ed & "&enq=2")
     End Sub
 
     Friend Sub LearnBiorhythms(ByVal aForm As Form)

@@ -582,6 +582,6 @@ Partial Class fMain
     End Sub
 
     Private Sub MoreImageSetsH(ByVal sender As Object, ByVal e As System.EventArgs)
-        Process.Start("http://www.biosoftware.example/Products/BiorhythmsPlus/Resources/imagesets.aspx?ref=bp2008&sn=" & A_SN)
+        OpenAddress("http://www.biosoftware.example/Products/BiorhythmsPlus/Resources/imagesets.aspx?ref=bp2008&sn=" & A_SN)
     End Sub
 End Class

@@ -1,4 +1,4 @@
-Imports System.ComponentModel
+Imports System.IO
 Imports System.Reflection
 Imports Microsoft.Win32
 Imports Xunit
@@ -170,18 +170,29 @@ Public Class OptionsTests
         Assert.False(Settings.Default.HelpTutorTips)
     End Sub
 
-    ''' <summary>Each web and help item hands its address to Process.Start; this Mono throws for any address, a browser found or not.</summary>
+    ''' <summary>The Help button and the homepage item hand each its whole address, as one argument, to the xdg-open found first in PATH.</summary>
     <Fact>
-    Public Sub WebAndHelpItemsHandTheirAddressToTheSystem()
-        Dim a As New About
-        For Each c In {"bWeb_Click", "bWebHomepage_Click", "bWebUpdates_Click", "bWebRequestFeature_Click", "bMoreLics_Click", "btHelp_Click", "bHelpContents_Click"}.Select(Function(n) New Tuple(Of Object, String)(Main, n)).Concat(
-                      {"lHP_Click", "lSupport_Click", "lUpdate_Click", "lChangeEd_Click", "lEULA_Click"}.Select(Function(n) New Tuple(Of Object, String)(a, n)))
-            Dim ex As Exception = Record.Exception(Sub() Click(c.Item1, c.Item2))
-            If ex IsNot Nothing Then
-                Assert.IsType(Of Win32Exception)(ex.InnerException)
-                Assert.Contains("System.Diagnostics.Process.Start (System.String", ex.InnerException.StackTrace)
-            End If
-        Next
+    Public Sub WebAndHelpItemsHandTheirAddressToXdgOpen()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "xdg-" & Guid.NewGuid.ToString("N")), log As String = Path.Combine(dir, "log"), oldPath As String = Environment.GetEnvironmentVariable("PATH")
+        Directory.CreateDirectory(dir)
+        File.WriteAllText(Path.Combine(dir, "xdg-open"), "#!/bin/sh" & vbLf & "printf '%s\n' ""$@"" >> " & log & vbLf)
+        Process.Start("chmod", "+x " & Path.Combine(dir, "xdg-open")).WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", dir & ":" & oldPath)
+        Try
+            Assert.Null(Record.Exception(Sub() Click(Main, "btHelp_Click")))
+            Assert.Null(Record.Exception(Sub() Click(Main, "bWebHomepage_Click")))
+            Dim got As String() = {}
+            For i = 1 To 50
+                If File.Exists(log) Then got = File.ReadAllLines(log)
+                If got.Length >= 2 Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            Assert.Contains("http://www.vendor.example/Products/BiorhythmsPlus/Help/default.aspx?ref=prog&t=u", got)
+            Assert.Contains("http://www.vendor.example/Products/BiorhythmsPlus/default.aspx?ref=prog&t=u", got)
+        Finally
+            Environment.SetEnvironmentVariable("PATH", oldPath)
+            Directory.Delete(dir, True)
+        End Try
     End Sub
 
     <Fact>
