@@ -310,12 +310,24 @@ Namespace Infragistics.Win.UltraWinEditors
         Protected Overrides Sub UpdateEditText()
             ChangingText = True
             Text = Prefix & Value.ToString(If(ThousandsSeparator, "N", "F") & DecimalPlaces, CultureInfo.CurrentCulture) & Suffix
+            ChangingText = False
         End Sub
 
         Protected Overrides Sub ValidateEditText()
             If Prefix <> "" AndAlso Text.StartsWith(Prefix) Then Text = Text.Substring(Prefix.Length)
             If Suffix <> "" AndAlso Text.EndsWith(Suffix) Then Text = Text.Substring(0, Text.Length - Suffix.Length)
             MyBase.ValidateEditText()
+        End Sub
+
+        ''' <summary>Takes over typed text as soon as it is a number, as the real editor does; the caret keeps its place from the end.</summary>
+        Protected Overrides Sub OnTextChanged(e As EventArgs)
+            MyBase.OnTextChanged(e)
+            ' Suffix is Nothing while the base constructor sets the first text.
+            If Suffix Is Nothing OrElse Not UserEdit OrElse Not Decimal.TryParse(Text.Trim((Prefix & Suffix).ToCharArray), NumberStyles.Number, CultureInfo.CurrentCulture, Nothing) Then Return
+            Dim box As TextBox = Controls.OfType(Of TextBox).First
+            Dim tail As Integer = Text.Length - box.SelectionStart + If(Text.EndsWith(Suffix), 0, Suffix.Length)
+            ValidateEditText()
+            box.SelectionStart = Math.Max(0, Text.Length - tail)
         End Sub
 
         ''' <summary>Takes over typed text only; a value set by the spin buttons or in code stands.</summary>
