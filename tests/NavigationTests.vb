@@ -236,6 +236,29 @@ Public Class NavigationTests
     End Sub
 
     <Fact>
+    Public Sub AutoNavDialogTakesTypedIncrement()
+        Dim a As AutoNavInfo = Info.AutoNavInfo
+        Try
+            Dim f As New CustomAutoNav
+            f.AutoNavInfo = a
+            f.NewAutoNavType = AutoNavType.TimeIntervalBased
+            ' Each key as a typed character (WM_CHAR) to the editor's text box, its old value selected.
+            Dim type = Sub(ed As Control, keys As String)
+                           Dim tb As TextBox = ed.Controls.OfType(Of NumericUpDown).First.Controls.OfType(Of TextBox).First
+                           tb.SelectAll()
+                           For Each c As Char In keys
+                               Run(tb, "WndProc", Message.Create(tb.Handle, &H102, New IntPtr(AscW(c)), IntPtr.Zero))
+                           Next
+                       End Sub
+            type(f.nDays, "2") : type(f.nHours, "5") : type(f.nMinutes, "30")
+            Run(f, "bOK_Click", Nothing, EventArgs.Empty)
+            Assert.Equal(New TimeSpan(2, 5, 30, 0), a.Value2)
+        Finally
+            Info.AutoNavInfo = New AutoNavInfo
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub HistoryStepsListsAndWindow()
         Dim dt As Date() = {New Date(2023, 1, 1), New Date(2023, 2, 1), New Date(2023, 3, 1)}
         Reset(dt(0), D(30))
