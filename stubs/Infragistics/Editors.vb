@@ -319,11 +319,12 @@ Namespace Infragistics.Win.UltraWinEditors
             MyBase.ValidateEditText()
         End Sub
 
-        ''' <summary>Takes over typed text as soon as it is a number, as the real editor does; the caret keeps its place from the end.</summary>
+        ''' <summary>Takes over typed text as soon as it is a number in range, as the real editor does; the caret keeps its place from the end.</summary>
         Protected Overrides Sub OnTextChanged(e As EventArgs)
             MyBase.OnTextChanged(e)
+            Dim d As Decimal
             ' Suffix is Nothing while the base constructor sets the first text.
-            If Suffix Is Nothing OrElse Not UserEdit OrElse Not Decimal.TryParse(Text.Trim((Prefix & Suffix).ToCharArray), NumberStyles.Number, CultureInfo.CurrentCulture, Nothing) Then Return
+            If Suffix Is Nothing OrElse Not UserEdit OrElse Not Decimal.TryParse(Text.Trim((Prefix & Suffix).ToCharArray), NumberStyles.Number, CultureInfo.CurrentCulture, d) OrElse d < Minimum OrElse d > Maximum Then Return
             Dim box As TextBox = Controls.OfType(Of TextBox).First
             Dim tail As Integer = Text.Length - box.SelectionStart + If(Text.EndsWith(Suffix), 0, Suffix.Length)
             ValidateEditText()
