@@ -157,6 +157,26 @@ Public Class ViewsTests
     End Sub
 
     <Fact>
+    Public Sub TextReportsBothShownProfiles()
+        Click(M.bvTable)
+        Dim keys() As Integer = M.ActiveDocument.SharedInfo.Series.ProfilesKeys
+        Dim p As New Profile(New Date(1990, 3, 1), Gender.Female, "Sam Lee", "", 0, 1, False)
+        Valmelor.Main.vProfiles.AddDB(p)
+        Try
+            Run(M, "SelectedProfilesChangedHandler", New Integer() {keys(0), Valmelor.Main.vProfiles.LastKey})
+            Click(M.bvText)
+            Dim d As DocumentText = DirectCast(M.ActiveDocument, DocumentText)
+            For j As Integer = 0 To d.SharedInfo.Series.Count - 1
+                Assert.Contains(d.SharedInfo.Series(j).Profile.FullName, d.PrintDocument.DocumentName)
+                Assert.Contains(d.SharedInfo.Series(j).Cycle.Name & " " & Math.Round(CDbl(d.SharedInfo.Data.CyclesData.Rows(0)(j + 1)), Valmelor.Settings.Default.ViewsValueDecimalPlaces) & "%", d.Browser.Text)
+            Next
+        Finally
+            Run(M, "SelectedProfilesChangedHandler", keys)
+            Valmelor.Main.vProfiles.RemoveByDBID(p.ID)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SwitchingViewsKeepsTheDocumentAndUpdatesTheRibbonAndHistory()
         Click(M.bvGraph)
         Dim si As SharedInfo = M.ActiveDocument.SharedInfo

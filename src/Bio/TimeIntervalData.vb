@@ -76,7 +76,7 @@ Class TimeIntervalData
             Dim vCount As Integer = -1
             Dim vList(_cyclesdata.Count - 1) As Integer
             For i = 0 To _cyclesdata.Count - 1
-                If Array.IndexOf(vList, _cyclesdata(i).Cycle.Type) = -1 Then
+                If Array.IndexOf(vList, CInt(_cyclesdata(i).Cycle.Type)) = -1 Then
                     vCount += 1
                     ReDim Preserve vList(vCount)
                     vList(vCount) = _cyclesdata(i).Cycle.Type
