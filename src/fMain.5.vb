@@ -157,6 +157,7 @@ Partial Friend Class fMain
   ''' </summary>
   Private Sub SelectedActivitiesChangedHandler(ByVal SelectedActivitiesIndexes As Integer())
     ActiveDocument.SharedInfo.ActivitiesKeys = SelectedActivitiesIndexes
+    ActiveDocument.SharedInfo.Presentation.ActivitiesData = SelectedActivitiesIndexes.Length > 0
     Select Case ActiveDocumentType
       Case DocType.Calendar
         ActiveDocument.Commit()

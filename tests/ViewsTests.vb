@@ -177,6 +177,26 @@ Public Class ViewsTests
     End Sub
 
     <Fact>
+    Public Sub TextListsATickedActivityByNameOnTheDaysItsRangesHold()
+        Click(M.bvText)
+        Dim d As DocumentText = DirectCast(M.ActiveDocument, DocumentText)
+        Run(M, "btsActivities_Click", Nothing, EventArgs.Empty)
+        Dim node As TreeNode = M.cActivitySelector.Tree.Nodes(0).Nodes(1)
+        Dim a As Activity = Valmelor.Main.vActivities.GetByDBID(CInt(node.Tag))
+        Dim p As Profile = d.SharedInfo.Series(0).Profile
+        node.Checked = True
+        Try
+            Dim listed = XDocument.Load(Path.Combine(Application.StartupPath, "Templates", "report.xml")).Root.Element("Data").Elements("DateUnit").Select(Function(u) u.Elements("Activity").Any(Function(x) x.Value = a.Name)).ToList
+            Dim holds = d.SharedInfo.Data.TimeIntervalsData.Select(Function(t) a.CycleRanges.All(Function(r) r.Range.LowerBound <= Core.GetCycleValueAtDate(t.StartDate, r.Cycle, p) AndAlso Core.GetCycleValueAtDate(t.StartDate, r.Cycle, p) <= r.Range.UpperBound)).ToList
+            Assert.Contains(True, holds)
+            Assert.Equal(holds, listed)
+        Finally
+            M.cActivitySelector.BuildTree()
+            Run(M, "SelectedActivitiesChangedHandler", New Integer() {})
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SwitchingViewsKeepsTheDocumentAndUpdatesTheRibbonAndHistory()
         Click(M.bvGraph)
         Dim si As SharedInfo = M.ActiveDocument.SharedInfo

@@ -151,8 +151,8 @@ Module Core
     End Function
 
     ''' <summary>
-    ''' Columns follow the order of aActivitiesIndexes. BuildActivitiesDataForRange and
-    ''' BuildTimeIntervalsData map them back by position, so the same order must be used there.
+    ''' Columns follow the order of aActivitiesIndexes. BuildActivitiesDataForRange maps them back
+    ''' by position, so the same order must be used there.
     ''' </summary>
     Friend Function BuildActivitiesData(ByVal aProfilesIndexes() As Integer, ByVal aActivitiesIndexes() As Integer, ByVal aDR As DateRange, ByVal aTI As TimeSpan) As DataTable
         Dim i, j, cidx As Integer
@@ -520,9 +520,8 @@ Module Core
                 Dim actData As New ActivityData
                 With actData
                     .Active = ActivitiesData.Rows(i)(j)
-                    ' Column j belongs to the (j - 1)th visible activity, so ActivitiesData
-                    ' columns must follow the visible order.
-                    .Activity = vActivities.GetVisible(j - 1)
+                    ' Column j is named by its activity's database ID.
+                    .Activity = vActivities.GetByDBID(ActivitiesData.Columns(j).ColumnName)
                 End With
                 ActivityData.Add(actData)
             Next
