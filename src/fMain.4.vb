@@ -376,13 +376,13 @@ Partial Class fMain
         ' Profiles and cycles must already be loaded; the series are built from vProfiles and
         ' vCycles.
         Dim xP() As Integer = {vProfiles.GetKeyByDBID(My.Settings.MainProfileID)}
-        Dim xC() As Integer = {0, 5, 12}
+        Dim xC() As Integer = {0, 1}
         ' The range starts now and ends 30 days later.
         Dim DateRange As New DateRange(Now, DateAdd(DateInterval.Day, 30, Now))
         ' One day per step.
         Dim xTS As New TimeSpan(1, 0, 0, 0)
 
-        ' One series per profile and cycle pair: 1 profile times 3 cycle keys gives 3 series.
+        ' One series per profile and cycle pair: 1 profile times 2 cycle keys gives 2 series.
         For p As Integer = 0 To UBound(xP)
             For c As Integer = 0 To UBound(xC)
                 s.Add(New Serie(vProfiles(xP(p)), vCycles(xC(c)), DateRange))

@@ -11,8 +11,7 @@ Public Class StartTests
         Dim d As Documents.Document = ProgramFixture.FirstDocument
         Assert.IsType(Of Documents.DocumentGraph)(d)
         Assert.Equal({vProfiles.GetKeyByDBID(Settings.Default.MainProfileID)}, ProgramFixture.FirstProfiles)
-        Assert.Equal({0, 5, 12}, ProgramFixture.FirstCycles)
-        Assert.Equal(3, d.SharedInfo.Series.Count)
+        Assert.Equal({"Physical", "Emotional"}, Array.ConvertAll(ProgramFixture.FirstCycles, Function(k) vCycles(k).Name))
         Assert.Equal(30, Math.Round(d.SharedInfo.DateRange.Length.TotalDays))
         Assert.True(d.SharedInfo.Data.CyclesData.Rows.Count > 0)
     End Sub
