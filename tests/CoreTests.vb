@@ -51,6 +51,12 @@ Public Class CoreTests
     End Sub
 
     <Fact>
+    Public Sub AgeOnTheDayBeforeAMonthlyAnniversaryLacksThatMonth()
+        Dim a As Valmelor.Dates.DLDateInterval = Valmelor.Dates.CalcDateInterval(New Date(1980, 6, 15), New Date(2026, 12, 14, 22, 35, 0))
+        Assert.Equal({46, 5, 29}, {a.Years, a.Months, a.Weeks * 7 + a.Days})
+    End Sub
+
+    <Fact>
     Public Sub MoonAgeAndPhaseAtADate()
         ' The day of the reference new moon of MoonAge, 21 May 1993, and half a month later.
         Dim mNew As MoonInfo = Core.GetMoonInfo(New Date(1993, 5, 21))

@@ -65,7 +65,7 @@ Namespace Dates
 
             Dim addDate As Date = fromDate.AddMonths(nbrMonths)
 
-            If (DateDiff(DateInterval.Day, addDate, thruDate)) < 0 Then
+            If addDate > thruDate Then
                 nbrMonths = nbrMonths - 1
             End If
 
