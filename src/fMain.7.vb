@@ -232,12 +232,12 @@ Partial Friend Class fMain
 
             'Find out year of the next birthday
             bBN = New ButtonItem
-            ' Ties go to the following year. If the start date falls on the birthday's day of
-            ' year, the next birthday is a year later. Example: start 2023-10-01 (day 274), birth
-            ' 1990-07-04 08:30 (day 185); 274 >= 185, so the next birthday is 2024-07-04 08:30.
-            If dBD.DayOfYear >= p.BirthDate.DayOfYear Then
+            ' Ties go to the following year. If the start date falls on the birthday in its year,
+            ' the next birthday is a year later. Example: start 2023-10-01, birth 1990-07-04
+            ' 08:30; 2023-10-01 >= 2023-07-04, so the next birthday is 2024-07-04 08:30.
+            If dBD.Date >= p.BirthDate.AddYears(dBD.Year - p.BirthDate.Year).Date Then
                 dBTN = p.BirthDate.AddYears(dBD.Year + 1 - p.BirthDate.Year)
-            ElseIf dBD.DayOfYear < p.BirthDate.DayOfYear Then
+            Else
                 dBTN = p.BirthDate.AddYears(dBD.Year - p.BirthDate.Year)
             End If
             With bBN
@@ -268,10 +268,10 @@ Partial Friend Class fMain
             'Find out year of the last birthday
             bBP = New ButtonItem
             ' Ties go to the previous year, mirroring the next-birthday rule. For the same
-            ' example, 274 > 185, so the last birthday is 2023-07-04 08:30.
-            If dBD.DayOfYear <= p.BirthDate.DayOfYear Then
+            ' example, 2023-10-01 > 2023-07-04, so the last birthday is 2023-07-04 08:30.
+            If dBD.Date <= dBTC.Date Then
                 dBTP = p.BirthDate.AddYears(dBD.Year - 1 - p.BirthDate.Year)
-            ElseIf dBD.DayOfYear > p.BirthDate.DayOfYear Then
+            Else
                 dBTP = p.BirthDate.AddYears(dBD.Year - p.BirthDate.Year)
 
             End If

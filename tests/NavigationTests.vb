@@ -148,6 +148,22 @@ Public Class NavigationTests
     End Sub
 
     <Fact>
+    Public Sub NextAndLastBirthdayOfALeapYearBirthTheDayAfterInACommonYear()
+        Dim p As Profile = vProfiles(Info.Series.ProfilesKeys(0)), r0 As DateRange = Info.DateRange
+        Dim born As FieldInfo = GetType(Profile).GetField("_birthdate", Flags), keep As Date = p.BirthDate
+        Try
+            born.SetValue(p, New Date(1992, 3, 8, 8, 30, 0))
+            Info.DateRange = New DateRange(New Date(2029, 3, 9), New Date(2029, 4, 8))
+            Popup("bBirthday_PopupOpen", Main.bBirthday)
+            Dim items = Main.bBirthday.SubItems.Cast(Of BaseItem)()
+            Assert.Equal(New Date(2030, 3, 8, 8, 30, 0), items.First(Function(b) b.Name = "b_bd_n_1").Tag)
+            Assert.Equal(New Date(2029, 3, 8, 8, 30, 0), items.First(Function(b) b.Name = "b_bd_p_1").Tag)
+        Finally
+            born.SetValue(p, keep) : Info.DateRange = r0
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DurationFromPresetSliderEndDateAndDialog()
         Dim s As New Date(2022, 2, 1, 8, 0, 0)
         Reset(s, D(30))
