@@ -389,7 +389,7 @@ Partial Friend Class fMain
 
     Private Sub tNI_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tNI.Tick
         _NIStatusUpdateCount += 1
-        If _NIStatusUpdateCount = My.Settings.TrayStatusNotificationsMins Then
+        If _NIStatusUpdateCount >= My.Settings.TrayStatusNotificationsMins Then
             _NIStatusUpdateCount = 0
             SetupNI()
         End If

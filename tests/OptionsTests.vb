@@ -212,4 +212,19 @@ Public Class OptionsTests
         Run(Main, "NI_MouseDown", Nothing, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
         Main.mmTray.ClosePopup()
     End Sub
+
+    <Fact>
+    Public Sub TrayStatusComesWhenTheIntervalIsLoweredBelowTheCount()
+        Dim count As FieldInfo = GetType(Valmelor.fMain).GetField("_NIStatusUpdateCount", Flags), mins As Integer = Settings.Default.TrayStatusNotificationsMins
+        Main.NI.BalloonTipTitle = ""
+        count.SetValue(Main, 5)
+        Try
+            Settings.Default.TrayStatusNotificationsMins = 1
+            Click(Main, "tNI_Tick")
+        Finally
+            Settings.Default.TrayStatusNotificationsMins = mins
+        End Try
+        Assert.EndsWith("'s Status", Main.NI.BalloonTipTitle)
+        Assert.Equal(0, count.GetValue(Main))
+    End Sub
 End Class
