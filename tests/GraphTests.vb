@@ -220,6 +220,19 @@ Public Class GraphTests
     End Sub
 
     <Fact>
+    Public Sub WheelPanMovesTheEndDatePickerToo()
+        Dim d = Graph(), si = d.SharedInfo, r0 = si.DateRange
+        Try
+            Run(d, "ChartMouseZoomNavigate", New MouseEventArgs(MouseButtons.None, 0, 10, 10, -600), Not Settings.Default.NavigationMouseWheelZoomWithCtrl)
+            Assert.NotEqual(r0.EndDate, si.DateRange.EndDate)
+            Assert.Equal(si.DateRange.EndDate, Main.UDEEndDate.DateTime)
+        Finally
+            si.DateRange = r0 : d.Commit()
+            Run(Main, "UpdateNavigationUI", d)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SaveWritesTheGraphAsEachImageFormat()
         Dim d = Graph(), dir = IO.Path.Combine(IO.Path.GetTempPath(), "graphtests-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(dir)

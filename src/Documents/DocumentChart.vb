@@ -148,10 +148,11 @@ Friend Class DocumentChart
         If Name = mainform.ActiveDocument.Name Then
 
             ' This is an exclusive-or of the setting and the Ctrl state: when exactly one is true
-            ' only the start date is refreshed, otherwise the end date, duration, interval and
+            ' only the start and end dates are refreshed, otherwise the duration, interval and
             ' zoom are refreshed as well.
             If (My.Settings.NavigationMouseWheelZoomWithCtrl And Not aCtrlDown) Or (Not My.Settings.NavigationMouseWheelZoomWithCtrl And aCtrlDown) Then
                 mainform.UpdateStartDateUI(SharedInfo.DateRange.StartDate)
+                mainform.UpdateEndDateUI(SharedInfo.DateRange.EndDate)
             Else
                 mainform.UpdateStartDateUI(SharedInfo.DateRange.StartDate)
                 mainform.UpdateEndDateUI(SharedInfo.DateRange.EndDate)

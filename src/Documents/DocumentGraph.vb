@@ -586,12 +586,13 @@ Namespace Documents
             ' date controls.
             If Me.Name = .ActiveDocument.Name Then
                 ' This is true when the Ctrl state differs from the
-                ' NavigationMouseWheelZoomWithCtrl setting. In that case only the start date UI is
-                ' refreshed. Otherwise the end date, duration, interval and zoom are refreshed as
+                ' NavigationMouseWheelZoomWithCtrl setting. In that case only the start and end
+                ' date UI are refreshed. Otherwise the duration, interval and zoom are refreshed as
                 ' well.
                 If (My.Settings.NavigationMouseWheelZoomWithCtrl And (aCtrlDown = False)) Or _
                 (My.Settings.NavigationMouseWheelZoomWithCtrl = False And (aCtrlDown = True)) Then
                     .UpdateStartDateUI(Me.SharedInfo.DateRange.StartDate)
+                    .UpdateEndDateUI(Me.SharedInfo.DateRange.EndDate)
                 Else
                     .UpdateStartDateUI(Me.SharedInfo.DateRange.StartDate)
                     .UpdateEndDateUI(Me.SharedInfo.DateRange.EndDate)
