@@ -85,9 +85,10 @@ Public Class ViewsTests
         Return s
     End Function
 
-    ''' <summary>Prints the first page onto a bitmap, as no printer is here, and counts its dark pixels.</summary>
+    ''' <summary>Prints the first page onto a bitmap of a printer's 72 points an inch, as no printer is here, and counts its dark pixels.</summary>
     Private Shared Function InkOnFirstPage(ByVal aDoc As PrintDocument) As Integer
         Dim b As New Bitmap(425, 550)
+        b.SetResolution(72, 72)
         Using g As Graphics = Graphics.FromImage(b)
             g.Clear(Color.White)
             Dim t As Type = GetType(PrintDocument)
@@ -130,6 +131,22 @@ Public Class ViewsTests
         Assert.Equal(Color.FromArgb(25, d.SharedInfo.Series(0).Cycle.Color), d.Grid.GetRow(1).Cells(1).FormatStyle.BackColor)
         Assert.Equal("Print", PrintDialogTitle())
         File.Delete(f)
+    End Sub
+
+    ''' <summary>Mono's printer graphics takes text in points: on a bitmap of 72 pixels an inch, the Table's header row, an inch
+    ''' down, has its captions.</summary>
+    <Fact>
+    Public Sub TheTablePrintsTheCaptionsOfItsHeaderRow()
+        Click(M.bvTable)
+        Dim b As New Bitmap(612, 792)
+        b.SetResolution(72, 72)
+        Using g As Graphics = Graphics.FromImage(b)
+            g.Clear(Color.White)
+            Dim d As PrintDocument = DirectCast(M.ActiveDocument, DocumentGrid).PrintDocument
+            Run(d, "OnBeginPrint", New PrintEventArgs)
+            Run(d, "OnPrintPage", New PrintPageEventArgs(g, New Rectangle(100, 100, 650, 900), New Rectangle(0, 0, 850, 1100), New PageSettings))
+        End Using
+        Assert.True(Enumerable.Range(72, 468).Sum(Function(x) Enumerable.Range(72, 13).Count(Function(y) b.GetPixel(x, y).GetBrightness < 0.5)) > 50)
     End Sub
 
     <Fact>

@@ -693,6 +693,9 @@ Namespace Janus.Windows.GridEX
 
         Protected Overrides Sub OnPrintPage(ByVal e As PrintPageEventArgs)
             MyBase.OnPrintPage(e)
+            ' Mono places a printer's text in points whatever the page unit (a preview's in its pixels, as the page unit):
+            ' a printed page is drawn in points, scaled to hundredths of an inch.
+            If Not PrintController.IsPreview Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.ScaleTransform(0.72F, 0.72F)
             _next = GridEX.PrintPage(e.Graphics, e.MarginBounds, _rows, _next)
             e.HasMorePages = _next < _rows.Count
         End Sub
