@@ -271,4 +271,24 @@ Public Class GraphTests
             Assert.Contains(d.SharedInfo.Series.Item(0).Cycle.Color.ToArgb(), cols)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub PrintAfterPreviewReachesAPrintingControllerAndPreviewAfterPrintAPreviewOne()
+        Dim pd As PrintDocument = Graph().PrintDocument, own As PrintController = pd.PrintController, previews As New List(Of Boolean)
+        Dim begin As PrintEventHandler = Sub(s, e)
+                                             previews.Add(pd.PrintController.IsPreview)
+                                             e.Cancel = True
+                                         End Sub
+        ' The print dialog is accepted, the preview and any box closed.
+        Dim close As Action(Of Form) = Sub(f)
+                                           If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
+                                       End Sub
+        AddHandler pd.BeginPrint, begin
+        WithDialogs(close, Sub() Run(Main, "DoPrintPrview"))
+        WithDialogs(close, Sub() Run(Main, "DoPrint"))
+        WithDialogs(close, Sub() Run(Main, "DoPrintPrview"))
+        RemoveHandler pd.BeginPrint, begin
+        pd.PrintController = own
+        Assert.Equal({True, False, True}, previews)
+    End Sub
 End Class

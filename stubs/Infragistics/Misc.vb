@@ -111,7 +111,12 @@ Namespace Infragistics.Win.Printing
         Public Function ShowDialog(Optional owner As IWin32Window = Nothing) As DialogResult
             Using d As New PrintPreviewDialog With {.Document = Document, .Width = 800, .Height = 600}
                 If Document IsNot Nothing Then d.Text = Document.DocumentName
-                Return d.ShowDialog(owner)
+                ' Mono's preview keeps a print controller that a print dialog left on the document, and leaves its own
+                ' there after: it gets a fresh one, and the document's is put back.
+                Dim own As PrintController = Document.PrintController
+                Document.PrintController = New PreviewPrintController
+                ShowDialog = d.ShowDialog(owner)
+                Document.PrintController = own
             End Using
         End Function
     End Class
