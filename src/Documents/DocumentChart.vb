@@ -147,15 +147,11 @@ Friend Class DocumentChart
         'Update UI only if this document is active
         If Name = mainform.ActiveDocument.Name Then
 
-            ' This is an exclusive-or of the setting and the Ctrl state: when exactly one is true
-            ' only the start and end dates are refreshed, otherwise the duration, interval and
-            ' zoom are refreshed as well.
-            If (My.Settings.NavigationMouseWheelZoomWithCtrl And Not aCtrlDown) Or (Not My.Settings.NavigationMouseWheelZoomWithCtrl And aCtrlDown) Then
-                mainform.UpdateStartDateUI(SharedInfo.DateRange.StartDate)
-                mainform.UpdateEndDateUI(SharedInfo.DateRange.EndDate)
-            Else
-                mainform.UpdateStartDateUI(SharedInfo.DateRange.StartDate)
-                mainform.UpdateEndDateUI(SharedInfo.DateRange.EndDate)
+            mainform.UpdateStartDateUI(SharedInfo.DateRange.StartDate)
+            mainform.UpdateEndDateUI(SharedInfo.DateRange.EndDate)
+            ' When the setting and the Ctrl state agree the wheel zoomed, and the duration,
+            ' interval and zoom are refreshed as well.
+            If My.Settings.NavigationMouseWheelZoomWithCtrl = aCtrlDown Then
                 mainform.UpdateDurationUI(SharedInfo.DateRange.Length)
                 mainform.UpdateTimeIntervalUI(SharedInfo.TimeInterval)
                 mainform.UpdateZoomUI(SharedInfo.DateRange.Length)

@@ -585,17 +585,11 @@ Namespace Documents
             ' Only the document that is active in the main window pushes its range to the shared
             ' date controls.
             If Me.Name = .ActiveDocument.Name Then
-                ' This is true when the Ctrl state differs from the
-                ' NavigationMouseWheelZoomWithCtrl setting. In that case only the start and end
-                ' date UI are refreshed. Otherwise the duration, interval and zoom are refreshed as
-                ' well.
-                If (My.Settings.NavigationMouseWheelZoomWithCtrl And (aCtrlDown = False)) Or _
-                (My.Settings.NavigationMouseWheelZoomWithCtrl = False And (aCtrlDown = True)) Then
-                    .UpdateStartDateUI(Me.SharedInfo.DateRange.StartDate)
-                    .UpdateEndDateUI(Me.SharedInfo.DateRange.EndDate)
-                Else
-                    .UpdateStartDateUI(Me.SharedInfo.DateRange.StartDate)
-                    .UpdateEndDateUI(Me.SharedInfo.DateRange.EndDate)
+                .UpdateStartDateUI(Me.SharedInfo.DateRange.StartDate)
+                .UpdateEndDateUI(Me.SharedInfo.DateRange.EndDate)
+                ' When the Ctrl state matches the NavigationMouseWheelZoomWithCtrl setting the wheel
+                ' zoomed, and the duration, interval and zoom are refreshed as well.
+                If My.Settings.NavigationMouseWheelZoomWithCtrl = aCtrlDown Then
                     .UpdateDurationUI(Me.SharedInfo.DateRange.Length)
                     .UpdateTimeIntervalUI(Me.SharedInfo.TimeInterval)
                     .UpdateZoomUI(Me.SharedInfo.DateRange.Length)
