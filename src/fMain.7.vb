@@ -230,12 +230,17 @@ Partial Friend Class fMain
                 .Image = My.Resources.ButtonIcons.birthtime
             End With
 
+            ' This is the birthday in the start date's year, whether or not it has already passed.
+            ' It can equal either the next or the last birthday. AddYears puts a birthday on 29
+            ' February on the 28th in other years.
+            dBTC = p.BirthDate.AddYears(dBD.Year - p.BirthDate.Year)
+
             'Find out year of the next birthday
             bBN = New ButtonItem
             ' Ties go to the following year. If the start date falls on the birthday in its year,
             ' the next birthday is a year later. Example: start 2023-10-01, birth 1990-07-04
             ' 08:30; 2023-10-01 >= 2023-07-04, so the next birthday is 2024-07-04 08:30.
-            If dBD.Date >= p.BirthDate.AddYears(dBD.Year - p.BirthDate.Year).Date Then
+            If dBD.Date >= dBTC.Date Then
                 dBTN = p.BirthDate.AddYears(dBD.Year + 1 - p.BirthDate.Year)
             Else
                 dBTN = p.BirthDate.AddYears(dBD.Year - p.BirthDate.Year)
@@ -252,11 +257,6 @@ Partial Friend Class fMain
 
             'Find out year of the birthday
             bBC = New ButtonItem
-            ' This is the birthday in the start date's year, whether or not it has already passed.
-            ' It can equal either the next or the last birthday. AddYears puts a birthday on 29
-            ' February on the 28th in other years.
-            dBTC = p.BirthDate.AddYears(dBD.Year - p.BirthDate.Year)
-
             With bBC
                 .CanCustomize = False
                 .Name = "b_bd_c_" & ixProfile
