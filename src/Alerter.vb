@@ -43,7 +43,7 @@ Module Alerter
                     vRet.Title = "Upcoming " & aADI.Cycle.Name & _
                                     " Critical Day"
                     vRet.Description = aADI.Cycle.Name & " Critical Day" & _
-                    " will start at " & Format(aADI.FutureStartDate, "hh:mm") & " on " & _
+                    " will start at " & Format(aADI.FutureStartDate, "HH:mm") & " on " & _
                         Format(aADI.FutureStartDate, "MMMM dd, yyyy") & vbNewLine & _
                         "On that day, you should not engage in activities like " & _
                         MiscFunctions.PrepareString(aADI.Cycle.Activities, True) & "!"
@@ -60,7 +60,7 @@ Module Alerter
                     vRet.EndDate = aADI.EndDate
                 Else
                     vRet.Title = "Upcoming " & aADI.Cycle.Name & " Zero Day"
-                    vRet.Description = aADI.Cycle.Name & " Zero Day will start at " & Format(aADI.FutureStartDate, "hh:mm") & " on " & _
+                    vRet.Description = aADI.Cycle.Name & " Zero Day will start at " & Format(aADI.FutureStartDate, "HH:mm") & " on " & _
                         Format(aADI.FutureStartDate, "MMMM dd, yyyy") & vbNewLine & _
                         "On that day, you should not engage in activities like " & _
                         MiscFunctions.PrepareString(aADI.Cycle.Activities, True) & "!"
@@ -84,7 +84,7 @@ Module Alerter
                     vRet.EndDate = aADI.EndDate
                 Else
                     vRet.Title = "Upcoming " & aADI.Activity.Name & " Opportunity"
-                    vRet.Description = Bio.Core.GetActivityText(aADI.Activity, aADI.Profile, New Bio.DateRange(aADI.StartDate, aADI.EndDate))
+                    vRet.Description = Bio.Core.GetActivityText(aADI.Activity, aADI.Profile, New Bio.DateRange(aADI.FutureStartDate, aADI.EndDate))
                     vRet.StartDate = aADI.FutureStartDate
                     vRet.EndDate = aADI.EndDate
                 End If
@@ -196,7 +196,7 @@ Module Alerter
                             vADI.IsFutureReminder = False
                             vRet.Add(vADI)
 
-                            If arg.ShowCyclesReminders Then
+                            If arg.ShowCyclesReminders AndAlso vADT < vNow.Add(arg.ComingDayReminder) Then
 
                                 ' The same item is added a second time as a reminder. It fires
                                 ' ComingDayReminder before the event, and FutureStartDate holds
@@ -347,7 +347,7 @@ Module Alerter
                             vRet.Add(vADI)
 
                             If arg.ShowActivitiesReminders Then
-                                vADI.StartDate = CDate(vTbl.Rows(vDtT)("StartDate")).AddMinutes(vX * arg.TimerCheckCoeff).Subtract(arg.ComingDayReminder)
+                                vADI.StartDate = CDate(vTbl.Rows(vDtT)("StartDate")).AddMinutes(vX * arg.TimerCheckCoeff).Subtract(arg.ComingActivityReminder)
                                 vADI.FutureStartDate = CDate(vTbl.Rows(vDtT)("StartDate")).AddMinutes(vX * arg.TimerCheckCoeff)
                                 vADI.IsFutureReminder = True
                                 vRet.Add(vADI)
@@ -369,7 +369,7 @@ Module Alerter
                     For Each vActToCheck As Bio.Activity In arg.Activities
                         Dim vTbl As DataTable = Bio.Core.BuildActivityDataForRange(vP, vDR1, New TimeSpan(0, 5, 0), vActToCheck, Bio.Core.BuildActivitiesData(vP, vActToCheck, vDR1))
                         For vDtT As Integer = 0 To vTbl.Rows.Count - 1
-                            If vTbl.Rows(vDtT)("EndDate") = vFrom Then vTbl.Rows(vDtT)("EndDate") = Bio.Core.BuildActivityDataForRange(vP, vDR2, New TimeSpan(4, 0, 0), vActToCheck, Bio.Core.BuildActivitiesData(vP, vActToCheck, vDR2)).Rows(vDtT)("EndDate")
+                            If vTbl.Rows(vDtT)("EndDate") = vTo Then vTbl.Rows(vDtT)("EndDate") = Bio.Core.BuildActivityDataForRange(vP, vDR2, New TimeSpan(4, 0, 0), vActToCheck, Bio.Core.BuildActivitiesData(vP, vActToCheck, vDR2)).Rows(vDtT)("EndDate")
 
                             For vX As Integer = 0 To arg.ShowSameAlertExtraNum - 1
                                 Dim vADI As New AlerterDataItem
@@ -509,7 +509,7 @@ Module Alerter
         ' appended, and is restarted only after that.
         My.Forms.fMain.StopAlerter()
         ' The old list must be captured before BuildAlerterData replaces AlerterData, because its
-        ' pending reminders are appended afterwards. AlerterData must already hold a list, or
+        ' pending snoozes are appended afterwards. AlerterData must already hold a list, or
         ' reading Count throws.
         Dim vListQW As List(Of AlerterDataItem) = AlerterData
         AlerterData = BuildAlerterData(CreateAlerterBuildDataSettings)
@@ -517,9 +517,9 @@ Module Alerter
         Dim vNow As DateTime = Now()
         For vIx As Integer = 0 To vListQW.Count - 1
             Dim vItem As AlerterDataItem = vListQW.Item(vIx)
-            ' Every future reminder whose fire time is still ahead is carried over, both user
-            ' snoozes and reminders built by BuildAlerterData.
-            If vItem.IsFutureReminder And vListQW(vIx).StartDate > vNow Then
+            ' Every user snooze whose fire time is still ahead is carried over; reminders built
+            ' by BuildAlerterData are already rebuilt above.
+            If vItem.IsUserFutureReminder And vListQW(vIx).StartDate > vNow Then
                 AlerterData.Add(vListQW(vIx))
             End If
         Next
@@ -598,8 +598,9 @@ Module Alerter
         Dim vAlerts As List(Of AlerterDataItem) = New List(Of AlerterDataItem)
         Dim vAlertsToCheck As List(Of AlerterDataItem) = AlerterData
         Dim vLag As Long = lag
-        For vIx As Integer = 1 To 4
-            vAlerts.Add(vAlertsToCheck(vIx))
+        Dim vNow As DateTime = Now
+        For vIx As Integer = 0 To vAlertsToCheck.Count - 1
+            If vAlertsToCheck(vIx).StartDate <= vNow AndAlso vAlertsToCheck(vIx).StartDate > vNow.AddMilliseconds(-My.Forms.fMain.tAlerter.Interval) Then vAlerts.Add(vAlertsToCheck(vIx))
         Next
 
         For vIx As Integer = 0 To vAlerts.Count - 1
