@@ -62,12 +62,13 @@ Class SunZodiacSigns
     End Function
 
     'retrieves the index for an item having the specified dbid
-    'returns nothing when resource not found with dbid
+    'returns -1 when resource not found with dbid
     Friend Function GetIndexByDBID(ByVal id As Long) As Integer
-        ' Integer Nothing is 0, so a missing ID gives 0.
+        ' A missing ID gives -1, which is never a valid index.
         For i As Integer = 0 To Me.Count - 1
             If Me(i).ID = id Then Return i
         Next
+        Return -1
     End Function
 
     'removes the item having the specified dbid from the list and the db

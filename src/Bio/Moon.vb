@@ -132,7 +132,7 @@ Class MoonPhases
     End Function
 
     ''' <summary>
-    ''' Returns 0 when no phase has this ID, the same result as a match at index 0.
+    ''' Returns -1 when no phase has this ID, which is never an index.
     ''' </summary>
     Friend Function GetIndexByDBID(ByVal id As Long) As Integer
         For i As Integer = 0 To Me.Count - 1
@@ -140,6 +140,7 @@ Class MoonPhases
                 Return i
             End If
         Next
+        Return -1
     End Function
 
     ''' <summary>
