@@ -140,6 +140,7 @@ Friend Class Combinations
             For Each c As KeyValuePair(Of Integer, Combination) In Me
                 If c.Value.ID = id Then Return c.Key
             Next
+            Return -1
         End Get
     End Property
 
