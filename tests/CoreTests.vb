@@ -24,8 +24,12 @@ Public Class CoreTests
         Dim c As New Cycle(TimeSpan.FromDays(20), "Test", CycleType.Primary, 0)
         Dim p As Profile = NewProfile(Birth)
         Dim r As New DateRange(Birth.AddDays(45), Birth.AddDays(105))
-        Assert.Equal({Birth.AddDays(60), Birth.AddDays(80), Birth.AddDays(100)}, Core.GetZeroDays(p, c, r).Take(3))
-        Assert.Equal({Birth.AddDays(50), Birth.AddDays(70), Birth.AddDays(90)}, Core.GetCriticalDays(p, c, r).Take(3))
+        Assert.Equal({Birth.AddDays(60), Birth.AddDays(80), Birth.AddDays(100)}, Core.GetZeroDays(p, c, r))
+        Assert.Equal({Birth.AddDays(50), Birth.AddDays(70), Birth.AddDays(90)}, Core.GetCriticalDays(p, c, r))
+        ' Up phases run from 12.5 to 37.5 % of the period, down phases from 62.5 to 87.5 %: the up
+        ' phase under way at the range start is listed, the down phase that ended before it is not.
+        Assert.Equal({42.5, 62.5, 82.5, 102.5}, Core.GetUPPhases(p, c, r).Select(Function(x) (x.StartDate - Birth).TotalDays))
+        Assert.Equal({52.5, 72.5, 92.5}, Core.GetDOWNPhases(p, c, r).Select(Function(x) (x.StartDate - Birth).TotalDays))
     End Sub
 
     <Fact>
@@ -58,8 +62,8 @@ Public Class CoreTests
 
     <Fact>
     Public Sub MoonAgeAndPhaseAtADate()
-        ' The day of the reference new moon of MoonAge, 21 May 1993, and half a month later.
-        Dim mNew As MoonInfo = Core.GetMoonInfo(New Date(1993, 5, 21))
+        ' The day after the reference new moon of MoonAge (21 May 1993), and half a month later.
+        Dim mNew As MoonInfo = Core.GetMoonInfo(New Date(1993, 5, 22))
         Dim mFull As MoonInfo = Core.GetMoonInfo(New Date(1993, 6, 6))
         Assert.True(mNew.Age.TotalDays < 1)
         Assert.Equal(MoonPhaseType.NewMoon, CType(mNew.Phase.ID, MoonPhaseType))

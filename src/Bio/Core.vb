@@ -17,7 +17,11 @@ Module Core
         month = aDate.Month
         year = aDate.Year
         'Calculating the Julian Day (JD) using the magic formula
-        Return 2 - year / 100 + year / 100 / 4 + day + 365.25 * (year + 4716) + 30.6001 * (month + 1) - 1524.5
+        If month <= 2 Then
+            year -= 1
+            month += 12
+        End If
+        Return 2 - year \ 100 + (year \ 100) \ 4 + day + Math.Floor(365.25 * (year + 4716)) + Math.Floor(30.6001 * (month + 1)) - 1524.5
     End Function
 
     ''' <summary>
@@ -274,7 +278,7 @@ Module Core
     Friend Function BuildCyclesData(ByVal srs As Series, ByVal du As TimeSpan) As DataTable
         Dim dr As DataRow
         Dim cDU, LODU As Double
-        Dim CvalLO As Double
+        Dim CvalLO() As Double
         Dim dt As DataTable
         Dim BirthDUs() As Double = Nothing
         Dim fdr As DateRange
@@ -309,6 +313,7 @@ Module Core
             ' 259200 \ 3600 = 72 rows, from the start up to but not including the end.
             Dus = Math.Abs(DateDiff(DateInterval.Second, CStart, CEnd, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)) \ du.TotalSeconds
             ReDim BirthDUs(srs.Count - 1)
+            ReDim CvalLO(srs.Count - 1)
             For i = 0 To srs.Count - 1 'computing current time span in days
                 ' Each series' age is counted to its own start date, but the step index i - 1
                 ' counts from the earliest start. The two agree only when all series share one
@@ -345,15 +350,15 @@ Module Core
                             End Select
                             ' The first row has no earlier value, so the previous value passed on
                             ' is the current one.
-                            If i = 1 Then CvalLO = CVal
+                            If i = 1 Then CvalLO(j) = CVal
                             ' A positive ValueThreshold is passed with 0 decimal places. Otherwise
                             ' no threshold is used and the view's decimal places apply.
                             If vt > 0 Then
-                                dr(j + 1) = AdjustValue(CVal, CvalLO, vt, 0)
+                                dr(j + 1) = AdjustValue(CVal, CvalLO(j), vt, 0)
                             Else
-                                dr(j + 1) = AdjustValue(CVal, CvalLO, 0, VD)
+                                dr(j + 1) = AdjustValue(CVal, CvalLO(j), 0, VD)
                             End If
-                            CvalLO = CVal
+                            CvalLO(j) = CVal
                         End If
                     Next
                     dt.Rows.Add(dr)
@@ -491,7 +496,7 @@ Module Core
                     Else
                         ' Past the last row there is no stored next value, so one is computed
                         ' directly.
-                        .NextValue = ComputeCycleValue(srs(j).Cycle.Period.TotalSeconds, CyclesData.Rows.Count, Math.Abs(DateDiff( _
+                        .NextValue = ComputeCycleValue(srs(j).Cycle.Period.TotalSeconds / BDU.TotalSeconds, CyclesData.Rows.Count, Math.Abs(DateDiff( _
                                                                                                                                     DateInterval.Second, _
                                                             srs(j).Profile.BirthDate, _
                                                             srs(j).DateRange.StartDate, _
@@ -501,7 +506,7 @@ Module Core
                     If i > 0 Then
                         .PreviousValue = CyclesData.Rows(i - 1)(j + 1)
                     Else
-                        .PreviousValue = ComputeCycleValue(srs(j).Cycle.Period.TotalSeconds, 0, Math.Abs(DateDiff( _
+                        .PreviousValue = ComputeCycleValue(srs(j).Cycle.Period.TotalSeconds / BDU.TotalSeconds, 0, Math.Abs(DateDiff( _
                                                                                                     DateInterval.Second, _
                                             srs(j).Profile.BirthDate, _
                                             srs(j).DateRange.StartDate, _
@@ -803,12 +808,14 @@ Module Core
             LPU = DateAdd(DateInterval.Minute, (Dus * aCycle.Period.TotalSeconds) / 60, FPU)
             Dim ldus, uds As Integer
             uds = Math.Floor(Math.Abs(DateDiff(DateInterval.Second, LPU, aDateRange.EndDate, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)) / aCycle.Period.TotalSeconds)
-            ldus = uds + 1 'because we need ones to because of zero-based DateRanges
+            ' The phase that starts at LPU is left out when it has ended by the range start.
+            Dim sk As Integer = If(LPU.AddSeconds(aCycle.Period.TotalSeconds * (vo_Cycles_DownPhaseEnd - vo_Cycles_DownPhaseStart) / 100) > aDateRange.StartDate, 0, 1)
+            ldus = uds + 1 - sk
             Dim res(ldus - 1) As DateRange
-            For i As Integer = 1 To ldus
+            For i As Integer = 1 + sk To ldus + sk
                 ' Each range lasts (end % - start %) of the period. Example: 0 to 50 of 23 days
                 ' gives 11.5 days.
-                res(i - 1) = New DateRange(DateAdd(DateInterval.Second, (i * aCycle.Period.TotalSeconds), LPU), DateAdd(DateInterval.Second, (i * aCycle.Period.TotalSeconds), LPU).AddSeconds(aCycle.Period.TotalSeconds * (vo_Cycles_DownPhaseEnd / 100) - (aCycle.Period.TotalSeconds * (vo_Cycles_DownPhaseStart / 100))))
+                res(i - 1 - sk) = New DateRange(DateAdd(DateInterval.Second, ((i - 1) * aCycle.Period.TotalSeconds), LPU), DateAdd(DateInterval.Second, ((i - 1) * aCycle.Period.TotalSeconds), LPU).AddSeconds(aCycle.Period.TotalSeconds * (vo_Cycles_DownPhaseEnd / 100) - (aCycle.Period.TotalSeconds * (vo_Cycles_DownPhaseStart / 100))))
             Next
             Return res
         Else
@@ -827,10 +834,12 @@ Module Core
             LPU = DateAdd(DateInterval.Minute, (Dus * aCycle.Period.TotalSeconds) / 60, FPU)
             Dim ldus, uds As Integer
             uds = Math.Floor(Math.Abs(DateDiff(DateInterval.Second, LPU, aDateRange.EndDate, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)) / aCycle.Period.TotalSeconds)
-            ldus = uds + 1 'because we need ones to because of zero-based DateRanges
+            ' The phase that starts at LPU is left out when it has ended by the range start.
+            Dim sk As Integer = If(LPU.AddSeconds(aCycle.Period.TotalSeconds * (vo_Cycles_UpPhaseEnd - vo_Cycles_UpPhaseStart) / 100) > aDateRange.StartDate, 0, 1)
+            ldus = uds + 1 - sk
             Dim res(ldus - 1) As DateRange
-            For i As Integer = 1 To ldus
-                res(i - 1) = New DateRange(DateAdd(DateInterval.Second, (i * aCycle.Period.TotalSeconds), LPU), DateAdd(DateInterval.Second, (i * aCycle.Period.TotalSeconds), LPU).AddSeconds(aCycle.Period.TotalSeconds * (vo_Cycles_UpPhaseEnd / 100) - (aCycle.Period.TotalSeconds * (vo_Cycles_UpPhaseStart / 100))))
+            For i As Integer = 1 + sk To ldus + sk
+                res(i - 1 - sk) = New DateRange(DateAdd(DateInterval.Second, ((i - 1) * aCycle.Period.TotalSeconds), LPU), DateAdd(DateInterval.Second, ((i - 1) * aCycle.Period.TotalSeconds), LPU).AddSeconds(aCycle.Period.TotalSeconds * (vo_Cycles_UpPhaseEnd / 100) - (aCycle.Period.TotalSeconds * (vo_Cycles_UpPhaseStart / 100))))
             Next
             Return res
         Else
@@ -849,7 +858,7 @@ Module Core
             LPU = DateAdd(DateInterval.Minute, (Dus * aCycle.Period.TotalSeconds) / 60, aProfile.BirthDate)
             Dim ldus, uds As Integer
             uds = Math.Floor(Math.Abs(DateDiff(DateInterval.Second, LPU, aDateRange.EndDate, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)) / aCycle.Period.TotalSeconds)
-            ldus = uds + 1 'because we need ones to because of zero-based DateRanges
+            ldus = uds 'the days after LPU up to the range end
             Dim res(ldus - 1) As Date
             For i As Integer = 1 To ldus
                 res(i - 1) = DateAdd(DateInterval.Second, (i * aCycle.Period.TotalSeconds), LPU)
@@ -873,7 +882,7 @@ Module Core
             LPU = DateAdd(DateInterval.Minute, (Dus * aCycle.Period.TotalSeconds) / 60, FPU)
             Dim ldus, uds As Integer
             uds = Math.Floor(Math.Abs(DateDiff(DateInterval.Second, LPU, aDateRange.EndDate, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)) / aCycle.Period.TotalSeconds)
-            ldus = uds + 1 'because we need ones to because of zero-based DateRanges
+            ldus = uds 'the days after LPU up to the range end
             Dim res(ldus - 1) As Date
             For i As Integer = 1 To ldus
                 res(i - 1) = DateAdd(DateInterval.Second, (i * aCycle.Period.TotalSeconds), LPU)
