@@ -252,6 +252,7 @@ Friend Class Cycles
             For Each c As KeyValuePair(Of Integer, Cycle) In Me
                 If c.Value.ID = id Then Return c.Key
             Next
+            Return -1
         End Get
     End Property
 
