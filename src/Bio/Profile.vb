@@ -197,9 +197,9 @@ Friend Class Profile
             Return _firstname & " " & _lastname
         End Get
         Set(ByVal Value As String)
-            ' Splits on single spaces and keeps only the first two parts, so three words A B C
-            ' give first name A and last name B. A double space yields an empty last name.
-            Dim lFullName() As String = Split(Value, " ")
+            ' Splits on the first space only, so three words A B C give first name A and last
+            ' name B C. A double space yields a last name that starts with a space.
+            Dim lFullName() As String = Split(Value, " ", 2)
             _firstname = lFullName(0)
             If UBound(lFullName) > 0 Then
                 _lastname = lFullName(1)
@@ -241,9 +241,11 @@ Friend Class Profile
     Friend ReadOnly Property Age(ByVal interval As DateInterval) As Long
         Get
             ' DateDiff counts calendar boundaries crossed, not full periods elapsed. In years,
-            ' someone born on a year's last day counts as 1 on the next day. Abs keeps a future
-            ' birth date positive.
-            Return Math.Abs(DateDiff(interval, Now, _birthdate))
+            ' a past birth date's count is lowered by one until this year's birthday. Abs keeps
+            ' a future birth date positive.
+            Dim lAge As Long = Math.Abs(DateDiff(interval, Now, _birthdate))
+            If interval = DateInterval.Year AndAlso _birthdate <= Now AndAlso _birthdate.AddYears(CInt(lAge)) > Now Then lAge -= 1
+            Return lAge
         End Get
     End Property
 
