@@ -330,8 +330,8 @@ Namespace Bio
 					Return i.Key
 				End If
 			Next
-			' With no match this returns 0, which is also the first key the counter hands out.
-			Return Nothing
+			' With no match this returns -1, which is never a key.
+			Return -1
 		End Function
 	End Class
 

@@ -86,6 +86,7 @@ Class Profiles : Inherits Dictionary(Of Integer, Profile)
         ' in that case.
         OleExecuteNoQuery(v_dbCon, "DELETE FROM Profiles WHERE [id]=" & Me.Item(key).ID)
         Me.Remove(key)
+        If _notify Then RaiseEvent ProfilesChanged()
     End Sub
 
     Default Friend Shadows ReadOnly Property Item(ByVal key As Integer) As Profile
@@ -106,7 +107,7 @@ Class Profiles : Inherits Dictionary(Of Integer, Profile)
     End Function
 
     ''' <summary>
-    ''' Returns 0 when nothing matches, which cannot be told apart from key 0. GetByDBID returns
+    ''' Returns -1 when nothing matches, which is never a key. GetByDBID returns
     ''' Nothing in the same case.
     ''' </summary>
     Friend Function GetKeyByDBID(ByVal id As Long) As Integer
@@ -116,6 +117,7 @@ Class Profiles : Inherits Dictionary(Of Integer, Profile)
                 Return pair.Key
             End If
         Next
+        Return -1
     End Function
 
     Friend Sub RemoveByFolderDB(ByVal folder As Integer)
@@ -133,6 +135,7 @@ Class Profiles : Inherits Dictionary(Of Integer, Profile)
             .RemoveDB(howmany.Item(i))
         Next
         _notify = True
+        RaiseEvent ProfilesChanged()
         End With
     End Sub
 
@@ -157,6 +160,7 @@ Class Profiles : Inherits Dictionary(Of Integer, Profile)
             End If
         Next
         _notify = True
+        RaiseEvent ProfilesChanged()
         End With
     End Sub
 
