@@ -74,7 +74,7 @@ Class TimeIntervalData
         Get
             Dim i As Integer
             Dim vCount As Integer = -1
-            Dim vList(_cyclesdata.Count - 1) As Integer
+            Dim vList(-1) As Integer
             For i = 0 To _cyclesdata.Count - 1
                 If Array.IndexOf(vList, CInt(_cyclesdata(i).Cycle.Type)) = -1 Then
                     vCount += 1
@@ -225,7 +225,7 @@ Class TimeIntervalData
     ''' </summary>
     Friend ReadOnly Property CycleDataInt(ByVal cycletype As CycleType) As Integer()
         Get
-            Dim vReturn(_cyclesdata.Count - 1) As Integer
+            Dim vReturn(-1) As Integer
             Dim vCount As Integer = -1
 
             For i As Integer = 0 To _cyclesdata.Count - 1
