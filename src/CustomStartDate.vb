@@ -11,7 +11,7 @@ Friend Class CustomStartDate
         d = d.Add(STime.DateTime.TimeOfDay)
         ' The combined value counts as wall time in the picked zone and is converted to local
         ' time.
-        Return CType(TZ.Value, Infragistics.Win.TimeZoneInfo).ToLocalTime(d)
+        Return DateTime.SpecifyKind(CType(TZ.Value, Infragistics.Win.TimeZoneInfo).ToUniversalTime(d), DateTimeKind.Utc).ToLocalTime()
     End Function
 
     Private Sub Process()

@@ -236,9 +236,9 @@ Namespace Infragistics.Win
             Me.Zone = zone
         End Sub
 
-        ''' <summary>Reads d as wall time in this zone and returns the same instant in local time.</summary>
-        Public Function ToLocalTime(d As Date) As Date
-            Return Global.System.TimeZoneInfo.ConvertTime(Date.SpecifyKind(d, DateTimeKind.Unspecified), Zone, Global.System.TimeZoneInfo.Local)
+        ''' <summary>Reads d as wall time in this zone and returns the same instant in universal time.</summary>
+        Public Function ToUniversalTime(d As Date) As Date
+            Return Global.System.TimeZoneInfo.ConvertTimeToUtc(Date.SpecifyKind(d, DateTimeKind.Unspecified), Zone)
         End Function
 
         Public Overrides Function ToString() As String
