@@ -87,7 +87,7 @@ Friend Class DDZoomSelector
         ' zoom. With a 1-day default (86400 s) and a 2-day span (172800 s), the zoom is 50%. _sv
         ' stays set until the buttons are updated, so the editor's ValueChanged does not turn this
         ' back into a span or raise ValueChanged.
-        ute.Value = Int((My.Settings.NavigationZoomDefaultDuration / CInt(_value.TotalSeconds)) * 100)
+        ute.Value = Math.Max(1, Int((My.Settings.NavigationZoomDefaultDuration / CInt(_value.TotalSeconds)) * 100))
         UpdateButtons()
         _sv = False
     End Sub
