@@ -139,6 +139,11 @@ Module DocumentFunctions
             postZoomDateRange.StartDate = DateAdd(DateInterval.Second, duration, preZoomDateRange.StartDate)
             postZoomDateRange.EndDate = Te.Subtract(New TimeSpan(0, 0, 0, (duration)))
 
+        Else
+
+            postZoomDateRange.StartDate = Ts
+            postZoomDateRange.EndDate = Te
+
         End If
 
         ' The interval is divided by the same factor as the range, so the ratio of length to
@@ -181,6 +186,10 @@ Module DocumentFunctions
         ElseIf cf > 0 Then  'Move Right
             postNavDateRange.StartDate = Ts.Subtract(New TimeSpan(0, 0, (Math.Abs(Math.Abs(cf) * NavCoef))))
             postNavDateRange.EndDate = Te.Subtract(New TimeSpan(0, 0, (Math.Abs(Math.Abs(cf) * NavCoef))))
+
+        Else
+            postNavDateRange.StartDate = Ts
+            postNavDateRange.EndDate = Te
 
         End If
 

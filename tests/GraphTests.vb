@@ -233,6 +233,21 @@ Public Class GraphTests
     End Sub
 
     <Fact>
+    Public Sub ASmallWheelTurnKeepsTheShownRange()
+        Dim d = Graph(), si = d.SharedInfo, r0 = si.DateRange, ctrl = Settings.Default.NavigationMouseWheelZoomWithCtrl
+        Try
+            ' A touchpad sends deltas under half a notch: neither the zoom nor the pan moves the range.
+            For Each zoom In {True, False}
+                Run(d, "ChartMouseZoomNavigate", New MouseEventArgs(MouseButtons.None, 0, 10, 10, 30), If(zoom, ctrl, Not ctrl))
+                Assert.Equal({r0.StartDate, r0.EndDate}, {si.DateRange.StartDate, si.DateRange.EndDate})
+            Next
+        Finally
+            si.DateRange = r0 : d.Commit()
+            Run(Main, "UpdateNavigationUI", d)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SaveWritesTheGraphAsEachImageFormat()
         Dim d = Graph(), dir = IO.Path.Combine(IO.Path.GetTempPath(), "graphtests-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(dir)
