@@ -166,7 +166,7 @@ Friend Class DocumentCalendar
                     Case Item.DocumentItemType.Cycle
                         ' The full subject is copied into Tag before ImageOnly blanks the Subject.
                         ' The text modes write it back from Tag.
-                        .Tag = .Subject
+                        If .Tag Is Nothing Then .Tag = .Subject
                         Select Case Me.SharedInfo.Presentation.ValuePresentation
                             Case Main.ValuePresentationType.ImageOnly
                                 .Appearance.Image = Main.vImageSets(Me.SharedInfo.Presentation.ImageIndex) _
@@ -374,6 +374,7 @@ Friend Class DocumentCalendar
                         .SerieIndex = -1
                         .Value = -101.0F
                         .MoonInfo = moon
+                        .Profile = vProfiles(Me.SharedInfo.Series.ProfilesKeys(p - 1))
                         .Description = moon.Phase.Description
                     End With
                     _dis.Add(idi)
