@@ -494,7 +494,7 @@ Friend Class DocumentChart
             Chart.Legend.Margins.Top = 55
 
             ' The cursor file must exist under the startup path, or creating the Cursor throws.
-            Chart.Cursor = New Cursor(Application.StartupPath & "\Graphics\UI\cursors\hand_off.cur")
+            SetFileCursor("\Graphics\UI\cursors\hand_off.cur")
         End If
     End Sub
 
@@ -598,7 +598,15 @@ Friend Class DocumentChart
     Dim _origTZ As Single
     Dim _origTY As Single
     Dim _drag As Boolean = False
-    Dim _tipsori As Boolean
+    Dim _tipsori As Boolean = True
+    Dim _fileCursor As Cursor
+
+    Private Sub SetFileCursor(ByVal aFile As String)
+        Dim old As Cursor = _fileCursor
+        _fileCursor = New Cursor(Application.StartupPath & aFile)
+        Chart.Cursor = _fileCursor
+        If old IsNot Nothing Then old.Dispose()
+    End Sub
 
     Private Sub Chart_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Chart.MouseMove
         Me._p = e.Location
@@ -637,7 +645,7 @@ Friend Class DocumentChart
                     ' The rotation at drag start is captured so MouseMove can apply offsets to it
                     ' rather than accumulate per move.
                     _origTY = Chart.Transform3D.YRotation
-                    Chart.Cursor = New Cursor(Application.StartupPath & "\Graphics\UI\cursors\hand_on.cur")
+                    SetFileCursor("\Graphics\UI\cursors\hand_on.cur")
                     _tipsori = _tips
                     _drag = True
                 End If
@@ -652,7 +660,7 @@ Friend Class DocumentChart
         ' The drag ends only if the 3D view is still active at button release.
         If SharedInfo.Presentation.Chart3DView Then
             _drag = False
-            Chart.Cursor = New Cursor(Application.StartupPath & "\Graphics\UI\cursors\hand_off.cur")
+            SetFileCursor("\Graphics\UI\cursors\hand_off.cur")
             _tips = _tipsori
         End If
     End Sub
