@@ -54,13 +54,18 @@ Public Class GraphTests
 
     ''' <summary>Paints the chart and moves the mouse over the drawn point of date row aRow, series aSerie of layer aLayer.</summary>
     Private Shared Sub Hover(d As DocumentGraph, aLayer As Integer, aSerie As Integer, aRow As Integer)
+        Hover(d, CStr(aLayer), aSerie, aRow)
+    End Sub
+
+    ''' <summary>As above; the 3D view draws no layers, so its points have layer "".</summary>
+    Private Shared Sub Hover(d As DocumentGraph, aLayer As String, aSerie As Integer, aRow As Integer)
         If d.Chart.Width < 300 Then d.Chart.Size = New Size(800, 400)
         Using b As New Bitmap(d.Chart.Width, d.Chart.Height), g = Graphics.FromImage(b)
             Run(d.Chart, "OnPaint", New PaintEventArgs(g, d.Chart.ClientRectangle))
         End Using
         For Each h In CType(Field(d.Chart, "_hits"), IEnumerable)
             Dim a = CType(Field(h, "Args"), ChartDataEventArgs), r = CType(Field(h, "Bounds"), RectangleF)
-            If a.LayerID = CStr(aLayer) AndAlso a.DataRow = aSerie AndAlso a.DataColumn = aRow Then
+            If a.LayerID = aLayer AndAlso a.DataRow = aSerie AndAlso a.DataColumn = aRow Then
                 Run(d.Chart, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, CInt(r.X + r.Width / 2), CInt(r.Y + r.Height / 2), 0))
                 Return
             End If
@@ -146,6 +151,23 @@ Public Class GraphTests
             Click("Chart2D_Click")
         End Try
         Assert.Equal(ChartType.CompositeChart, d.Chart.ChartType)
+    End Sub
+
+    <Fact>
+    Public Sub ThreeDViewStillShowsTipsAfterARightClick()
+        ' A new graph, on which no left drag has yet saved the tip state.
+        Run(Main, "ChangeActiveDocumentView", DocType.Grid, False, True)
+        Dim d = Graph()
+        Click("Chart3D_Click")
+        Try
+            Run(d, "Chart_MouseDown", d.Chart, New MouseEventArgs(MouseButtons.Right, 1, 10, 10, 0))
+            Run(d, "Chart_MouseUp", d.Chart, New MouseEventArgs(MouseButtons.Right, 1, 10, 10, 0))
+            ' In the 3D view a point is date row, table column.
+            Hover(d, "", 5, 1)
+            Assert.True(Unhover(d))
+        Finally
+            Click("Chart2D_Click")
+        End Try
     End Sub
 
     <Fact>

@@ -647,6 +647,7 @@ Friend Class DocumentChart
                     _origTY = Chart.Transform3D.YRotation
                     SetFileCursor("\Graphics\UI\cursors\hand_on.cur")
                     _tipsori = _tips
+                    _tips = False
                     _drag = True
                 End If
         End Select
