@@ -84,9 +84,9 @@ Friend Class DocumentJournal
             Select Case FileExtension
                 Case ".xml"
                     Dim dsExport As DataSet = New DataSet("BiorhythmsTable")
-                    ' Exports SharedInfo.Data.CyclesData, not the grid table. IgnoreSchema writes
+                    ' Exports a copy of the grid table. IgnoreSchema writes
                     ' the rows without an XSD.
-                    dsExport.Tables.Add(SharedInfo.Data.CyclesData)
+                    dsExport.Tables.Add(ndt.Copy())
 
                     With dsExport
                         .WriteXml(_sfd.FileName, XmlWriteMode.IgnoreSchema)
@@ -284,7 +284,7 @@ Friend Class DocumentJournal
 
         On Error Resume Next 'If dbCon is Nothing then default values will be ""
 
-        For n As Integer = 0 To 0
+        For n As Integer = 0 To SharedInfo.Series.ProfilesCount - 1
             iProfileIndex = SharedInfo.Series.ProfilesKeys(n)
 
             ' Days counts whole days, so d runs from 0 to Days - 1. With EndDate 7 days after
@@ -391,7 +391,7 @@ Friend Class DocumentJournal
     Private Sub Grid_UpdatingCell(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.UpdatingCellEventArgs) Handles Grid.UpdatingCell
         If e.Column.Key = "ValueReal" Then
             ' Real values outside -100..100 are rejected and the cell keeps its old value.
-            If CInt(e.Value) < -100 Or CInt(e.Value) > 100 Then
+            If Not TypeOf e.Value Is DBNull AndAlso (CInt(e.Value) < -100 Or CInt(e.Value) > 100) Then
                 e.Cancel = True
                 Exit Sub
             End If
