@@ -60,7 +60,13 @@ Friend Class DocumentReport
             If My.Computer.FileSystem.FileExists(aIconFinal) Then
                 My.Computer.FileSystem.DeleteFile(aIconFinal)
             End If
-            aIcon.ToBitmap.Save(aIconFinal, Imaging.ImageFormat.Png)
+            Try
+                Using aBitmap As Bitmap = aIcon.ToBitmap
+                    aBitmap.Save(aIconFinal, Imaging.ImageFormat.Png)
+                End Using
+            Finally
+                aIcon.Dispose()
+            End Try
         Next
     End Sub
 
@@ -95,17 +101,20 @@ Friend Class DocumentReport
             Dim aExt As String = System.IO.Path.GetExtension(_sfd.FileName).ToLower()
             Select Case aExt
                 Case ".htm", ".html"
-                    My.Computer.FileSystem.WriteAllText(_sfd.FileName, Browser.DocumentText, False, System.Text.Encoding.ASCII)
+                    My.Computer.FileSystem.WriteAllText(_sfd.FileName, Browser.DocumentText, False, System.Text.Encoding.UTF8)
                 Case ".xml"
                     ' The XML is written fresh to the chosen file; its stylesheet link is
                     ' relative, so it only shows styled when PersonalReport.xslt sits in the same
                     ' folder.
                     Dim aStream As New System.IO.FileStream(_sfd.FileName, System.IO.FileMode.Create, IO.FileAccess.ReadWrite)
-                    CreateXML(aStream)
                     Try
-                        aStream.Close()
-                    Catch
-                        aStream = Nothing
+                        CreateXML(aStream)
+                    Finally
+                        Try
+                            aStream.Close()
+                        Catch
+                            aStream = Nothing
+                        End Try
                     End Try
             End Select
         End If
@@ -113,8 +122,21 @@ Friend Class DocumentReport
 #End Region
 
     Friend Overrides Sub Copy()
-        Windows.Forms.Clipboard.SetText(Browser.DocumentText, TextDataFormat.Html)
+        Windows.Forms.Clipboard.SetText(ToClipboardHtml(Browser.DocumentText), TextDataFormat.Html)
     End Sub
+
+    Private Shared Function ToClipboardHtml(ByVal aHtml As String) As String
+        Const aHeader As String = "Version:0.9" & vbCrLf & "StartHTML:{0:D10}" & vbCrLf & "EndHTML:{1:D10}" & vbCrLf & "StartFragment:{2:D10}" & vbCrLf & "EndFragment:{3:D10}" & vbCrLf
+        Const aStartMark As String = "<!--StartFragment-->"
+        Const aEndMark As String = "<!--EndFragment-->"
+        Dim aEnc As System.Text.Encoding = System.Text.Encoding.UTF8
+        Dim aHeaderLength As Integer = aEnc.GetByteCount(String.Format(aHeader, 0, 0, 0, 0))
+        Dim aBody As String = aStartMark & aHtml & aEndMark
+        Dim aStartFragment As Integer = aHeaderLength + aEnc.GetByteCount(aStartMark)
+        Dim aEndFragment As Integer = aStartFragment + aEnc.GetByteCount(aHtml)
+        Dim aEndHtml As Integer = aHeaderLength + aEnc.GetByteCount(aBody)
+        Return String.Format(aHeader, aHeaderLength, aEndHtml, aStartFragment, aEndFragment) & aBody
+    End Function
 
 #Region "Print"
     Public Sub Print()
@@ -192,7 +214,7 @@ Friend Class DocumentReport
     End Sub
 
     Private Sub CreateXML(ByVal s As IO.Stream)
-        Dim writer As New XmlTextWriter(s, System.Text.Encoding.ASCII)
+        Dim writer As New XmlTextWriter(s, System.Text.Encoding.UTF8)
         ' Every value is rounded to this many places, e.g. 57.3456 with 2 places gives 57.35.
         Dim aDecimalPoints As Integer = My.Settings.ViewsValueDecimalPlaces
         Dim aFormatDateLong As String = My.Settings.LocFormatDateTimeLong
@@ -414,11 +436,14 @@ Friend Class DocumentReport
 
     Private Sub BuildXML()
         Dim oStream As New IO.FileStream(Application.StartupPath & "\Templates\report.xml", System.IO.FileMode.Create, System.IO.FileAccess.ReadWrite)
-        CreateXML(oStream)
         Try
-            oStream.Close()
-        Catch
-            oStream = Nothing
+            CreateXML(oStream)
+        Finally
+            Try
+                oStream.Close()
+            Catch
+                oStream = Nothing
+            End Try
         End Try
 
     End Sub
