@@ -100,6 +100,8 @@ Friend Class DocumentTOs
 
       End Select
 
+      bm.Dispose()
+
     End If
 
   End Sub
@@ -257,9 +259,9 @@ Friend Class DocumentTOs
           ' BindData, so renaming "Threats" or "Opportunities" there drops the icon.
           Select Case e.Row.Cells(e.Row.Cells.Count - 5).Text
             Case "Threats"
-              e.Row.Cells(e.Row.Cells.Count - 6).Image = Me.IL.Images(0)
+              e.Row.Cells(e.Row.Cells.Count - 5).Image = Me.IL.Images(0)
             Case "Opportunities"
-              e.Row.Cells(e.Row.Cells.Count - 6).Image = Me.IL.Images(1)
+              e.Row.Cells(e.Row.Cells.Count - 5).Image = Me.IL.Images(1)
           End Select
         End If
       Case Janus.Windows.GridEX.RowType.Record
