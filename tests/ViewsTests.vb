@@ -194,6 +194,27 @@ Public Class ViewsTests
     End Sub
 
     <Fact>
+    Public Sub TextShowsAndSavesAnAccentedProfileNameAsTyped()
+        Click(M.bvTable)
+        Dim keys() As Integer = M.ActiveDocument.SharedInfo.Series.ProfilesKeys
+        Dim p As New Profile(New Date(1985, 6, 9), Gender.Female, "Zoë Núñez", "", 0, 1, False)
+        Valmelor.Main.vProfiles.AddDB(p)
+        Dim htm As String = TempFile(".htm")
+        Try
+            Run(M, "SelectedProfilesChangedHandler", New Integer() {Valmelor.Main.vProfiles.LastKey})
+            Click(M.bvText)
+            Dim d As DocumentText = DirectCast(M.ActiveDocument, DocumentText)
+            Assert.StartsWith("Zoë Núñez", d.Browser.Text)
+            SaveAs(htm)
+            Assert.Contains("Zoë Núñez", File.ReadAllText(htm))
+        Finally
+            Run(M, "SelectedProfilesChangedHandler", keys)
+            Valmelor.Main.vProfiles.RemoveByDBID(p.ID)
+            File.Delete(htm)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TextListsATickedActivityByNameOnTheDaysItsRangesHold()
         Click(M.bvText)
         Dim d As DocumentText = DirectCast(M.ActiveDocument, DocumentText)

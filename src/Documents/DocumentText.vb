@@ -88,17 +88,20 @@ Friend Class DocumentText
                         Main.MessageBoxExButtons.Ok, Main.MessageBoxExIcon.Information, False, fMain)
 
                 Case ".htm", ".html"
-                    ' Encoding.ASCII replaces every non-ASCII character with "?".
-                    My.Computer.FileSystem.WriteAllText(_sfd.FileName, Me.Browser.DocumentText, False, Encoding.ASCII)
+                    ' Encoding.UTF8 keeps every non-ASCII character as it is.
+                    My.Computer.FileSystem.WriteAllText(_sfd.FileName, Me.Browser.DocumentText, False, Encoding.UTF8)
 
                 Case ".xml"
                     Dim aStream As New FileStream(_sfd.FileName, FileMode.Create, FileAccess.ReadWrite)
-                    Me.CreateXML(aStream)
-                    ' The stream was already closed through the writer in CreateXML; this second
-                    ' close is guarded so it cannot raise.
                     Try
-                        aStream.Close()
-                    Catch
+                        Me.CreateXML(aStream)
+                    Finally
+                        ' The stream was already closed through the writer in CreateXML; this second
+                        ' close is guarded so it cannot raise.
+                        Try
+                            aStream.Close()
+                        Catch
+                        End Try
                     End Try
 
 
@@ -179,7 +182,7 @@ Friend Class DocumentText
     End Sub
 
     Private Sub CreateXML(ByVal s As Stream)
-        Dim writer As New XmlTextWriter(s, System.Text.Encoding.ASCII)
+        Dim writer As New XmlTextWriter(s, System.Text.Encoding.UTF8)
 
         ' Settings
 
@@ -295,12 +298,15 @@ Friend Class DocumentText
     Private Sub BuildXML()
 
         Dim aStream As New FileStream(Application.StartupPath & "\Templates\report.xml", FileMode.Create, FileAccess.ReadWrite)
-        Me.CreateXML(aStream)
-        ' The stream was already closed through the writer in CreateXML; this second close is
-        ' guarded so it cannot raise.
         Try
-            aStream.Close()
-        Catch
+            Me.CreateXML(aStream)
+        Finally
+            ' The stream was already closed through the writer in CreateXML; this second close is
+            ' guarded so it cannot raise.
+            Try
+                aStream.Close()
+            Catch
+            End Try
         End Try
 
     End Sub
