@@ -34,6 +34,7 @@ Partial Friend Class DocumentTimeline
                 Case ".bmp"
                     l_bm.Save(_sfd.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
             End Select
+            l_bm.Dispose()
         End If
 
     End Sub
@@ -275,15 +276,15 @@ Partial Friend Class DocumentTimeline
 
             ' Set the intervals according to the daterange
             Dim ts As TimeSpan = Me.SharedInfo.TimeInterval
-            ' Intervals of a day or more get one tier set; anything shorter matches the "< 24"
-            ' case.
+            ' Intervals of a day or more get one tier set; shorter intervals get finer tiers, and
+            ' an hour or less the finest.
             Select Case ts.TotalHours
                 Case Is >= 24
                     Me.TimeLine.BottomTier.Interval = CType(3, Janus.Windows.TimeLine.TimeLineInterval)
                     Me.TimeLine.MiddleTier.Interval = CType(2, Janus.Windows.TimeLine.TimeLineInterval)
                     Me.TimeLine.TopTier.Interval = CType(1, Janus.Windows.TimeLine.TimeLineInterval)
 
-                Case Is < 24
+                Case Is > 1
                     Me.TimeLine.BottomTier.Interval = CType(4, Janus.Windows.TimeLine.TimeLineInterval)
                     Me.TimeLine.MiddleTier.Interval = CType(3, Janus.Windows.TimeLine.TimeLineInterval)
                     Me.TimeLine.TopTier.Interval = CType(2, Janus.Windows.TimeLine.TimeLineInterval)
@@ -388,7 +389,7 @@ Partial Friend Class DocumentTimeline
                     l_prow = l_DataTable.NewRow
                     ic += 1
 
-                    l_prow.Item("ID") = l_col
+                    l_prow.Item("ID") = ic
                     l_prow.Item("StartDate") = dtActData.Rows(d)("StartDate")
                     l_prow.Item("EndDate") = dtActData.Rows(d)("EndDate")
                     l_prow.Item("Cycle") = dtActData.Rows(d)("Activity")
