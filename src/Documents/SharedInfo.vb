@@ -138,6 +138,7 @@ Friend Class SharedInfo
             For i As Integer = 0 To _series.Count - 1
                 _series(i).DateRange = Value
             Next
+            RaiseEvent DateRangeChanged()
         End Set
     End Property
 
