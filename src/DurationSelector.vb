@@ -22,6 +22,7 @@ Friend Class DurationSelector
     Private Sub SetTimeSpan(ByVal ts As TimeSpan, Optional ByVal silent As Boolean = False)
         _sv = True
         m.Value = ts.Minutes
+        If ts.Days > 0 Then h.MinValue = 0
         h.Value = ts.Hours
         d.Value = ts.Days
         _sv = False
@@ -67,6 +68,7 @@ Friend Class DurationSelector
                 d.MinValue = 0
             End If
         End If
+        If d.Value > 0 Then h.MinValue = 0
         If Not _sv Then RaiseEvent ValueChanged(GetTimeSpan)
     End Sub
 End Class
