@@ -147,7 +147,7 @@ Friend Class DurationTool
         ElseIf _Value > 43200 And _Value <= 1209600 Then 'Two Weeks
             Track.Value = 12 + CInt(_Value / 86400)
         ElseIf _Value > 1209600 And _Value <= 2419200 Then 'one Month
-            Track.Value = 26 + CInt(_Value / 1209600)
+            Track.Value = 26 + CInt((_Value - 1209600) / 604800)
         ElseIf _Value > 2419200 And _Value <= 28512000 Then '11 Months
             Track.Value = 28 + CInt(_Value / 2592000)
         ElseIf _Value > 28512000 And _Value <= 31536000 Then '1 Year
