@@ -32,6 +32,7 @@ Friend Class EditActivity
 
             Me.tName.Text = a.Name
             Me.tDescription.Text = a.Description
+            Me.cbAlerts.Checked = a.AlerterVisible
 
             Me.SelectFolderByID(a.Folder)
             Me.SelectCycles()
