@@ -363,7 +363,7 @@ Partial Class EditCycle
         '
         Me.pDays.DisplayStyle = Infragistics.Win.EmbeddableElementDisplayStyle.Office2007
         Me.pDays.Location = New System.Drawing.Point(50, 28)
-        Me.pDays.MaskInput = "nn"
+        Me.pDays.MaskInput = "nnn"
         Me.pDays.MaxValue = 365
         Me.pDays.MinValue = 0
         Me.pDays.Name = "pDays"
