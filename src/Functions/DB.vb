@@ -27,9 +27,12 @@ Module DB
         Dim con As New SqlConnection(conString)
 
         con.Open()
-        cmd = New SqlCommand(sqlString, con)
-        cmd.ExecuteNonQuery()
-        con.Close()
+        Try
+            cmd = New SqlCommand(sqlString, con)
+            cmd.ExecuteNonQuery()
+        Finally
+            con.Close()
+        End Try
 
     End Sub
 
@@ -52,9 +55,12 @@ Module DB
         Dim con As New OleDbConnection(conString)
 
         con.Open()
-        cmd = New OleDbCommand(sqlString, con)
-        cmd.ExecuteNonQuery()
-        con.Close()
+        Try
+            cmd = New OleDbCommand(sqlString, con)
+            cmd.ExecuteNonQuery()
+        Finally
+            con.Close()
+        End Try
 
     End Sub
 
