@@ -70,15 +70,17 @@ Class ImageSet
     Default ReadOnly Property ParticularImage(ByVal aNumber As Integer, ByVal aSize As Size) As Image
         Get
             ' The Icon constructor picks the stored image whose size is closest to aSize.
-            Dim i As New Icon(_path & "\" & aNumber & ".ico", aSize)
-            Return i.ToBitmap
+            Using i As New Icon(_path & "\" & aNumber & ".ico", aSize)
+                Return i.ToBitmap
+            End Using
         End Get
     End Property
 
     ReadOnly Property Image(ByVal aValue As Double, ByVal aSize As Size) As Image
         Get
-            Dim i As New Icon(_path & "\" & GetIconIndexFromValue(aValue) & ".ico", aSize)
-            Return i.ToBitmap
+            Using i As New Icon(_path & "\" & GetIconIndexFromValue(aValue) & ".ico", aSize)
+                Return i.ToBitmap
+            End Using
         End Get
     End Property
 

@@ -178,8 +178,9 @@ Module MiscFunctions
     End Function
 
     Friend Function GetIcon(ByVal path As String, ByVal size As Size) As Image
-        Dim uIcon As New System.Drawing.Icon(path, size)
-        Return uIcon.ToBitmap
+        Using uIcon As New System.Drawing.Icon(path, size)
+            Return uIcon.ToBitmap
+        End Using
     End Function
 
     Friend Function GetProfileTip(ByVal aProfile As Bio.Profile) As String
