@@ -291,7 +291,7 @@ Partial Class ImageSetEditor
         '
         Me.b0.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
         Me.b0.ColorTable = DevComponents.DotNetBar.eButtonColor.Office2007WithBackground
-        Me.b0.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.b0.DialogResult = System.Windows.Forms.DialogResult.None
         Me.b0.Image = CType(resources.GetObject("b0.Image"), System.Drawing.Image)
         Me.b0.ImagePosition = DevComponents.DotNetBar.eImagePosition.Top
         Me.b0.Location = New System.Drawing.Point(218, 115)
@@ -304,7 +304,7 @@ Partial Class ImageSetEditor
         '
         Me.b1.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
         Me.b1.ColorTable = DevComponents.DotNetBar.eButtonColor.Office2007WithBackground
-        Me.b1.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.b1.DialogResult = System.Windows.Forms.DialogResult.None
         Me.b1.Image = CType(resources.GetObject("b1.Image"), System.Drawing.Image)
         Me.b1.ImagePosition = DevComponents.DotNetBar.eImagePosition.Top
         Me.b1.Location = New System.Drawing.Point(112, 115)
@@ -317,7 +317,7 @@ Partial Class ImageSetEditor
         '
         Me.b2.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
         Me.b2.ColorTable = DevComponents.DotNetBar.eButtonColor.Office2007WithBackground
-        Me.b2.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.b2.DialogResult = System.Windows.Forms.DialogResult.None
         Me.b2.Image = CType(resources.GetObject("b2.Image"), System.Drawing.Image)
         Me.b2.ImagePosition = DevComponents.DotNetBar.eImagePosition.Top
         Me.b2.Location = New System.Drawing.Point(6, 115)
@@ -330,7 +330,7 @@ Partial Class ImageSetEditor
         '
         Me.b3.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
         Me.b3.ColorTable = DevComponents.DotNetBar.eButtonColor.Office2007WithBackground
-        Me.b3.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.b3.DialogResult = System.Windows.Forms.DialogResult.None
         Me.b3.Image = CType(resources.GetObject("b3.Image"), System.Drawing.Image)
         Me.b3.ImagePosition = DevComponents.DotNetBar.eImagePosition.Top
         Me.b3.Location = New System.Drawing.Point(218, 8)
@@ -343,7 +343,7 @@ Partial Class ImageSetEditor
         '
         Me.b4.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
         Me.b4.ColorTable = DevComponents.DotNetBar.eButtonColor.Office2007WithBackground
-        Me.b4.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.b4.DialogResult = System.Windows.Forms.DialogResult.None
         Me.b4.Image = CType(resources.GetObject("b4.Image"), System.Drawing.Image)
         Me.b4.ImagePosition = DevComponents.DotNetBar.eImagePosition.Top
         Me.b4.Location = New System.Drawing.Point(112, 8)
@@ -356,7 +356,7 @@ Partial Class ImageSetEditor
         '
         Me.b5.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
         Me.b5.ColorTable = DevComponents.DotNetBar.eButtonColor.Office2007WithBackground
-        Me.b5.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.b5.DialogResult = System.Windows.Forms.DialogResult.None
         Me.b5.Image = CType(resources.GetObject("b5.Image"), System.Drawing.Image)
         Me.b5.ImagePosition = DevComponents.DotNetBar.eImagePosition.Top
         Me.b5.Location = New System.Drawing.Point(6, 8)
