@@ -129,9 +129,8 @@ Friend Class InfoPane
         '**************
         Chart.Data.DataSource = CyclesData
         Chart.Data.DataMember = "SeriesData"
-        Chart.ColorModel.ModelStyle = ColorModels.CustomSkin
-        ' There is one palette colour per selected cycle, in series order. This replaces the
-        ' CustomLinear model set in the designer.
+        Chart.ColorModel.ModelStyle = ColorModels.CustomLinear
+        ' There is one palette colour per selected cycle, in series order.
         Chart.ColorModel.CustomPalette = GetColors()
         ' This clears the gradient effect added in the designer before adding its own effects.
         SetChartEffects()
@@ -222,7 +221,7 @@ Friend Class InfoPane
             Dim iMoonTip As String = GetMoonTip(iMoonInfo)
             STip.SetSuperTooltip(iMoon, New SuperTooltipInfo(iMoonInfo.Phase.Name, "", iMoonTip, Nothing, Nothing, vo_UIInteliTipColor))
             STip.SetSuperTooltip(lMoon, New SuperTooltipInfo(iMoonInfo.Phase.Name, "", iMoonTip, Nothing, Nothing, vo_UIInteliTipColor))
-            STip.SetSuperTooltip(lDate, New SuperTooltipInfo("Starting Date", "", "Starting date is: " & Format(_Date, "hh:mm MMMM dd, yyyy"), Nothing, Nothing, vo_UIInteliTipColor))
+            STip.SetSuperTooltip(lDate, New SuperTooltipInfo("Starting Date", "", "Starting date is: " & Format(_Date, "HH:mm MMMM dd, yyyy"), Nothing, Nothing, vo_UIInteliTipColor))
 
             STip.SetSuperTooltip(iProfile, New SuperTooltipInfo(iProfileData.FullName, "", GetProfileTip(iProfileData), Nothing, Nothing, vo_UIInteliTipColor))
             STip.SetSuperTooltip(lZodiac, New SuperTooltipInfo(iProfileData.SunZodiacSign.Name, "", iProfileData.SunZodiacSign.Description, Nothing, Nothing, vo_UIInteliTipColor))

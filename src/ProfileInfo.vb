@@ -77,7 +77,7 @@ Friend Class ProfileInfo
                         Nothing, Nothing, Main.vo_UIInteliTipColor))
 
             Me.STip.SetSuperTooltip(Me.lDate, New SuperTooltipInfo("Starting Date", _
-                    "", "Starting date is: " & Format(Me._Date, "hh:mm MMMM dd, yyyy"), _
+                    "", "Starting date is: " & Format(Me._Date, "HH:mm MMMM dd, yyyy"), _
                     Nothing, Nothing, Main.vo_UIInteliTipColor))
         End If
         If My.Settings.TipsDataShowIndefinitely Then

@@ -352,6 +352,10 @@ Public Class ProfilesTests
         Dim day As New Date(2001, 2, 3, 4, 5, 0)
         Main.UpdateStartDateUI(day)
         Assert.All(panes(), Sub(i) Assert.Equal(day, i.StartDate))
+        ' An afternoon start reads as such in the date's tip.
+        Main.UpdateStartDateUI(day.AddHours(12))
+        Assert.All(panes(), Sub(i) Assert.StartsWith("Starting date is: 16:05 ", i.STip.GetSuperTooltip(i.lDate).BodyText))
+        Main.UpdateStartDateUI(day)
         Doc.SetActiveItem(day.AddDays(2), CInt(b.ID))
         Assert.Equal(Key(b), CInt(Main.Tabs.SelectedTab.Tag))
         Assert.Equal(day.AddDays(2), panes()(1).StartDate)
