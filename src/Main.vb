@@ -125,9 +125,9 @@ Friend Class NavStepInfo
 				ElseIf NavCoef = 365 * 24 * 3600 Then
 					Return -1 * TimeSpan.FromSeconds(aStartDate.Second + aStartDate.Minute * 60 + aStartDate.Hour * 3600 + (aStartDate.DayOfYear - 1) * 24 * 3600).TotalSeconds
 				ElseIf NavCoef = 10 * 365 * 24 * 3600 Then
-					' The decade start is reached by also removing (Year Mod 10) whole years of
-					' 365 days each.
-					Return -1 * TimeSpan.FromSeconds(aStartDate.Second + aStartDate.Minute * 60 + aStartDate.Hour * 3600 + (aStartDate.DayOfYear - 1) * 24 * 3600 + (aStartDate.Year Mod 10) * 365 * 24 * 3600).TotalSeconds
+					' The decade start is reached by also removing the whole days elapsed since
+					' January 1 of the decade's first year.
+					Return -1 * TimeSpan.FromSeconds(aStartDate.Second + aStartDate.Minute * 60 + aStartDate.Hour * 3600 + (aStartDate.Date - New DateTime(Math.Max(1, aStartDate.Year - aStartDate.Year Mod 10), 1, 1)).TotalDays * 24 * 3600).TotalSeconds
 				Else
 					Return 0
 				End If
