@@ -26,6 +26,9 @@ Partial Friend Class NavigationHistory
 
     Private Sub UpdateList()
         Dim nv As Valmelor.Documents.Navigation = _doc.SharedInfo.Navigation
+        For Each old As System.Windows.Forms.ListViewItem In List.Items
+            Me.STip.SetSuperTooltip(CType(old.Tag, ListViewItemSuperTooltipProvider), Nothing)
+        Next old
         List.Items.Clear()
         Dim n As Valmelor.Documents.NavigationItem
         Dim i As System.Windows.Forms.ListViewItem
@@ -81,6 +84,7 @@ Partial Friend Class NavigationHistory
             If tmp.Item IsNot _LastMouseOverItem Then
                 HideListTooltip()
                 _LastMouseOverItem = tmp.Item
+                _tooltiptimercounter = 0
                 tTooltipDisplayDelay.Start()
             End If
         End If
