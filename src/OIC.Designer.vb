@@ -151,7 +151,7 @@ Partial Class OIC
         '
         Me.OD.DefaultExt = "wav"
         Me.OD.FileName = "OpenFileDialog1"
-        Me.OD.Filter = "*.wav|WAV File (*.wav)|*.mp3|MPEG-3 File (*.mp3)"
+        Me.OD.Filter = "WAV File (*.wav)|*.wav|MPEG-3 File (*.mp3)|*.mp3"
         '
         'bApply
         '
