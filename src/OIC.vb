@@ -378,6 +378,14 @@ Friend Class OIC
         End If
     End Sub
 
+    Private Sub cbProfiles_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbProfiles.SelectedIndexChanged
+        If cbProfiles.SelectedIndex < 0 Then Return
+        _pindex = _profiles(cbProfiles.SelectedIndex)
+        If Not _isloading Then
+            Preview()
+        End If
+    End Sub
+
     Private Sub OIC_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' The tip is shown only when the dialog opened on the export page, and only once per form
         ' instance.

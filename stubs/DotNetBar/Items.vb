@@ -557,9 +557,11 @@ Namespace DevComponents.DotNetBar
     Public Class ComboBoxItem
         Inherits BaseItem
         Friend ReadOnly Combo As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .Visible = False}
+        Public Event SelectedIndexChanged As EventHandler
 
         Public Sub New()
             Combo.Tag = Me
+            AddHandler Combo.SelectedIndexChanged, Sub(s, e) RaiseEvent SelectedIndexChanged(Me, e)
         End Sub
 
         Public Property ComboWidth As Integer = 64
