@@ -149,8 +149,10 @@ Partial Friend Class Options
     End Sub
 
     Private Sub DoOK()
-        ' SelectedItem is read without a check, so a profile must be selected before OK.
-        My.Settings.MainProfileID = CInt(list_gen_mainprofile.SelectedItem.DataValue)
+        ' If no profile is selected, the saved main profile ID is kept as it is.
+        If list_gen_mainprofile.SelectedItem IsNot Nothing Then
+            My.Settings.MainProfileID = CInt(list_gen_mainprofile.SelectedItem.DataValue)
+        End If
 
         ' The seconds go back through CDbl, so fractional values survive the round trip.
         My.Settings.NavigationAutoNavTick = TimeSpan.FromSeconds(CDbl(une_nav_antick.Value))

@@ -80,6 +80,26 @@ Public Class OptionsTests
     End Sub
 
     <Fact>
+    Public Sub OptionsOkSavesWhenTheSavedMainProfileIsNotListed()
+        Dim s As Settings = Settings.Default
+        Dim main0 As Integer = s.MainProfileID, tick0 As TimeSpan = s.NavigationAutoNavTick
+        s.MainProfileID = -7
+        Try
+            Dim o As New Options
+            o.Prepare(0)
+            Assert.Null(o.list_gen_mainprofile.SelectedItem)
+            o.une_nav_antick.Value = 75
+            Click(o, "bOK_Click")
+            Dim saved As New Settings
+            Assert.Equal(TimeSpan.FromSeconds(75), saved.NavigationAutoNavTick)
+            Assert.Equal(-7, saved.MainProfileID)
+        Finally
+            s.MainProfileID = main0 : s.NavigationAutoNavTick = tick0
+            s.Save()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SettingsNeverReadAreSavedAsTheirDefaults()
         Dim s As New Settings
         s.MainProfileID = Settings.Default.MainProfileID ' the first-run save: one set, the rest never read
