@@ -96,10 +96,11 @@ Module SharedGUI
         ' what PrepareMessage expects as MessageBoxButtons.
         m.PrepareMessage(aCaption, aText, CType(aButtons, System.Windows.Forms.MessageBoxButtons), aIcon, aDontShowAgainOption)
 
-        Dim defres As System.Windows.Forms.DialogResult = m.ShowDialog()
+        Dim defres As System.Windows.Forms.DialogResult = m.ShowDialog(aOwner)
         ' Read after ShowDialog returns, so it holds the checkbox state at the moment the box
         ' closed.
         Dim DSA As Boolean = m.DSA
+        m.Dispose()
 
         Dim res As New DialogResultEx
         res.DontShowAgain = DSA
@@ -118,11 +119,13 @@ Module SharedGUI
         Dim autorun As Boolean = False
         autorun = AppSettings.KeyExists("Tutor", AppSettings.RegistryScope.User)
         If autorun Then
-            If Array.IndexOf(Microsoft.Win32.Registry.CurrentUser.OpenSubKey(AppSettings.GetBaseRegistryPath() & "Tutor", False).GetValueNames, aKey) > -1 Then
-                autorun = AppSettings.ReadKey(Of Boolean)("Tutor", aKey, AppSettings.RegistryScope.User, False, False)
-            Else
-                autorun = False
-            End If
+            Using tutorKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(AppSettings.GetBaseRegistryPath() & "Tutor", False)
+                If Array.IndexOf(tutorKey.GetValueNames, aKey) > -1 Then
+                    autorun = AppSettings.ReadKey(Of Boolean)("Tutor", aKey, AppSettings.RegistryScope.User, False, False)
+                Else
+                    autorun = False
+                End If
+            End Using
         End If
         If autorun Then Exit Sub
 
@@ -147,7 +150,7 @@ Module SharedGUI
         End If
         If fY < 0 Then fY = 0
         fW = fMain.Width
-        fH = fMain.Height
+        fH = fMain.Bottom - fY
 
         ' The dimming covers the main window in four panels around aRectangle: left and right at
         ' full height, top and bottom only as wide as aRectangle. aRectangle must use the same
@@ -343,15 +346,19 @@ Module SharedGUI
     End Sub
 
     Friend Sub UpdatesCheck(ByVal aForm As Form)
-        ' Any failure, including a stored date that Date.Parse rejects, is swallowed and the check
-        ' is skipped for this run.
+        ' Any failure is swallowed and the check is skipped for this run. A stored date that
+        ' cannot be parsed is replaced with the current time.
         Try
             ' On the first run, or when the stored date is empty, the current time is only
             ' recorded and no prompt is shown. The prompt appears only after more than 10 days.
             If AppSettings.KeyExists("LastUpdateCheck", AppSettings.RegistryScope.User) Then
                 Dim ludatestr As String = AppSettings.ReadKey("LastUpdateCheck", "Date", AppSettings.RegistryScope.User, False, False)
                 If ludatestr <> "" Then
-                    Dim lastupdatedate As DateTime = Date.Parse(ludatestr)
+                    Dim lastupdatedate As DateTime
+                    If Not Date.TryParse(ludatestr, lastupdatedate) Then
+                        AppSettings.WriteKey("LastUpdateCheck", "Date", Now().ToString, AppSettings.RegistryScope.User, True)
+                        Exit Sub
+                    End If
                     ' Days truncates, so 12.7 days is reported as "12 days".
                     Dim period As TimeSpan = Now() - lastupdatedate
                     If period.TotalDays > 10 Then
