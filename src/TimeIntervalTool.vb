@@ -140,6 +140,8 @@ Friend Class TimeIntervalTool
                 List.SelectedIndex = 15
             Case 2592000
                 List.SelectedIndex = 16
+            Case Else
+                List.SelectedItem = Nothing
         End Select
         _SV = False
     End Sub
@@ -152,16 +154,15 @@ Friend Class TimeIntervalTool
             Track.Value = 1
         ElseIf _Value > 600 And _Value <= 6600 Then
             ' CInt rounds to nearest, half to even, rather than truncating.
-            Track.Value = 1 + CInt(_Value / 600)
+            Track.Value = CInt(_Value / 600)
         ElseIf _Value > 6600 And _Value <= 21600 Then
             Track.Value = 8 + CInt(_Value / 1800)
         ElseIf _Value > 21600 And _Value <= 82800 Then
-            Track.Value = 15 + CInt(_Value / 3600)
+            Track.Value = 14 + CInt(_Value / 3600)
         ElseIf _Value > 82800 And _Value <= 604800 Then
-            Track.Value = 37 + CInt(_Value / 86400)
+            Track.Value = 36 + CInt(_Value / 43200)
         ElseIf _Value > 604800 And _Value <= 2592000 Then
-            ' Capped because one month gives 45 + 30 = 75, past the Maximum of 74.
-            Track.Value = Math.Min(74, 45 + CInt(_Value / 86400))
+            Track.Value = 44 + CInt(_Value / 86400)
         Else
             Track.Value = 74
         End If
