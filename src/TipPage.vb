@@ -95,7 +95,9 @@ Friend Class TipPage
         Get
             ' Each access opens the file read-only and builds a new Image. The file must exist.
             Dim fs As New FileStream(Me.ImagePath, FileMode.Open, FileAccess.Read)
-            Dim img As Image = Image.FromStream(fs)
+            Dim src As Image = Image.FromStream(fs)
+            Dim img As Image = New System.Drawing.Bitmap(src)
+            src.Dispose()
             fs.Close()
 
             Return img
