@@ -425,7 +425,7 @@ Partial Class fMain
         ' applied.
         If My.Settings.StartupHideMainWindowWhenWelcomeWindowIsDisplayed Then
             Me.WindowState = FormWindowState.Minimized
-        Else
+        ElseIf My.Settings.StartupRememberMainWindowState Then
             Me.Location = My.Settings.SetMainWindowLocation
             Me.WindowState = CType(My.Settings.SetMainWindowState, FormWindowState)
         End If
