@@ -53,7 +53,7 @@ Partial Friend Class NavigationHistory
 
     Friend Sub Prepare(ByVal aDoc As Valmelor.Documents.Document)
         _doc = aDoc
-        ' DoClose removes both handlers, so closing must go through it to stop navigation changes
+        ' DoClose, or disposing the form, removes both handlers, so navigation changes stop
         ' rebuilding this list.
         AddHandler _doc.SharedInfo.Navigation.PositionChanged, AddressOf UpdateList
         AddHandler _doc.SharedInfo.Navigation.NavigationHistoryItemAdded, AddressOf UpdateList
@@ -64,6 +64,13 @@ Partial Friend Class NavigationHistory
         RemoveHandler _doc.SharedInfo.Navigation.PositionChanged, AddressOf UpdateList
         RemoveHandler _doc.SharedInfo.Navigation.NavigationHistoryItemAdded, AddressOf UpdateList
         SharedGUI.CloseTranslucentForm(Me)
+    End Sub
+
+    Private Sub NavigationHistory_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        ' A form disposed without DoClose, such as the launcher's tooltip preview, is unhooked here.
+        If _doc Is Nothing Then Exit Sub
+        RemoveHandler _doc.SharedInfo.Navigation.PositionChanged, AddressOf UpdateList
+        RemoveHandler _doc.SharedInfo.Navigation.NavigationHistoryItemAdded, AddressOf UpdateList
     End Sub
 
     Private Sub List_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles List.Click

@@ -449,7 +449,10 @@ Partial Friend Class fMain
     Dim cc As New CustomAutoNav
     cc.AutoNavInfo = ActiveDocument.SharedInfo.AutoNavInfo
     cc.NewAutoNavType = AutoNavType.RealTimeBased
-    Dim z As Image = FGraphics.ResizeImage(FGraphics.ScreenCaptureForm(cc), 150, 150)
+    Dim cap As Image = FGraphics.ScreenCaptureForm(cc)
+    Dim z As Image = FGraphics.ResizeImage(cap, 150, 150)
+    If z IsNot cap Then cap.Dispose()
+    cc.Dispose()
     STip.SetSuperTooltip(sender, New SuperTooltipInfo("AutoNav Advanced Settings", "", "Click to open AutoNav settings dialog, where you can configure AutoNav functionality.", z, Nothing, eTooltipColor.Yellow))
   End Sub
 
@@ -469,7 +472,10 @@ Partial Friend Class fMain
   Private Sub rbHistory_DialogLauncherMouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles rbHistory.DialogLauncherMouseEnter
     Dim l As New NavigationHistory
     l.Prepare(ActiveDocument)
-    Dim z As Image = FGraphics.ResizeImage(FGraphics.ScreenCaptureForm(l), 150, 150)
+    Dim cap As Image = FGraphics.ScreenCaptureForm(l)
+    Dim z As Image = FGraphics.ResizeImage(cap, 150, 150)
+    If z IsNot cap Then cap.Dispose()
+    l.Dispose()
     STip.SetSuperTooltip(sender, New SuperTooltipInfo("Navigation History", "", "Click to open Navigation History dialog to easily switch between different navigation states of current view.", z, Nothing, eTooltipColor.Yellow))
   End Sub
 
@@ -540,7 +546,11 @@ Partial Friend Class fMain
           Case NavigationAction.ChangeView
             ' For a view change, the text pairs the previous entry's document type with this
             ' entry's type.
-            .Text = h.History(h.Position - i - 1).DocumentType.ToString & " -> " & bi.DocumentType.ToString
+            If h.Position - i > 0 Then
+              .Text = h.History(h.Position - i - 1).DocumentType.ToString & " -> " & bi.DocumentType.ToString
+            Else
+              .Text = bi.Title
+            End If
           Case Else
             .Text = bi.Title
         End Select
