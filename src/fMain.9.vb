@@ -47,9 +47,9 @@ Partial Friend Class fMain
                     xType = DocType.ThreatsOpportunities
             End Select
 
+            Dim docx As Valmelor.Documents.Document = Nothing
+            Dim bmp As Bitmap = Nothing
             Try
-                Dim docx As Valmelor.Documents.Document
-                Dim bmp As Bitmap
                 If xType <> DocType.Report Then
                     docx = CreateDocumentControl(xType)
                 End If
@@ -87,6 +87,12 @@ Partial Friend Class fMain
                 STip.SetSuperTooltip(xItem, ttx)
 
             Catch
+            Finally
+                If bmp IsNot Nothing Then bmp.Dispose()
+                If docx IsNot Nothing Then
+                    CObj(docx).RemoveHandlers()
+                    docx.Dispose()
+                End If
             End Try
 
         Else
@@ -136,12 +142,16 @@ Partial Friend Class fMain
         Dim ratio_new_width As Double = 1 / (docsurface.Width / _x)
 
         g1.Flush()
+        g1.Dispose()
 
         docsurface2 = CType(docsurface.GetThumbnailImage(CInt(docsurface.Width * ratio_new_width), CInt(docsurface.Height * ratio_new_height), Nothing, Nothing), Bitmap)
 
 
         g2.DrawImage(docsurface2, doc_x, doc_y, docsurface2.Width, docsurface2.Height)
         g2.Flush()
+        g2.Dispose()
+        docsurface2.Dispose()
+        docsurface.Dispose()
 
         Select Case My.Settings.UILivePreviewSize
             Case 128, 256
@@ -152,6 +162,8 @@ Partial Friend Class fMain
                 g3.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.HighQualityBicubic
                 g3.DrawImage(bkd, 0, 0, newimage.Width, newimage.Height)
                 g3.Flush()
+                g3.Dispose()
+                bkd.Dispose()
                 Return newimage
         End Select
     End Function
@@ -492,16 +504,22 @@ Partial Friend Class fMain
         Dim BF As New BinaryFormatter
         Dim Stream As Stream
         Stream = File.OpenRead(aFile)
-        DockMan = DirectCast(BF.Deserialize(Stream), DevComponents.DotNetBar.DotNetBarManager)
-        Stream.Close()
+        Try
+            DockMan = DirectCast(BF.Deserialize(Stream), DevComponents.DotNetBar.DotNetBarManager)
+        Finally
+            Stream.Close()
+        End Try
     End Sub
 
     Private Sub DoSaveWorkSpace(ByVal aFile As String)
         Dim BF As New BinaryFormatter
         Dim Stream As Stream
-        Stream = File.OpenWrite(aFile)
-        BF.Serialize(Stream, ActiveDocument)
-        Stream.Close()
+        Stream = File.Create(aFile)
+        Try
+            BF.Serialize(Stream, ActiveDocument)
+        Finally
+            Stream.Close()
+        End Try
     End Sub
 
     Private Sub DoClearDocuments()
