@@ -69,7 +69,7 @@ Friend Class fTip
         If playable Then
             Play()
         Else
-            bPlay.Image = My.Resources.ButtonIcons.play_16
+            StopPlay()
         End If
 
         bPlay.Enabled = playable
