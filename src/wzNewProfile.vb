@@ -53,7 +53,9 @@ Friend Class wzNewProfile
             'display Names and Dates page            
             _position = 1
             Pages.Visible = True
+            Dim oldImage As Image = Panel.BackgroundImage
             Panel.BackgroundImage = Nothing
+            If oldImage IsNot Nothing Then oldImage.Dispose()
             bBack.Visible = True
         Else
             'page 2
@@ -66,7 +68,7 @@ Friend Class wzNewProfile
                 End If
 
                 If Not tName1.Text = "" Then
-                    ' Names are checked only against stored profiles. Nothing is saved until
+                    ' Names are checked against stored profiles and earlier rows. Nothing is saved until
                     ' position 3, so leaving here loses nothing.
                     If ProfileExists(GetFinalName(tName1.Text)) Then
                         MessageBox.Show("Profile with the name """ & tName1.Text & """ already exists. Please choose a different name!", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -79,11 +81,19 @@ Friend Class wzNewProfile
                         MessageBox.Show("Profile with the name """ & tName2.Text & """ already exists. Please choose a different name!", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Exit Sub
                     End If
+                    If NameRepeated(tName2.Text, tName1.Text) Then
+                        MessageBox.Show("The name """ & tName2.Text & """ is entered more than once. Please choose a different name!", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        Exit Sub
+                    End If
                 End If
 
                 If Not tName3.Text = "" Then
                     If ProfileExists(GetFinalName(tName3.Text)) Then
                         MessageBox.Show("Profile with the name """ & tName3.Text & """ already exists. Please choose a different name!", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        Exit Sub
+                    End If
+                    If NameRepeated(tName3.Text, tName1.Text, tName2.Text) Then
+                        MessageBox.Show("The name """ & tName3.Text & """ is entered more than once. Please choose a different name!", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Exit Sub
                     End If
                 End If
@@ -93,11 +103,19 @@ Friend Class wzNewProfile
                         MessageBox.Show("Profile with the name """ & tName4.Text & """ already exists. Please choose a different name!", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Exit Sub
                     End If
+                    If NameRepeated(tName4.Text, tName1.Text, tName2.Text, tName3.Text) Then
+                        MessageBox.Show("The name """ & tName4.Text & """ is entered more than once. Please choose a different name!", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        Exit Sub
+                    End If
                 End If
 
                 If Not tName5.Text = "" Then
                     If ProfileExists(GetFinalName(tName5.Text)) Then
                         MessageBox.Show("Profile with the name """ & tName5.Text & """ already exists. Please choose a different name!", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        Exit Sub
+                    End If
+                    If NameRepeated(tName5.Text, tName1.Text, tName2.Text, tName3.Text, tName4.Text) Then
+                        MessageBox.Show("The name """ & tName5.Text & """ is entered more than once. Please choose a different name!", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Exit Sub
                     End If
                 End If
@@ -153,6 +171,13 @@ Friend Class wzNewProfile
         Else
             Return aName
         End If
+    End Function
+
+    Private Function NameRepeated(ByVal aName As String, ByVal ParamArray earlier() As String) As Boolean
+        For Each s As String In earlier
+            If Not s = "" AndAlso GetFinalName(s) = GetFinalName(aName) Then Return True
+        Next
+        Return False
     End Function
 
     Private Sub DisplayFinishPage()

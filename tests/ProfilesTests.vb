@@ -224,6 +224,9 @@ Public Class ProfilesTests
         Assert.Single(nxt())
         Assert.Equal(1, pos())
         w.tName1.Text = "Ann O'Neil"
+        w.tName2.Text = "Ann O'Neil"
+        Assert.Single(nxt())
+        Assert.Equal(1, pos())
         w.tName2.Text = "Solo"
         w.g2.SelectedIndex = 1
         nxt()
