@@ -54,13 +54,18 @@ Public Class GraphTests
 
     ''' <summary>Paints the chart and moves the mouse over the drawn point of date row aRow, series aSerie of layer aLayer.</summary>
     Private Shared Sub Hover(d As DocumentGraph, aLayer As Integer, aSerie As Integer, aRow As Integer)
+        Hover(d, CStr(aLayer), aSerie, aRow)
+    End Sub
+
+    ''' <summary>As above; the 3D view draws no layers, so its points have layer "".</summary>
+    Private Shared Sub Hover(d As DocumentGraph, aLayer As String, aSerie As Integer, aRow As Integer)
         If d.Chart.Width < 300 Then d.Chart.Size = New Size(800, 400)
         Using b As New Bitmap(d.Chart.Width, d.Chart.Height), g = Graphics.FromImage(b)
             Run(d.Chart, "OnPaint", New PaintEventArgs(g, d.Chart.ClientRectangle))
         End Using
         For Each h In CType(Field(d.Chart, "_hits"), IEnumerable)
             Dim a = CType(Field(h, "Args"), ChartDataEventArgs), r = CType(Field(h, "Bounds"), RectangleF)
-            If a.LayerID = CStr(aLayer) AndAlso a.DataRow = aSerie AndAlso a.DataColumn = aRow Then
+            If a.LayerID = aLayer AndAlso a.DataRow = aSerie AndAlso a.DataColumn = aRow Then
                 Run(d.Chart, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, CInt(r.X + r.Width / 2), CInt(r.Y + r.Height / 2), 0))
                 Return
             End If
@@ -149,6 +154,23 @@ Public Class GraphTests
     End Sub
 
     <Fact>
+    Public Sub ThreeDViewStillShowsTipsAfterARightClick()
+        ' A new graph, on which no left drag has yet saved the tip state.
+        Run(Main, "ChangeActiveDocumentView", DocType.Grid, False, True)
+        Dim d = Graph()
+        Click("Chart3D_Click")
+        Try
+            Run(d, "Chart_MouseDown", d.Chart, New MouseEventArgs(MouseButtons.Right, 1, 10, 10, 0))
+            Run(d, "Chart_MouseUp", d.Chart, New MouseEventArgs(MouseButtons.Right, 1, 10, 10, 0))
+            ' In the 3D view a point is date row, table column.
+            Hover(d, "", 5, 1)
+            Assert.True(Unhover(d))
+        Finally
+            Click("Chart2D_Click")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub MarkerValuePresentationImageSetAndSizeReachThePresentation()
         Dim d = Graph(), p = d.SharedInfo.Presentation
         Dim mk = p.GraphMarker, vp = p.ValuePresentation, sz = p.ImageSize, ix = p.ImageIndex
@@ -226,6 +248,21 @@ Public Class GraphTests
             Run(d, "ChartMouseZoomNavigate", New MouseEventArgs(MouseButtons.None, 0, 10, 10, -600), Not Settings.Default.NavigationMouseWheelZoomWithCtrl)
             Assert.NotEqual(r0.EndDate, si.DateRange.EndDate)
             Assert.Equal(si.DateRange.EndDate, Main.UDEEndDate.DateTime)
+        Finally
+            si.DateRange = r0 : d.Commit()
+            Run(Main, "UpdateNavigationUI", d)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ASmallWheelTurnKeepsTheShownRange()
+        Dim d = Graph(), si = d.SharedInfo, r0 = si.DateRange, ctrl = Settings.Default.NavigationMouseWheelZoomWithCtrl
+        Try
+            ' A touchpad sends deltas under half a notch: neither the zoom nor the pan moves the range.
+            For Each zoom In {True, False}
+                Run(d, "ChartMouseZoomNavigate", New MouseEventArgs(MouseButtons.None, 0, 10, 10, 30), If(zoom, ctrl, Not ctrl))
+                Assert.Equal({r0.StartDate, r0.EndDate}, {si.DateRange.StartDate, si.DateRange.EndDate})
+            Next
         Finally
             si.DateRange = r0 : d.Commit()
             Run(Main, "UpdateNavigationUI", d)
