@@ -18,7 +18,7 @@ Friend Class ProfileSelector
         hDC = g.GetHdc
         sDC = gs.GetHdc
 
-        BitBlt(hDC, x, y, imSrc.Width, imSrc.Height, sDC, 0, 0, 13369376)
+        BitBlt(hDC, x, y, imSrc.Width, imSrc.Height, sDC, 0, 0, SRCCOPY)
         Dim im As Image = imDest.Clone
 
         ' Each GetHdc must be paired with ReleaseHdc before its Graphics is used again or
