@@ -64,7 +64,7 @@ Friend Class Numbers
 
             ' Setting 0 uses the first name only, and any other value uses the full name.
             ' HeartNumber always uses the full name.
-            If My.Settings.NumerologyNameMethod = 0 Then
+            If My.Settings.NumerologyNameMethod = NumerologyNameMethod.FirstNameOnly Then
                 lName = Letters.GetVowels(_p.FirstName)
             Else
                 lName = Letters.GetVowels(_p.FullName)
@@ -96,7 +96,7 @@ Friend Class Numbers
         Get
             Dim lName As String
 
-            If My.Settings.NumerologyNameMethod = 0 Then
+            If My.Settings.NumerologyNameMethod = NumerologyNameMethod.FirstNameOnly Then
                 lName = Letters.GetConsonants(_p.FirstName)
             Else
                 lName = Letters.GetConsonants(_p.FullName)
