@@ -147,13 +147,13 @@ Friend Class BioInfo
 
     Private Sub Chart_DataItemOver(ByVal sender As Object, ByVal e As Infragistics.UltraChart.Shared.Events.ChartDataEventArgs) Handles Chart.DataItemOver
         Tip.Enabled = True
-        Dim PreviousValue As Double
+        Dim NextValue As Double
         ' The following row stands in as the comparison value. The last row has none, so it gets
         ' -200, which lies outside the chart's -100 to 100 range and cannot equal a real value.
         If e.DataRow = CyclesData.Rows.Count - 1 Then
-            PreviousValue = -200
+            NextValue = -200
         Else
-            PreviousValue = CDbl(CyclesData.Rows(e.DataRow + 1).Item(e.DataColumn))
+            NextValue = CDbl(CyclesData.Rows(e.DataRow + 1).Item(e.DataColumn))
         End If
 
         Dim Profile As Bio.Profile
@@ -165,7 +165,7 @@ Friend Class BioInfo
                                                     vCycles(_CyclesIndexes(e.DataColumn - 1)), _
                                                     Profile, _
                                                     CDbl(CyclesData.Rows(e.DataRow).Item(e.DataColumn)), _
-                                                    PreviousValue), _
+                                                    NextValue), _
                                 "", _
                                 vImageSets(fMain.ActiveDocument.SharedInfo.Presentation.ImageIndex).Image(CInt(CyclesData.Rows(e.DataRow).Item(e.DataColumn)), fMain.ActiveDocument.SharedInfo.Presentation.ImageSize), _
                                 Nothing, _
