@@ -142,24 +142,24 @@ Partial Friend Class fStartUp
             .Enabled = True
         End With
 
-        Dim gew As New Infragistics.UltraChart.Resources.Appearance.ShadowEffect
-        With gew
+        Dim shadow As New Infragistics.UltraChart.Resources.Appearance.ShadowEffect
+        With shadow
             .Angle = 45
             .Depth = 2
             .Color = Color.Gray
             .Enabled = True
         End With
 
-        Dim edk As New Infragistics.UltraChart.Resources.Appearance.ThreeDEffect
-        With edk
+        Dim threeD As New Infragistics.UltraChart.Resources.Appearance.ThreeDEffect
+        With threeD
             .Enabled = True
         End With
 
         With Chart.Effects
             .Effects.Clear()
             .Effects.Add(ge)
-            .Effects.Add(gew)
-            .Effects.Add(edk)
+            .Effects.Add(shadow)
+            .Effects.Add(threeD)
             .Enabled = True
         End With
     End Sub
@@ -185,10 +185,10 @@ Partial Friend Class fStartUp
     End Sub
 
     Private Sub Chart_DataItemOver(ByVal sender As Object, ByVal e As Infragistics.UltraChart.Shared.Events.ChartDataEventArgs) Handles Chart.DataItemOver
-        Dim aff1 As Double
+        Dim nextValue As Double
         ' The last row has no following value. -200 lies outside the -100..100 range set on the Y
         ' axis, so it cannot be taken for a real reading.
-        If e.DataRow = (CyclesData.Rows.Count - 1) Then aff1 = -200 Else aff1 = CDbl(CyclesData.Rows(e.DataRow + 1)(e.DataColumn))
+        If e.DataRow = (CyclesData.Rows.Count - 1) Then nextValue = -200 Else nextValue = CDbl(CyclesData.Rows(e.DataRow + 1)(e.DataColumn))
 
         Dim aTitle As String = CyclesData.Columns(e.DataColumn).ColumnName & " @ " & Format(CDate(CyclesData.Rows(e.DataRow)(0)), vo_DateTimeFormatShort)
         ' Column 0 of the data holds the date and cycle columns start at 1, so column n maps to
@@ -197,7 +197,7 @@ Partial Friend Class fStartUp
                               vCycles(_CyclesIndexes(e.DataColumn - 1)), _
                               p, _
                               CDbl(CyclesData.Rows(e.DataRow)(e.DataColumn)), _
-                              aff1)
+                              nextValue)
 
         Dim aFootnote As String = ""
         Dim aImage As Image = vImageSets(My.Settings.UIDefaultImageSet).Image(CInt(CyclesData.Rows(e.DataRow)(e.DataColumn)), New System.Drawing.Size(48, 48))
