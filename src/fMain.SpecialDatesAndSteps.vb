@@ -171,8 +171,7 @@ Partial Friend Class fMain
         ' Rebuilt from the current start date and profile list each time the menu opens.
         bBirthdayClearSubItems()
 
-        Dim ixMin As Integer = 1
-        For ixProfile = ixMin To Me.ActiveDocument.SharedInfo.Series.ProfilesCount
+        For ixProfile = 1 To iProfilesCount
             ' Profile positions run from 1, while ProfilesKeys is indexed from 0.
             ixProfileKey = Me.ActiveDocument.SharedInfo.Series.ProfilesKeys(ixProfile - 1)
 
