@@ -28,6 +28,17 @@ Friend MustInherit Class Document
     Friend Delegate Sub ActiveItemChangedEventHandler()
     Friend Event ActiveItemChanged As ActiveItemChangedEventHandler
 
+    Private Shared _cursors As New Dictionary(Of String, Cursor)
+
+    ''' <summary>
+    ''' A cursor file under Graphics\UI\cursors, loaded once and kept for every view that shows it.
+    ''' The Cursor constructor throws if the file is missing.
+    ''' </summary>
+    Protected Shared Function FileCursor(ByVal aFile As String) As Cursor
+        If Not _cursors.ContainsKey(aFile) Then _cursors.Add(aFile, New Cursor(Application.StartupPath & "\Graphics\UI\cursors\" & aFile))
+        Return _cursors(aFile)
+    End Function
+
     Friend MustOverride Sub Save()
     Public Overridable Sub Reset3DView()
     End Sub

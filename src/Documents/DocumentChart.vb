@@ -494,7 +494,7 @@ Friend Class DocumentChart
             Chart.Legend.Margins.Top = 55
 
             ' The cursor file must exist under the startup path, or creating the Cursor throws.
-            SetFileCursor("\Graphics\UI\cursors\hand_off.cur")
+            Chart.Cursor = FileCursor("hand_off.cur")
         End If
     End Sub
 
@@ -598,15 +598,7 @@ Friend Class DocumentChart
     Dim _origTZ As Single
     Dim _origTY As Single
     Dim _drag As Boolean = False
-    Dim _tipsori As Boolean = True
-    Dim _fileCursor As Cursor
-
-    Private Sub SetFileCursor(ByVal aFile As String)
-        Dim old As Cursor = _fileCursor
-        _fileCursor = New Cursor(Application.StartupPath & aFile)
-        Chart.Cursor = _fileCursor
-        If old IsNot Nothing Then old.Dispose()
-    End Sub
+    Dim _tipsori As Boolean
 
     Private Sub Chart_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Chart.MouseMove
         Me._p = e.Location
@@ -645,7 +637,7 @@ Friend Class DocumentChart
                     ' The rotation at drag start is captured so MouseMove can apply offsets to it
                     ' rather than accumulate per move.
                     _origTY = Chart.Transform3D.YRotation
-                    SetFileCursor("\Graphics\UI\cursors\hand_on.cur")
+                    Chart.Cursor = FileCursor("hand_on.cur")
                     _tipsori = _tips
                     _tips = False
                     _drag = True
@@ -660,9 +652,9 @@ Friend Class DocumentChart
     Private Sub Chart_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Chart.MouseUp
         ' The drag ends only if the 3D view is still active at button release.
         If SharedInfo.Presentation.Chart3DView Then
+            If _drag Then _tips = _tipsori
             _drag = False
-            SetFileCursor("\Graphics\UI\cursors\hand_off.cur")
-            _tips = _tipsori
+            Chart.Cursor = FileCursor("hand_off.cur")
         End If
     End Sub
 

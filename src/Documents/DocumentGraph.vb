@@ -490,7 +490,7 @@ Namespace Documents
             Chart.Legend.Visible = Me.SharedInfo.Presentation.Legend
             ' The cursor is loaded from a file under the application folder. The Cursor
             ' constructor throws if the file is missing.
-            Chart.Cursor = GetCursor(_cursorOff, "hand_off.cur")
+            Chart.Cursor = FileCursor("hand_off.cur")
 
         End If
 
@@ -653,7 +653,7 @@ Namespace Documents
                     _dragstartpt = e.Location
                     _origTZ = Chart.Transform3D.ZRotation
                     _origTY = Chart.Transform3D.YRotation
-                    Chart.Cursor = GetCursor(_cursorOn, "hand_on.cur")
+                    Chart.Cursor = FileCursor("hand_on.cur")
                     ' _tips is saved and turned off here, and put back on mouse up.
                     _tipsori = _tips
                     _tips = False
@@ -671,20 +671,12 @@ Namespace Documents
     Private _origTZ As Single
     Private _origTY As Single
     Private _tipsori As Boolean
-    <NonSerialized()> Private _cursorOn As Cursor
-    <NonSerialized()> Private _cursorOff As Cursor
-    Private Function GetCursor(ByRef aCursor As Cursor, ByVal aFile As String) As Cursor
-        If aCursor Is Nothing Then
-            aCursor = New Cursor(Application.StartupPath & "\Graphics\UI\cursors\" & aFile)
-        End If
-        Return aCursor
-    End Function
     Private Sub Chart_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Chart.MouseUp
         ' _drag is only ever set in the 3D view, so ending it is limited to the same view.
         If Me.SharedInfo.Presentation.Chart3DView Then
             If _drag Then _tips = _tipsori
             _drag = False
-            Chart.Cursor = GetCursor(_cursorOff, "hand_off.cur")
+            Chart.Cursor = FileCursor("hand_off.cur")
         End If
     End Sub
 End Class
