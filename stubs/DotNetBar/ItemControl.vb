@@ -282,6 +282,17 @@ Namespace DevComponents.DotNetBar
             Return m
         End Function
 
+        ''' <summary>
+        ''' A host for a control in a menu. Mono's ToolStripControlHost finalizer still lays out its
+        ''' control; run at shutdown, with the display gone, that throws, so a host is never finalized
+        ''' (Clear disposes the hosts it takes out).
+        ''' </summary>
+        Friend Shared Function NewHost(ByVal c As Control) As ToolStripControlHost
+            Dim h As New ToolStripControlHost(c)
+            GC.SuppressFinalize(h)
+            Return h
+        End Function
+
         Friend Shared Sub Clear(ByVal col As ToolStripItemCollection)
             Dim old As New List(Of ToolStripItem)
             For Each t As ToolStripItem In col : old.Add(t) : Next
@@ -319,7 +330,7 @@ Namespace DevComponents.DotNetBar
                     If Not l.ForeColor.IsEmpty Then ti.ForeColor = l.ForeColor
                     If Not l.BackColor.IsEmpty Then ti.BackColor = l.BackColor
                 Else
-                    ti = New ToolStripControlHost(New ItemPopupHost(New BaseItem() {it}, 0, True))
+                    ti = NewHost(New ItemPopupHost(New BaseItem() {it}, 0, True))
                 End If
                 AddHandler ti.MouseEnter, Sub()
                                               src.DoEnter()

@@ -545,7 +545,7 @@ Namespace DevComponents.DotNetBar
                 Next
                 If list.Count = 0 Then Continue For
                 If gr IsNot Nothing Then m.Items.Add(New ToolStripLabel(Draw.Plain(gr.Text)))
-                m.Items.Add(New ToolStripControlHost(New ItemPopupHost(list, Math.Max(DefaultSize.Width, 150), False)))
+                m.Items.Add(Menus.NewHost(New ItemPopupHost(list, Math.Max(DefaultSize.Width, 150), False)))
             Next
             If PopupGalleryItems.Count > 0 Then m.Items.Add(New ToolStripSeparator)
             Menus.Fill(m.Items, PopupGalleryItems)
