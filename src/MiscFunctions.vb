@@ -637,15 +637,15 @@ Module MiscFunctions
             If aValue = -101 Then
                 ' "/" in a custom format is the culture's date separator, for example "." in
                 ' German locales. The Replace puts "/" back so the # date literal keeps its form.
-                Functions.DB.OleExecuteNoQuery(v_dbCon, "INSERT INTO Journal([Date],[ProfileID],[CycleID],[ValuePrediction],[Text]) VALUES(#" & Replace(Format(aDate, "dd/MM/yyyy"), ".", "/") & "#," & aProfileID & "," & aCycleID & "," & Bio.Core.GetCycleValueAtDate(aDate, vCycles(aCycleID), vProfiles.GetByDBID(aProfileID)) & ",'" & Replace(aText, "'", "''") & "')")
+                Functions.DB.OleExecuteNoQuery(v_dbCon, "INSERT INTO Journal([Date],[ProfileID],[CycleID],[ValuePrediction],[Text]) VALUES(#" & Replace(Format(aDate, "MM/dd/yyyy"), ".", "/") & "#," & aProfileID & "," & aCycleID & "," & Str(Bio.Core.GetCycleValueAtDate(aDate, vCycles(aCycleID), vProfiles.GetByDBID(aProfileID))) & ",'" & Replace(aText, "'", "''") & "')")
             Else
-                Functions.DB.OleExecuteNoQuery(v_dbCon, "INSERT INTO Journal([Date],[ProfileID],[CycleID],[ValueReal],[ValuePrediction],[Text]) VALUES(#" & Replace(Format(aDate, "dd/MM/yyyy"), ".", "/") & "#," & aProfileID & "," & aCycleID & "," & aValue & "," & Bio.Core.GetCycleValueAtDate(aDate, vCycles(aCycleID), vProfiles.GetByDBID(aProfileID)) & ",'" & Replace(aText, "'", "''") & "')")
+                Functions.DB.OleExecuteNoQuery(v_dbCon, "INSERT INTO Journal([Date],[ProfileID],[CycleID],[ValueReal],[ValuePrediction],[Text]) VALUES(#" & Replace(Format(aDate, "MM/dd/yyyy"), ".", "/") & "#," & aProfileID & "," & aCycleID & "," & Str(aValue) & "," & Str(Bio.Core.GetCycleValueAtDate(aDate, vCycles(aCycleID), vProfiles.GetByDBID(aProfileID))) & ",'" & Replace(aText, "'", "''") & "')")
             End If
         Else
             If aValue = -101 Then
-                Functions.DB.OleExecuteNoQuery(v_dbCon, "INSERT INTO Journal([Date],[ProfileID],[CycleID],[ValuePrediction],[Text]) VALUES(#" & Replace(Format(aDate, "dd/MM/yyyy"), ".", "/") & "#," & aProfileID & "," & aCycleID & "," & aPrediction & ",'" & Replace(aText, "'", "''") & "')")
+                Functions.DB.OleExecuteNoQuery(v_dbCon, "INSERT INTO Journal([Date],[ProfileID],[CycleID],[ValuePrediction],[Text]) VALUES(#" & Replace(Format(aDate, "MM/dd/yyyy"), ".", "/") & "#," & aProfileID & "," & aCycleID & "," & Str(aPrediction) & ",'" & Replace(aText, "'", "''") & "')")
             Else
-                Functions.DB.OleExecuteNoQuery(v_dbCon, "INSERT INTO Journal([Date],[ProfileID],[CycleID],[ValueReal],[ValuePrediction],[Text]) VALUES(#" & Replace(Format(aDate, "dd/MM/yyyy"), ".", "/") & "#," & aProfileID & "," & aCycleID & "," & aValue & "," & aPrediction & ",'" & Replace(aText, "'", "''") & "')")
+                Functions.DB.OleExecuteNoQuery(v_dbCon, "INSERT INTO Journal([Date],[ProfileID],[CycleID],[ValueReal],[ValuePrediction],[Text]) VALUES(#" & Replace(Format(aDate, "MM/dd/yyyy"), ".", "/") & "#," & aProfileID & "," & aCycleID & "," & Str(aValue) & "," & Str(aPrediction) & ",'" & Replace(aText, "'", "''") & "')")
             End If
         End If
     End Sub
@@ -660,28 +660,28 @@ Module MiscFunctions
                 If aValue = -101 Then
                     'No use
                 Else
-                    Functions.DB.OleExecuteNoQuery(v_dbCon, "UPDATE Journal SET [ValueReal]=" & aValue & " WHERE ID=" & aID)
+                    Functions.DB.OleExecuteNoQuery(v_dbCon, "UPDATE Journal SET [ValueReal]=" & Str(aValue) & " WHERE ID=" & aID)
                 End If
             Else
                 If aValue = -101 Then
                     ' Single quotes are doubled so the text stays inside the SQL string literal.
                     Functions.DB.OleExecuteNoQuery(v_dbCon, "UPDATE Journal SET [Text]='" & Replace(aText, "'", "''") & "' WHERE ID=" & aID)
                 Else
-                    Functions.DB.OleExecuteNoQuery(v_dbCon, "UPDATE Journal SET [ValueReal]=" & aValue & ",[Text]='" & Replace(aText, "'", "''") & "' WHERE ID=" & aID)
+                    Functions.DB.OleExecuteNoQuery(v_dbCon, "UPDATE Journal SET [ValueReal]=" & Str(aValue) & ",[Text]='" & Replace(aText, "'", "''") & "' WHERE ID=" & aID)
                 End If
             End If
         Else
             If aText = "" Then
                 If aValue = -101 Then
-                    Functions.DB.OleExecuteNoQuery(v_dbCon, "UPDATE Journal SET [ValuePrediction]=" & aPrediction & " WHERE ID=" & aID)
+                    Functions.DB.OleExecuteNoQuery(v_dbCon, "UPDATE Journal SET [ValuePrediction]=" & Str(aPrediction) & " WHERE ID=" & aID)
                 Else
-                    Functions.DB.OleExecuteNoQuery(v_dbCon, "UPDATE Journal SET [ValueReal]=" & aValue & ",[ValuePrediction]=" & aPrediction & " WHERE ID=" & aID)
+                    Functions.DB.OleExecuteNoQuery(v_dbCon, "UPDATE Journal SET [ValueReal]=" & Str(aValue) & ",[ValuePrediction]=" & Str(aPrediction) & " WHERE ID=" & aID)
                 End If
             Else
                 If aValue = -101 Then
-                    Functions.DB.OleExecuteNoQuery(v_dbCon, "UPDATE Journal SET [ValuePrediction]=" & aPrediction & ",[Text]='" & Replace(aText, "'", "''") & "' WHERE ID=" & aID)
+                    Functions.DB.OleExecuteNoQuery(v_dbCon, "UPDATE Journal SET [ValuePrediction]=" & Str(aPrediction) & ",[Text]='" & Replace(aText, "'", "''") & "' WHERE ID=" & aID)
                 Else
-                    Functions.DB.OleExecuteNoQuery(v_dbCon, "UPDATE Journal SET [ValueReal]=" & aValue & ",[ValuePrediction]=" & aPrediction & ",[Text]='" & Replace(aText, "'", "''") & "' WHERE ID=" & aID)
+                    Functions.DB.OleExecuteNoQuery(v_dbCon, "UPDATE Journal SET [ValueReal]=" & Str(aValue) & ",[ValuePrediction]=" & Str(aPrediction) & ",[Text]='" & Replace(aText, "'", "''") & "' WHERE ID=" & aID)
                 End If
             End If
         End If
@@ -696,7 +696,7 @@ Module MiscFunctions
     ''' row's ID is returned.
     ''' </summary>
     Friend Function GetJournalEntryID(ByVal aDate As Date, ByVal aProfileID As Integer, ByVal aCycleID As Integer) As Integer
-        Dim uDT As DataTable = Functions.DB.OleReturnQuery(v_dbCon, "SELECT [ID] FROM Journal WHERE [Date]=#" & Replace(Format(aDate, "dd/MM/yyyy"), ".", "/") & "# AND [ProfileID]=" & aProfileID & " AND [CycleID]=" & aCycleID)
+        Dim uDT As DataTable = Functions.DB.OleReturnQuery(v_dbCon, "SELECT [ID] FROM Journal WHERE [Date]=#" & Replace(Format(aDate, "MM/dd/yyyy"), ".", "/") & "# AND [ProfileID]=" & aProfileID & " AND [CycleID]=" & aCycleID)
         If uDT.Rows.Count > 0 Then
             Return CInt(uDT.Rows(0)(0))
         Else
@@ -718,7 +718,8 @@ Module MiscFunctions
                     uJournalEntry.Profile = Main.vProfiles.GetByDBID(CLng(.Rows(0)("ProfileID")))
                     uJournalEntry.Cycle = Main.vCycles(CInt(.Rows(0)("CycleID")))
                     uJournalEntry.StartDate = CDate(.Rows(0)("Date"))
-                    uJournalEntry.Value = .Rows(0)("ValueReal")
+                    ' An entry inserted without a real value has a null ValueReal and keeps Value at 0.
+                    If Not IsDBNull(.Rows(0)("ValueReal")) Then uJournalEntry.Value = .Rows(0)("ValueReal")
                     uJournalEntry.Prediction = .Rows(0)("ValuePrediction")
                     uJournalEntry.Text = .Rows.Item(0)("Text")
                 Catch

@@ -47,4 +47,23 @@ Public Class DataTests
         Assert.Equal(Color.FromArgb(255, 10, 20, 30).ToArgb, CInt(Scalar("SELECT Color FROM Cycles WHERE ID=2")))
         c.Color = old
     End Sub
+
+    <Fact>
+    Public Sub JournalEntryIsStoredOnItsDayAndReadBackInAnyLocale()
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Dim day As New Date(2025, 2, 3), k As Integer = vCycles.ItemKey(1), p As Integer = Settings.Default.MainProfileID
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            MiscFunctions.InsertJournalEntry(day, p, k, aPrediction:=12.5, aText:="Felt fine")
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Dim id As Integer = MiscFunctions.GetJournalEntryID(day, p, k)
+        Assert.Equal(day, CDate(Scalar("SELECT [Date] FROM Journal WHERE ID=" & id)))
+        ' No real value was given, so ValueReal is null; the rest is still read.
+        Dim je As JournalEntry = MiscFunctions.GetJournalEntry(id)
+        Assert.Equal({12.5, 0}, {je.Prediction, je.Value})
+        Assert.Equal("Felt fine", je.Text)
+        OleExecuteNoQuery(v_dbCon, "DELETE FROM Journal WHERE ID=" & id)
+    End Sub
 End Class

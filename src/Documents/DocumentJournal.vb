@@ -333,7 +333,7 @@ Friend Class DocumentJournal
         ' In a custom format "/" is the culture's date separator, so cultures that use "." would
         ' print dots. Replace puts slashes back for the #...# literal.
         dMainCommand = "SELECT * FROM Journal WHERE (" & _
-        "[Date]>=#" & Replace(Format(StartDate, "dd/MM/yyyy"), ".", "/") & "# AND [Date]<=#" & Replace(Format(EndDate, "dd/MM/yyyy"), ".", "/") & "# AND " & _
+        "[Date]>=#" & Replace(Format(StartDate, "MM/dd/yyyy"), ".", "/") & "# AND [Date]<=#" & Replace(Format(EndDate, "MM/dd/yyyy"), ".", "/") & "# AND " & _
         "([ProfileID] IN " & sSqlProfile & ") AND ([CycleID] IN " & sSqlCycle & ")" & ") ORDER BY [Date] ASC"
 
         Dim dt As DataTable = DB.OleReturnQuery(dbCon, dMainCommand)
@@ -404,7 +404,7 @@ Friend Class DocumentJournal
         ' Looks up any existing Journal record for this row's date (cell 0), profile ID (cell 9)
         ' and cycle ID (cell 8). It decides below between update and insert.
         dt = DB.OleReturnQuery(dbCon, "SELECT * FROM Journal WHERE [Date]=#" & _
-                            Replace(Format(CDate(Grid.GetRow(Grid.Row).Cells.Item(0).Value), "dd/MM/yyyy"), ".", "/") & "# AND [ProfileID]=" & CInt(Grid.GetRow(Grid.Row).Cells.Item(9).Value) & " AND [CycleID]=" & CInt(Grid.GetRow(Grid.Row).Cells.Item(8).Value))
+                            Replace(Format(CDate(Grid.GetRow(Grid.Row).Cells.Item(0).Value), "MM/dd/yyyy"), ".", "/") & "# AND [ProfileID]=" & CInt(Grid.GetRow(Grid.Row).Cells.Item(9).Value) & " AND [CycleID]=" & CInt(Grid.GetRow(Grid.Row).Cells.Item(8).Value))
 
 
         Dim sValuePrediction As String

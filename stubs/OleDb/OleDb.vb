@@ -69,13 +69,14 @@ Namespace Global.System.Data.OleDb
         End Function
 
         ''' <summary>
-        ''' #...# is day first, as the program formats it. A quoted date is either the program's
-        ''' "dd/MM/yyyy HH:mm:ss" or a Date turned into text in the current culture.
+        ''' #...# is month first, as in Jet, and day first only where the first number cannot be a
+        ''' month. A quoted date is either the program's "dd/MM/yyyy HH:mm:ss" or a Date turned into
+        ''' text in the current culture.
         ''' </summary>
         Private Shared Function DateLiteral(ByVal m As Match) As String
             Dim s As String = m.Value, d As Date, inv As CultureInfo = CultureInfo.InvariantCulture
             If s(0) = "#"c Then
-                If Not Date.TryParseExact(s.Trim("#"c), {"d/M/yyyy", "d/M/yyyy H:mm:ss"}, inv, DateTimeStyles.None, d) Then Return s
+                If Not Date.TryParseExact(s.Trim("#"c), {"M/d/yyyy", "M/d/yyyy H:mm:ss", "d/M/yyyy", "d/M/yyyy H:mm:ss"}, inv, DateTimeStyles.None, d) Then Return s
             ElseIf Not DateText.IsMatch(s) OrElse Not (Date.TryParseExact(s.Trim("'"c), "dd/MM/yyyy HH:mm:ss", inv, DateTimeStyles.None, d) OrElse Date.TryParse(s.Trim("'"c), d)) Then
                 Return s
             End If
