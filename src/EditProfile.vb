@@ -138,7 +138,7 @@ Friend Class EditProfile
             Try
                 Dim i As Image
                 Dim fs As New IO.FileStream(ff, IO.FileMode.Open, IO.FileAccess.Read)
-                i = Image.FromStream(fs)
+                i = New Bitmap(Image.FromStream(fs))
                 fs.Close()
 
                 bPicture.Image = i

@@ -51,7 +51,8 @@ Friend Class ProfileSelector
 
             For i As Integer = 0 To myFiles.Count - 1
                 fs = New System.IO.FileStream(myFiles(i), IO.FileMode.Open, IO.FileAccess.Read)
-                .Add(CInt(System.IO.Path.GetFileNameWithoutExtension(myFiles(i))), Drawing.Image.FromStream(fs))
+                ' A copy is kept, because an image read from a stream needs that stream open.
+                .Add(CInt(System.IO.Path.GetFileNameWithoutExtension(myFiles(i))), New Bitmap(Drawing.Image.FromStream(fs)))
                 fs.Close()
             Next i
         End With
@@ -1105,8 +1106,9 @@ Friend Class ProfileSelector
 #Region "mProfile_PopupOpen"
     Private Sub mProfile_PopupOpen(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.PopupOpenEventArgs) Handles mProfile.PopupOpen
         ' The alerts item is shown only while the alerter is enabled, matching the badge rule in
-        ' CreateProfileImage.
+        ' CreateProfileImage, and its check shows the right-clicked profile's setting.
         bPAlerts.Visible = vo_AlerterEnabled
+        bPAlerts.Checked = vProfiles.GetByDBID(_activeprofileid).AlerterVisible
     End Sub
 #End Region
 

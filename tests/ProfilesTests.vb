@@ -347,6 +347,23 @@ Public Class ProfilesTests
     End Sub
 
     <Fact>
+    Public Sub AlertsItemTurnsOnTheAlertsOfEachRightClickedProfile()
+        Dim a As Profile = Make("Al Alerts", New Date(1975, 9, 9))
+        Dim b As Profile = Make("Bo Alerts", New Date(1976, 10, 10))
+        vo_AlerterEnabled = True
+        Try
+            RightClick(a)
+            Run(Panel, "bPAlerts_Click", Nothing, EventArgs.Empty)
+            RightClick(b)
+            Run(Panel, "bPAlerts_Click", Nothing, EventArgs.Empty)
+            Assert.True(a.AlerterVisible)
+            Assert.True(CBool(Row(b)("AlerterVisible")))
+        Finally
+            vo_AlerterEnabled = False
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub InfoTabsFollowTheProfilesTheStartDateAndTheActiveItem()
         Dim a As Profile = Make("Ina Tab", New Date(1976, 9, 9)), b As Profile = Make("Ben Tab", New Date(1977, 10, 10))
         SelectKeys({Key(a), Key(b)})
