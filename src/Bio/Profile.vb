@@ -17,7 +17,7 @@ Friend Class Profile
     Private _alertervisible As Boolean
     ''' <summary>
     ''' Kept False during construction so setters such as FullName do not write. The constructors
-    ''' set it True at the end, so later changes are saved.
+    ''' that take a profile's values set it True at the end, so later changes are saved.
     ''' </summary>
     Private _dbbound As Boolean = False
 
@@ -28,11 +28,12 @@ Friend Class Profile
         _gender = Gender.Male
         _firstname = "John"
         _lastname = "Doe"
-        ' This placeholder is marked bound, so its later setter writes go to the row with id 1.
+        ' This placeholder stands for no stored row, so it stays unbound and its setters write
+        ' nothing.
         _id = 1
         _folder = 1
         _description = "No description."
-        _dbbound = True
+        _dbbound = False
     End Sub
 
     ''' <summary>
