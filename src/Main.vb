@@ -370,7 +370,7 @@ Friend Module Main
 
     Friend vo_Culture As String = "ru-RU"
     Friend vo_DateFormat As String = "dd/MM/yyyy HH:mm:ss"
-    Friend vo_DateFormat2 As String = "dd/MM/yyyy hh:mm:ss"
+    Friend vo_DateFormat2 As String = "dd/MM/yyyy HH:mm:ss"
     Friend vo_DateFormatGraph As String = "dd/MM H:mm"
 	Friend vo_DateFormatLong As String = "MMMM dd, yyyy"
 	Friend vo_DateTimeFormatShort As String = "dd/MM/yy HH:mm"
