@@ -455,10 +455,10 @@ Partial Friend Class DocumentTimeline
         ' default the group header image depending on gender
         If e.GroupRow.Group.Index = 0 Then
             _grcnt += 1
-            ' This relies on _grcnt being reset to -1 by BindData and on profile headers (group
-            ' level 0) being formatted once each, in ProfilesKeys order. Gender minus 1 indexes
-            ' IL, so 1 gives male.png and 2 gives female.png.
-            e.GroupRow.Image = IL.Images(CInt(vProfiles.Item(Me.SharedInfo.Series.ProfilesKeys(_grcnt)).Gender) - 1)
+            ' A profile header's value is the profile's full name, as BindData fills the Profile
+            ' field; headers come in the timeline's own order and may be formatted again. Gender
+            ' minus 1 indexes IL, so 1 gives male.png and 2 gives female.png.
+            e.GroupRow.Image = IL.Images(CInt(vProfiles.Item(Array.Find(Me.SharedInfo.Series.ProfilesKeys, Function(k) vProfiles.Item(k).FullName = CStr(e.GroupRow.Value))).Gender) - 1)
         End If
 
     End Sub
