@@ -500,8 +500,24 @@ Partial Friend Class fMain
 
     End Sub
 
+    ''' <summary>
+    ''' A workspace file may name only the program's own types and those of the DotNetBar library
+    ''' that the dock manager is made of; any other type is refused before it is made.
+    ''' </summary>
+    Private Class WorkspaceBinder
+        Inherits System.Runtime.Serialization.SerializationBinder
+
+        Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
+            Dim t As Type = Type.GetType(typeName & ", " & assemblyName)
+            If t Is Nothing OrElse (t.Assembly IsNot GetType(fMain).Assembly AndAlso t.Assembly IsNot GetType(DotNetBarManager).Assembly) Then
+                Throw New System.Runtime.Serialization.SerializationException("A workspace cannot hold " & typeName & ".")
+            End If
+            Return t
+        End Function
+    End Class
+
     Private Sub DoOpenWorkspace(ByVal aFile As String)
-        Dim BF As New BinaryFormatter
+        Dim BF As New BinaryFormatter With {.Binder = New WorkspaceBinder}
         Dim Stream As Stream
         Stream = File.OpenRead(aFile)
         Try

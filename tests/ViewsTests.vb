@@ -321,6 +321,19 @@ Public Class ViewsTests
     End Sub
 
     <Fact>
+    Public Sub AWorkspaceFileOfAnotherKindIsRefusedUnread()
+        Dim f As String = TempFile(".bws")
+        Using s As Stream = File.Create(f)
+            Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(s, New ArrayList From {1})
+        End Using
+        Dim dm As DevComponents.DotNetBar.DotNetBarManager = M.DockMan
+        Dim ex As TargetInvocationException = Assert.Throws(Of TargetInvocationException)(Sub() Run(M, "DoOpenWorkspace", f))
+        Assert.IsType(Of Runtime.Serialization.SerializationException)(ex.InnerException)
+        Assert.Same(dm, M.DockMan)
+        File.Delete(f)
+    End Sub
+
+    <Fact>
     Public Sub TheTableSavesAgainAndTextTellsThatTxtIsNotYetSaved()
         Click(M.bvTable)
         Dim f1 As String = TempFile(".xml"), f As String = TempFile(".xml")
