@@ -605,12 +605,8 @@ Friend Class ImageSetEditor
 
         If Not e.CancelEdit Then
             If Not _creatingnode Then
-                ' A label that is a leading part of the current text leaves without renaming. That
-                ' includes the Nothing label of an unchanged edit, because Len(Nothing) is 0 and
-                ' Nothing equals "".
-                If Len(e.Label) <= Len(e.Node.Text) Then
-                    If e.Label = Strings.Left(e.Node.Text, Len(e.Label)) Then Exit Sub
-                End If
+                ' An unchanged edit, with a Nothing label or the same text, leaves without renaming.
+                If e.Label Is Nothing OrElse e.Label = e.Node.Text Then Exit Sub
                 If e.Label <> e.Node.Text Then
                     e.Node.Text += "*"
                 ElseIf _ceditnodemod Then
@@ -630,10 +626,21 @@ Friend Class ImageSetEditor
                 ' already has that name.
                 My.Computer.FileSystem.RenameDirectory(curpath, e.Label)
 
-                ' The flags follow the folder to its new key.
-                Dim z As String = _imagesetsstate.Item(curpath)
-                _imagesetsstate.Remove(curpath)
-                _imagesetsstate.Add(newpath, z)
+                If e.Node.Parent Is Nothing Then
+                    ' A group's sets now lie in the renamed folder, so their paths and flags follow.
+                    For Each n As TreeNode In e.Node.Nodes
+                        _imagesetsstate.Add(newpath & Mid(CStr(n.Tag), Len(curpath) + 1), _imagesetsstate(CStr(n.Tag)))
+                        _imagesetsstate.Remove(CStr(n.Tag))
+                        n.Tag = newpath & Mid(CStr(n.Tag), Len(curpath) + 1)
+                    Next
+                Else
+                    ' The flags follow the folder to its new key.
+                    Dim z As String = _imagesetsstate.Item(curpath)
+                    _imagesetsstate.Remove(curpath)
+                    _imagesetsstate.Add(newpath, z)
+                End If
+                ' The selected set keeps pointing at its folder.
+                If _curset <> "" AndAlso (_curset & "\").StartsWith(curpath & "\") Then _curset = newpath & Mid(_curset, Len(curpath) + 1)
 
                 _saved = False
                 _ceditnodemod = False
@@ -893,7 +900,16 @@ Friend Class ImageSetEditor
 
         If _userinput Then
             Tree.SelectedNode.Text = tName.Text & "*"
+            Dim newpath As String = My.Computer.FileSystem.GetDirectoryInfo(_curset).Parent.FullName & "\" & tName.Text
             My.Computer.FileSystem.RenameDirectory(_curset, tName.Text)
+            ' The set's node, flags and current path follow the folder, so the next keystroke
+            ' renames it again.
+            Tree.SelectedNode.Tag = newpath
+            _imagesetsstate.Add(newpath, _imagesetsstate(_curset))
+            _imagesetsstate.Remove(_curset)
+            _curset = newpath
+            _saved = False
+            bApply.Enabled = Not _saved
         End If
 
     End Sub
@@ -1113,18 +1129,20 @@ Friend Class ImageSetEditor
         If e.KeyState = 8 Then
             ' Copy
             _imagesetsstate.Add(newpath, "1|0|0|0|0|0|0")
-            My.Computer.FileSystem.CopyDirectory(_curset, newpath)
+            My.Computer.FileSystem.CopyDirectory(CStr(selectedNode.Tag), newpath)
 
         Else
             ' Move
-            _imagesetsstate.Remove(_curset)
+            _imagesetsstate.Remove(CStr(selectedNode.Tag))
             _imagesetsstate.Add(newpath, "1|0|0|0|0|0|0")
-            My.Computer.FileSystem.MoveDirectory(_curset, newpath)
+            My.Computer.FileSystem.MoveDirectory(CStr(selectedNode.Tag), newpath)
 
             ' The source node is removed only on a move. A copy keeps both nodes.
             selectedNode.Remove()
 
         End If
+        _saved = False
+        bApply.Enabled = Not _saved
 
 
         Dim dropnode As New TreeNode
