@@ -648,8 +648,8 @@ Friend Class ActivitySelector
                 End If
                 targetnode = targetnode.Parent
             Loop
-        ElseIf targetnode.Parent Is Nothing Then 'do not allow dragover in activities folders
-            ' Only folders accept drops; hovering over an activity gives no effect.
+        ElseIf targetnode IsNot Nothing AndAlso targetnode.Parent Is Nothing Then 'do not allow dragover in activities folders
+            ' Only folders accept drops; hovering over an activity or empty space gives no effect.
             If e.KeyState = 8 Then e.Effect = DragDropEffects.Copy Else e.Effect = DragDropEffects.Move
         Else
             e.Effect = DragDropEffects.None
@@ -759,10 +759,11 @@ Friend Class ActivitySelector
 #Region " Events: New Item Window "
 
     Private Sub Tree_BeforeCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewCancelEventArgs) Handles Tree.BeforeCheck
-        ' Checking a folder checks all its activities. Above 5 the user must confirm, with No as
-        ' the default, and No cancels the folder check.
+        ' Checking a folder checks all its activities and unchecking it unchecks them. Checking
+        ' above 5 needs the user to confirm, with No as the default, and No cancels the folder
+        ' check.
         If e.Node.Parent Is Nothing Then
-            If e.Node.Nodes.Count > 5 Then
+            If e.Node.Nodes.Count > 5 AndAlso Not e.Node.Checked Then
                 Dim Confirm As DialogResult
                 Confirm = MessageBox.Show("This folder contains " & e.Node.Nodes.Count & " Activities. Checking this number of Activities will require a lot of system resources! Are you shure you want to check them all?", My.Application.Info.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2)
                 If Confirm = DialogResult.Yes Then
@@ -778,7 +779,7 @@ Friend Class ActivitySelector
             Else
                 _checkingsubitems = True
                 For i As Integer = 0 To e.Node.Nodes.Count - 1
-                    e.Node.Nodes(i).Checked = True
+                    e.Node.Nodes(i).Checked = Not e.Node.Checked
                 Next
                 _checkingsubitems = False
             End If

@@ -90,6 +90,9 @@ Public Class PanelsTests
         f.Checked = True
         Assert.True(f.Nodes(1).Checked)
         Assert.Contains(vActivities.GetKeyByDBID(CInt(f.Nodes(1).Tag)), Doc.SharedInfo.ActivitiesKeys)
+        f.Checked = False
+        Assert.False(f.Nodes(1).Checked)
+        Assert.DoesNotContain(vActivities.GetKeyByDBID(CInt(f.Nodes(1).Tag)), Doc.SharedInfo.ActivitiesKeys)
         DropFolder(s, CInt(f.Tag))
     End Sub
 
@@ -103,6 +106,9 @@ Public Class PanelsTests
         Assert.False(f.Nodes(5).Checked)
         Answering(Sub() f.Checked = True, Nothing, DialogResult.Yes)
         Assert.True(f.Nodes.Cast(Of TreeNode).All(Function(n) n.Checked))
+        ' Unchecking asks nothing and unchecks them all.
+        Assert.Empty(Answering(Sub() f.Checked = False, Nothing, DialogResult.Yes))
+        Assert.False(f.Nodes.Cast(Of TreeNode).Any(Function(n) n.Checked))
         DropFolder(s, CInt(f.Tag))
     End Sub
 
@@ -223,6 +229,12 @@ Public Class PanelsTests
         Assert.Equal(c.ID, CInt(b.Nodes(1).Tag))
         Assert.Equal(1L, Query("SELECT count(*) FROM ActivitiesRanges WHERE Activity=" & c.ID))
         Assert.Same(a, copied.Parent)
+        ' Dragging on over empty space is refused, not a null reference.
+        Dim p As Point = s.Tree.PointToScreen(New Point(2, s.Tree.ClientSize.Height - 2))
+        Dim over As New DragEventArgs(New DataObject(copied), 0, p.X, p.Y, DragDropEffects.All, DragDropEffects.Move)
+        Run(s, "Tree_DragOver", s.Tree, over)
+        Run(s, "Tree_DragOver", s.Tree, over)
+        Assert.Equal(DragDropEffects.None, over.Effect)
         DropFolder(s, CInt(a.Tag))
         DropFolder(s, CInt(b.Tag))
     End Sub
