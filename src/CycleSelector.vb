@@ -316,7 +316,6 @@ Friend Class CycleSelector
     End Sub
 
     Private Sub RemoveCycleFromDocuments(ByVal aKey As Integer)
-        Dim iProfileKey As Integer = Main.vProfiles(aKey).ID
         With fMain
             For Each bi As DevComponents.DotNetBar.BaseItem In .DockMan.Bars.Item(0).Items
                 If TypeOf bi Is DevComponents.DotNetBar.DockContainerItem Then
@@ -377,7 +376,12 @@ Friend Class CycleSelector
                 Exit For
             End If
         Next
+        ' The item's plain and starred swatches go with it, and the items after it take their
+        ' images from their new positions.
+        LIL.Images.RemoveAt(idx + list.Items.Count)
+        LIL.Images.RemoveAt(idx)
         list.Items.RemoveAt(idx)
+        ToggleAlerterImages()
     End Sub
 
     Private Sub ButtonsState()
@@ -518,7 +522,11 @@ Friend Class CycleSelector
             ' The model is updated before the swatch, the redraw and the event, so listeners read
             ' the new colour.
             Main.vCycles(GetSelectedCycleKey()).Color = aColor
-            LIL.Images.Item(GetSelectedCycleKey()) = CreateColorSample(aColor, 14)
+            ' Item i uses image i, and its starred copy sits one list-length further on.
+            LIL.Images.Item(list.SelectedIndices(0)) = CreateColorSample(aColor, 14)
+            Dim img As Image = CreateColorSample(aColor, 14)
+            Graphics.FromImage(img).DrawImage(My.Resources.CommonIcons.star, 7, 1)
+            LIL.Images.Item(list.SelectedIndices(0) + list.Items.Count) = img
 
             list.RedrawItems(list.SelectedIndices(0), list.SelectedIndices(0), False)
 

@@ -304,6 +304,32 @@ Public Class PanelsTests
     End Sub
 
     <Fact>
+    Public Sub DeletingACustomCycleKeepsTheOtherSwatches()
+        Dim cs As CycleSelector = Cycles()
+        vCycles.AddDB(New Cycle(TimeSpan.FromDays(30), "Lunar", CycleType.Custom, 0))
+        Dim k As Integer = vCycles.LastKey
+        vCycles.AddDB(New Cycle(TimeSpan.FromDays(40), "Solar", CycleType.Custom, 0))
+        Dim k2 As Integer = vCycles.LastKey
+        vCycles(k2).Color = Color.Green
+        cs.Init()
+        ItemOf(cs, k).Selected = True
+        Answering(Sub() Run(cs, "bDelete_Click", Nothing, EventArgs.Empty), Nothing, DialogResult.Yes)
+        Assert.False(vCycles.ContainsKey(k))
+        Dim i As ListViewItem = ItemOf(cs, k2)
+        ' Toggling alerts lays the swatches out by position again.
+        cs.ToggleAlerterImages()
+        Assert.Equal(Color.Green.ToArgb, Swatch(cs, i))
+        ' The colour goes to the item's own swatch and to its starred copy.
+        i.Selected = True
+        Answering(Sub() Run(cs, "SetColor", Color.Red), Nothing, DialogResult.No)
+        Assert.Equal(Color.Red.ToArgb, Swatch(cs, i))
+        Assert.Equal(Color.Red.ToArgb, CType(cs.list.SmallImageList.Images(i.Index + cs.list.Items.Count), Bitmap).GetPixel(1, 12).ToArgb)
+        vCycles.RemoveDB(k2)
+        cs.Init()
+        cs.SelectedCycles = Doc.SharedInfo.Series.CyclesKeys
+    End Sub
+
+    <Fact>
     Public Sub AlertToggleIsStoredAndStarsTheCycle()
         Dim cs As CycleSelector = Cycles()
         vo_AlerterEnabled = True
