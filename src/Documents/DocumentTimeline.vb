@@ -254,9 +254,6 @@ Partial Friend Class DocumentTimeline
         ' Created    : 8/22/2005
         ' -----------------------------------------------------------------------
 
-        ' initialize the grouprowcount argument
-        _grcnt = -1
-
         ' behaviors and timescale configuration
         With Me.TimeLine
             .MouseWheelBehavior = My.Settings.ViewsTimelineMouseWheelBehavior
@@ -443,8 +440,6 @@ Partial Friend Class DocumentTimeline
 
     End Sub
 
-    Private _grcnt As Integer = -1
-
     Private Sub TimeLine_FormattingGroupRow(ByVal sender As Object, ByVal e As Janus.Windows.TimeLine.FormattingGroupRowEventArgs) Handles TimeLine.FormattingGroupRow
 
         ' -----------------------------------------------------------------------
@@ -454,7 +449,6 @@ Partial Friend Class DocumentTimeline
 
         ' default the group header image depending on gender
         If e.GroupRow.Group.Index = 0 Then
-            _grcnt += 1
             ' A profile header's value is the profile's full name, as BindData fills the Profile
             ' field; headers come in the timeline's own order and may be formatted again. Gender
             ' minus 1 indexes IL, so 1 gives male.png and 2 gives female.png.
