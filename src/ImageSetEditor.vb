@@ -629,9 +629,10 @@ Friend Class ImageSetEditor
                 If e.Node.Parent Is Nothing Then
                     ' A group's sets now lie in the renamed folder, so their paths and flags follow.
                     For Each n As TreeNode In e.Node.Nodes
-                        _imagesetsstate.Add(newpath & Mid(CStr(n.Tag), Len(curpath) + 1), _imagesetsstate(CStr(n.Tag)))
+                        Dim setpath As String = newpath & Mid(CStr(n.Tag), Len(curpath) + 1)
+                        _imagesetsstate.Add(setpath, _imagesetsstate(CStr(n.Tag)))
                         _imagesetsstate.Remove(CStr(n.Tag))
-                        n.Tag = newpath & Mid(CStr(n.Tag), Len(curpath) + 1)
+                        n.Tag = setpath
                     Next
                 Else
                     ' The flags follow the folder to its new key.
