@@ -96,11 +96,12 @@ Friend Class ImageSetEditor
         ' All flags go back to "0" so they describe changes relative to the new backup.
         ResetModStatus()
 
+        ' Saved first, so the refresh below takes the stars off instead of reading the current set.
+        _saved = True
+
         UpdateModStatusUI()
 
         MiscFunctions.RebuildImageSets()
-
-        _saved = True
 
         bApply.Enabled = Not _saved
 
@@ -927,6 +928,9 @@ Friend Class ImageSetEditor
 
     Private Sub NewImageSet()
 
+        ' With nothing selected there is no group for the new set.
+        If Tree.SelectedNode Is Nothing Then Exit Sub
+
         ' Set before BeginEdit so that BeforeLabelEdit leaves the label alone and AfterLabelEdit
         ' creates a folder instead of renaming one.
         _creatingnode = True
@@ -940,7 +944,6 @@ Friend Class ImageSetEditor
         Dim t As TreeNode
 
         ' The new set goes into the selected group, or into the parent group of the selected set.
-        ' SelectedNode must not be Nothing.
         If Tree.SelectedNode.Parent Is Nothing Then
             t = Tree.SelectedNode
         Else
@@ -1102,6 +1105,10 @@ Friend Class ImageSetEditor
     End Sub
 
     Private Sub Tree_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Tree.DragDrop
+        ' Empty space is no group, so nothing is dropped there and ItemDrag ends the drag as a
+        ' cancelled one.
+        If Tree.SelectedNode Is Nothing Then Exit Sub
+
         ' Cleared first so that the final selection of the dropped node at the end of this handler
         ' reaches AfterSelect and reloads _curset.
         _dragdrop = False
@@ -1224,7 +1231,7 @@ Friend Class ImageSetEditor
                 End If
                 dropNode = dropNode.Parent
             End While
-        ElseIf dropNode.Parent Is Nothing Then
+        ElseIf dropNode IsNot Nothing AndAlso dropNode.Parent Is Nothing Then
             ' Dragging over ISGroup
             If e.KeyState = 8 Then
                 e.Effect = DragDropEffects.Copy
@@ -1244,6 +1251,13 @@ Friend Class ImageSetEditor
         ' Only image sets, which always have a parent node, can be dragged. Groups stay in place.
         If TypeOf e.Item Is TreeNode AndAlso CType(e.Item, TreeNode).Parent IsNot Nothing Then
             DoDragDrop(e.Item, DragDropEffects.All)
+        End If
+
+        ' A group that is not dragged, or a drag that ends with no drop, still clears the flag, and
+        ' the dragged node is selected again in place of the last node hovered.
+        If _dragdrop Then
+            _dragdrop = False
+            Tree.SelectedNode = CType(e.Item, TreeNode)
         End If
 
     End Sub

@@ -28,7 +28,8 @@ Module MiscFunctions
                 Dim uImage As Image
                 Try
                     uFileStream = New FileStream(aOFD.FileName, FileMode.Open, FileAccess.Read)
-                    uImage = Image.FromStream(uFileStream)
+                    ' A copy is kept, because an image read from a stream needs that stream open.
+                    uImage = New Bitmap(Image.FromStream(uFileStream))
                     uFileStream.Close()
                 Catch ex As Exception
                     SharedGUI.ShowMessage(Application.ProductName, "Error has occured while loading an image: " & ex.Message, MessageBoxExButtons.Ok, MessageBoxExIcon.Exclamation, False, aForm)
