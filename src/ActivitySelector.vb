@@ -634,9 +634,10 @@ Friend Class ActivitySelector
         Dim targetnode As TreeNode = treeview.GetNodeAt(targetpoint)
 
         'Select the node currently under the cursor
-        If treeview.SelectedNode IsNot targetnode Then
+        If targetnode IsNot Nothing AndAlso treeview.SelectedNode IsNot targetnode Then
             ' The drop handler reads its target from SelectedNode, so the node under the cursor is
-            ' selected while dragging.
+            ' selected while dragging. Empty space selects nothing, because Mono's tree throws on
+            ' the next mouse move of a drag when the selection is cleared.
             treeview.SelectedNode = targetnode
             Dim draggednode As TreeNode = CType(e.Data.GetData("System.Windows.Forms.TreeNode"), TreeNode)
             ' Walks up from the target; if the dragged node is among its ancestors, dropping there

@@ -1105,10 +1105,6 @@ Friend Class ImageSetEditor
     End Sub
 
     Private Sub Tree_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Tree.DragDrop
-        ' Empty space is no group, so nothing is dropped there and ItemDrag ends the drag as a
-        ' cancelled one.
-        If Tree.SelectedNode Is Nothing Then Exit Sub
-
         ' Cleared first so that the final selection of the dropped node at the end of this handler
         ' reaches AfterSelect and reloads _curset.
         _dragdrop = False
@@ -1212,8 +1208,9 @@ Friend Class ImageSetEditor
         Dim dropNode As TreeNode = TV.GetNodeAt(clientPt)
 
         ' DragOver selects the node under the cursor, because DragDrop reads its target from
-        ' SelectedNode.
-        If TV.SelectedNode IsNot dropNode Then
+        ' SelectedNode. Empty space selects nothing, because Mono's tree throws on the next mouse
+        ' move of a drag when the selection is cleared.
+        If dropNode IsNot Nothing AndAlso TV.SelectedNode IsNot dropNode Then
 
             ' Found a new drop point, set that node as selected.
             TV.SelectedNode = dropNode

@@ -229,12 +229,14 @@ Public Class PanelsTests
         Assert.Equal(c.ID, CInt(b.Nodes(1).Tag))
         Assert.Equal(1L, Query("SELECT count(*) FROM ActivitiesRanges WHERE Activity=" & c.ID))
         Assert.Same(a, copied.Parent)
-        ' Dragging on over empty space is refused, not a null reference.
+        ' Dragging on over empty space is refused, not a null reference, and keeps a node
+        ' selected, as Mono's tree needs during a drag.
         Dim p As Point = s.Tree.PointToScreen(New Point(2, s.Tree.ClientSize.Height - 2))
         Dim over As New DragEventArgs(New DataObject(copied), 0, p.X, p.Y, DragDropEffects.All, DragDropEffects.Move)
         Run(s, "Tree_DragOver", s.Tree, over)
         Run(s, "Tree_DragOver", s.Tree, over)
         Assert.Equal(DragDropEffects.None, over.Effect)
+        Assert.NotNull(s.Tree.SelectedNode)
         DropFolder(s, CInt(a.Tag))
         DropFolder(s, CInt(b.Tag))
     End Sub
